@@ -1,0 +1,184 @@
+Imports System.Xml
+
+Public Class settings
+    ''' <summary>
+    ''' Closes without copying anything from the form into AppState. The output folder and
+    ''' auto-start flag may already have been changed by their own handlers.
+    ''' </summary>
+    Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The player path and its browse button stay usable only while the default player is not
+    ''' selected.
+    ''' </summary>
+    Private Sub PlayerCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PlayerCheckBox.CheckedChanged
+        Me.PlayerLocationTextBox.Enabled = Not PlayerCheckBox.Checked
+        Me.BrowsePlayerButton.Enabled = Not PlayerCheckBox.Checked
+    End Sub
+    Private Sub settings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ' Setting Checked raises CheckedChanged, which enables the player controls to match. If
+        ' the stored value is True, no event fires, and the designer already has those controls
+        ' disabled.
+        Me.PlayerCheckBox.Checked = AppState.sett_useUniquePlayer
+        Me.PlayerLocationTextBox.Text = AppState.sett_playerLocation
+        Me.OutputPathTextBox.Text = AppState.sett_outputFolder
+        ' This raises AutoStartCheckBox_CheckedChanged, which writes the same value back to
+        ' AppState.
+        Me.AutoStartCheckBox.Checked = AppState.sett_autoStart
+
+    End Sub
+
+    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
+        ' Only the player settings are copied here. The output folder is written when it is
+        ' browsed, and auto-start is set when the box is toggled.
+        AppState.sett_useUniquePlayer = Me.PlayerCheckBox.Checked
+        AppState.sett_playerLocation = Me.PlayerLocationTextBox.Text
+
+        AppState.setsave()
+
+        Me.Close()
+    End Sub
+
+    Private Sub ClearThumbsButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearThumbsButton.Click
+        Dim f As String
+        Try
+            Me.ClearThumbsButton.Enabled = False
+
+            ' If the folder cannot be listed, the outer Try swallows the error and the generator
+            ' still runs. Inner Try: a file that cannot be deleted is skipped.
+            For Each f In My.Computer.FileSystem.GetFiles(thumbsFolder)
+                Try
+                    IO.File.Delete(f)
+                Catch ex As Exception
+
+                End Try
+
+            Next
+        Catch ex As Exception
+
+        End Try
+        Dim u As New thumbsgenerator
+        u.ShowDialog()
+        u = Nothing
+        ' ShowDialog is modal, so the button comes back only after the generator window closes.
+        Me.ClearThumbsButton.Enabled = True
+    End Sub
+
+    Private Sub BrowseOutputButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseOutputButton.Click
+        Try
+            FolderDialog.ShowDialog()
+            If FolderDialog.SelectedPath <> String.Empty Then
+                AppState.sett_outputFolder = FolderDialog.SelectedPath
+                ApplicationHelpers.EnsureTrailingBackslash(AppState.sett_outputFolder)
+                ' The folder goes to the configuration file at once, even if the dialog is later
+                ' closed with the other button.
+                AppPaths.INIWrite("settings", "outputFolder", AppState.sett_outputFolder)
+                Me.OutputPathTextBox.Text = AppState.sett_outputFolder
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub BrowsePlayerButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowsePlayerButton.Click
+        OpenDialog.Filter = "Xml fille (*.xml)|*.xml"
+        If OpenDialog.ShowDialog() = DialogResult.OK Then
+            PlayerLocationTextBox.Text = OpenDialog.FileNames(0)
+        End If
+    End Sub
+
+    Private Sub AutoStartCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoStartCheckBox.CheckedChanged
+        AppState.sett_autoStart = Me.AutoStartCheckBox.Checked
+    End Sub
+
+    Private Sub ExportButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportButton.Click
+        Try
+            SaveDialog.Filter = "Xml fille (*.xml)|*.xml"
+            SaveDialog.ShowDialog()
+            Dim f As String = SaveDialog.FileNames(0)
+
+            Dim doc As New System.Xml.XmlDocument
+
+            ' Layout: a "channels" root holding a "version" element, an empty "copy" element, then
+            ' one "channel" element per stream, each with its children in this fixed order.
+            Dim xRoot As XmlElement = doc.CreateElement("channels")
+
+
+            Dim xchannel As XmlElement = doc.CreateElement("version")
+
+            xchannel.InnerText = programVersion
+            xRoot.AppendChild(xchannel)
+
+            xchannel = doc.CreateElement("copy")
+
+            xchannel.InnerText = ""
+            xRoot.AppendChild(xchannel)
+            ' An empty list still produces a file with only version and copy.
+            For i2 As Integer = 0 To myTempList.list.Count - 1
+                Dim xEntry As XmlElement = doc.CreateElement("channel")
+
+                Dim xName As XmlElement = doc.CreateElement("name")
+                xName.InnerText = DirectCast(myTempList.list.Item(i2), stream).title
+                xEntry.AppendChild(xName)
+
+                Dim xLink As XmlElement = doc.CreateElement("swfVfy")
+                xLink.InnerText = DirectCast(myTempList.list.Item(i2), stream).swfVfy
+                xEntry.AppendChild(xLink)
+
+                Dim xmedia As XmlElement = doc.CreateElement("swfUrl")
+                xmedia.InnerText = DirectCast(myTempList.list.Item(i2), stream).swfURL
+                xEntry.AppendChild(xmedia)
+
+                Dim xurl As XmlElement = doc.CreateElement("link")
+                xurl.InnerText = DirectCast(myTempList.list.Item(i2), stream).link
+                xEntry.AppendChild(xurl)
+
+                Dim xextention As XmlElement = doc.CreateElement("pageURL")
+                xextention.InnerText = DirectCast(myTempList.list.Item(i2), stream).pageURL
+                xEntry.AppendChild(xextention)
+
+                Dim xplayp As XmlElement = doc.CreateElement("playpath")
+                xplayp.InnerText = DirectCast(myTempList.list.Item(i2), stream).playPath
+                xEntry.AppendChild(xplayp)
+
+                Dim xlang As XmlElement = doc.CreateElement("langue")
+                xlang.InnerText = DirectCast(myTempList.list.Item(i2), stream).language
+                xEntry.AppendChild(xlang)
+
+                Dim xextra As XmlElement = doc.CreateElement("xtra")
+                xextra.InnerText = DirectCast(myTempList.list.Item(i2), stream).xtra
+                xEntry.AppendChild(xextra)
+
+                Dim xDescription As XmlElement = doc.CreateElement("description")
+                xDescription.InnerText = DirectCast(myTempList.list.Item(i2), stream).description
+                xEntry.AppendChild(xDescription)
+
+                Dim xImgUrl As XmlElement = doc.CreateElement("imgUrl")
+                xImgUrl.InnerText = DirectCast(myTempList.list.Item(i2), stream).imgURL
+                xEntry.AppendChild(xImgUrl)
+
+                Dim xuid As XmlElement = doc.CreateElement("uid")
+                xuid.InnerText = DirectCast(myTempList.list.Item(i2), stream).uid
+                xEntry.AppendChild(xuid)
+
+                Dim xfav As XmlElement = doc.CreateElement("favorite")
+                xfav.InnerText = DirectCast(myTempList.list.Item(i2), stream).favorite
+                xEntry.AppendChild(xfav)
+
+                xRoot.AppendChild(xEntry)
+
+            Next
+            doc.AppendChild(xRoot)
+            ' Any exception raised during the export ends up in the message box.
+            doc.Save(f)
+
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+        End Try
+    End Sub
+
+End Class
