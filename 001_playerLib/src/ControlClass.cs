@@ -27,5 +27,17 @@ namespace playerLib
 
         [MethodImpl(MethodImplOptions.InternalCall), DispId(6)]
         public virtual extern void toggleEvents();
+
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event _IcontrolEvents_playingEventHandler playing;
+
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event _IcontrolEvents_FailedEventHandler Failed;
+
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event _IcontrolEvents_refreshEventHandler refresh;
+
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event _IcontrolEvents_updateStatusEventHandler updateStatus;
     }
 }
