@@ -54,7 +54,7 @@ Module ConversionPresets
     Public Sub ApplyPreset(ByVal e As String)
         ' This one input is replaced by the name that selects ApplyLowPreset. The replaced name is
         ' what is stored in SelectedPreset, used for the override lookups and passed to
-        ' AppPaths.acy. LoadSettingsFor does not apply this replacement.
+        ' AppPaths.WriteSetting. LoadSettingsFor does not apply this replacement.
         If e = ResourceStrings.ne(1064336879) Then
             e = ResourceStrings.ne(1064327231)
         End If
@@ -103,15 +103,15 @@ Module ConversionPresets
         ' the order would let the preset overwrite every stored value. Each lookup is keyed by e
         ' plus a fixed suffix, so the overrides read are those of the replaced name from the top
         ' of this method.
-        Dim videoFormatValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326929), String.Empty)
-        Dim videoFilterValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327150), String.Empty)
-        Dim audioChannelsValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327166), String.Empty)
-        Dim frameRateValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327116), String.Empty)
-        Dim videoBitrateValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327135), String.Empty)
-        Dim frameSizeValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327082), String.Empty)
-        Dim muxerValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327099), String.Empty)
-        Dim qualityValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327060), String.Empty)
-        Dim audioBitrateValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326243), String.Empty)
+        Dim videoFormatValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326929), String.Empty)
+        Dim videoFilterValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327150), String.Empty)
+        Dim audioChannelsValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327166), String.Empty)
+        Dim frameRateValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327116), String.Empty)
+        Dim videoBitrateValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327135), String.Empty)
+        Dim frameSizeValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327082), String.Empty)
+        Dim muxerValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327099), String.Empty)
+        Dim qualityValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327060), String.Empty)
+        Dim audioBitrateValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326243), String.Empty)
         ' A field is replaced only when its lookup returns a non-empty string. Keys with nothing
         ' stored leave the preset value in place, and a stored empty string can never clear a
         ' field.
@@ -146,7 +146,7 @@ Module ConversionPresets
             AudioBitrate = CLng(Val(audioBitrateValue))
         End If
         ' Receives e after the replacement above, once the preset and its overrides are in place.
-        AppPaths.acy(ResourceStrings.ne(1064328799), ResourceStrings.ne(1064328750), e)
+        AppPaths.WriteSetting(ResourceStrings.ne(1064328799), ResourceStrings.ne(1064328750), e)
     End Sub
 
     ''' <summary>
@@ -682,7 +682,7 @@ Module ConversionPresets
 
     ''' <summary>
     ''' Applies the stored overrides for e onto the current fields without running a preset method,
-    ''' changing SelectedPreset or calling AppPaths.acy. Fields with nothing stored keep their
+    ''' changing SelectedPreset or calling AppPaths.WriteSetting. Fields with nothing stored keep their
     ''' current values. The keys, the empty-string test and the Val/CLng parsing mirror ApplyPreset,
     ''' so a change to one must be made in both.
     ''' </summary>
@@ -693,16 +693,16 @@ Module ConversionPresets
         Dim muxerValue As String
         Dim audioChannelsValue As String
         Dim videoBitrateValue As String
-        Dim videoFormatValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326929), String.Empty)
+        Dim videoFormatValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326929), String.Empty)
         Dim frameRateValue As String
-        Dim videoFilterValue As String = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327150), String.Empty)
-        audioChannelsValue = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327166), String.Empty)
-        frameRateValue = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327116), String.Empty)
-        videoBitrateValue = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327135), String.Empty)
-        frameSizeValue = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327082), String.Empty)
-        muxerValue = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327099), String.Empty)
-        qualityValue = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327060), String.Empty)
-        audioBitrateValue = AppPaths.dr(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326243), String.Empty)
+        Dim videoFilterValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327150), String.Empty)
+        audioChannelsValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327166), String.Empty)
+        frameRateValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327116), String.Empty)
+        videoBitrateValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327135), String.Empty)
+        frameSizeValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327082), String.Empty)
+        muxerValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327099), String.Empty)
+        qualityValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327060), String.Empty)
+        audioBitrateValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326243), String.Empty)
         If videoFormatValue <> String.Empty Then
             VideoFormat = videoFormatValue
         End If

@@ -207,32 +207,32 @@ Public NotInheritable Class EncoderSettingsControl
 
         ' Values are written under the codec selected before the checkbox below can switch it to
         ' MP2V_PRIVATE.
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "asize", VCodecCombo.Text)
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "vsize", SizeCombo.Text)
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "aspect", AspectCombo.Text)
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "fps", FpsCombo.Text)
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "asize", VCodecCombo.Text)
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "vsize", SizeCombo.Text)
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "aspect", AspectCombo.Text)
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "fps", FpsCombo.Text)
         ' Str puts a leading space before positive numbers, so Trim is needed: 650 becomes " 650"
         ' and then "650".
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "quality", Trim(Str(BitrateTrack.Value)))
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "acodec", ACodecCombo.Text)
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "channels", FrequencyCombo.Text)
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "channel", ChannelCombo.Text)
-        AppPaths.acy(ConversionPresets.SelectedPreset & "/default", "bitrate", Trim(Str(ABitrateCombo.Text)))
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "quality", Trim(Str(BitrateTrack.Value)))
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "acodec", ACodecCombo.Text)
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "channels", FrequencyCombo.Text)
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "channel", ChannelCombo.Text)
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "bitrate", Trim(Str(ABitrateCombo.Text)))
 
         ' The checkbox changes the selected codec, so Changed is raised before the flag is
         ' written.
         If EnabledCheckBox.Checked Then
             ConversionPresets.SelectedPreset = "MP2V_PRIVATE"
             RaiseEvent Changed()
-            AppPaths.acy("VideoCodec", "use", "true")
+            AppPaths.WriteSetting("VideoCodec", "use", "true")
         Else
-            AppPaths.acy("VideoCodec", "use", "false")
+            AppPaths.WriteSetting("VideoCodec", "use", "false")
         End If
 
         ConversionPresets.FallbackFormat = NotesTextBox.Text
         ConversionPresets.DefaultFormat = SuffixTextBox.Text
-        AppPaths.acy("VideoCodec", "delay", SuffixTextBox.Text)
-        AppPaths.acy("VideoCodec", "options", NotesTextBox.Text)
+        AppPaths.WriteSetting("VideoCodec", "delay", SuffixTextBox.Text)
+        AppPaths.WriteSetting("VideoCodec", "options", NotesTextBox.Text)
 
         RaiseEvent Changed()
         RaiseEvent Saved()

@@ -49,7 +49,7 @@ Public Class NewVersion
 
         DownloadBar.Value = DownloadBar.Maximum
         Dim intFileSize As Long
-        intFileSize = AppPaths.acz(AppPaths.dn & "streamRecorderVF.msi", "", "")
+        intFileSize = AppPaths.LaunchFile(AppPaths.dn & "streamRecorderVF.msi", "", "")
 
         AppConstants.dc = False
         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -15,7 +15,7 @@ Partial Public Class main
     Public selectedNode As DevExpress.XtraTreeList.Nodes.TreeListNode
     Private _statusMessage As String
     Private _streamView As StreamListView
-    Private _sidePanel As SidePanel
+    Private _sidePanel As DownloadListControl
     Private _skipFocusUpdate As Boolean
     Private _playerActive As Boolean
     Public isPLaying As Boolean
@@ -37,7 +37,7 @@ Partial Public Class main
             ' ValidateStreamFile reads this element back with CInt, so its text must parse as an
             ' integer or the file is reported as unusable.
             Dim js As XmlElement = doc.CreateElement("return")
-            js.InnerText = AppConstants.scr_Version
+            js.InnerText = AppConstants.StreamListVersion
 
             root.AppendChild(js)
 
@@ -128,7 +128,7 @@ Partial Public Class main
 
     Public Sub addItemProc(ByVal mytitle As String, ByVal mySWFURL As String, ByVal myLink As String, ByVal myPageURL As String, ByVal myplaypath As String, ByVal myLang As String, ByVal myXtra As String, ByVal SwfVfy As String, ByVal description As String, ByVal imgURL As String, ByVal uid As String, ByVal inFav As Boolean)
         Dim mynode As TreeListNode = Nothing
-        With Me.GetChannelTree()
+        With Me.GetStreamList()
             ' Column order is title, language, uid. Every handler finds the stream through
             ' Item(2), so the uid must stay in the third column.
             Dim node As TreeListNode = .AppendNode(New Object() {mytitle, myLang, uid}, mynode)
@@ -150,7 +150,7 @@ Partial Public Class main
         If IO.File.Exists(AppConstants.cover_directory + co.uid + ".jpg") Then
             eCapImg = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + co.uid + ".jpg")
             eCapImg = ecP.addBlockToCover(eCapImg, s, Col)
-            Me.GetVideoPanel().BackgroundImage = eCapImg
+            Me.GetPreviewPicture().BackgroundImage = eCapImg
         Else
             Dim tbBMP As New Bitmap(ImageResources.PaintBuffer)
             Try
@@ -164,7 +164,7 @@ Partial Public Class main
                     eCapImg = ecP.enlargeCover(eCapImg, 3)
                     eCapImg = ecP.addBlockToCover(eCapImg, co.title, String.Empty, String.Empty)
                     eCapImg = ecP.addBlockToCover(eCapImg, s, Col)
-                    GetVideoPanel().BackgroundImage = eCapImg
+                    GetPreviewPicture().BackgroundImage = eCapImg
 
 
                     Exit Sub
@@ -183,7 +183,7 @@ Partial Public Class main
                 eCapImg = ecP.addBlockToCover(eCapImg, co.title, String.Empty, String.Empty)
                 eCapImg.Save(AppConstants.cover_directory + co.uid + ".jpg")
                 eCapImg = ecP.addBlockToCover(eCapImg, s, Col)
-                GetVideoPanel().BackgroundImage = eCapImg
+                GetPreviewPicture().BackgroundImage = eCapImg
             Catch ex As Exception
                 ' tbBMP is still PaintBuffer if the download or decode failed, but it is the
                 ' downloaded picture if a later resize or save failed.
@@ -193,7 +193,7 @@ Partial Public Class main
                 eCapImg = ecP.enlargeCover(eCapImg, 3)
                 eCapImg = ecP.addBlockToCover(eCapImg, co.title, String.Empty, String.Empty)
                 eCapImg = ecP.addBlockToCover(eCapImg, s, Col)
-                Me.GetVideoPanel().BackgroundImage = eCapImg
+                Me.GetPreviewPicture().BackgroundImage = eCapImg
 
             End Try
 
@@ -202,12 +202,12 @@ Partial Public Class main
     End Sub
 
     Private Sub ShowStreamImages(ByVal cov As stream)
-        Me.GetVideoPanel().Visible = True
+        Me.GetPreviewPicture().Visible = True
         Me._streamView.Visible = False
         ' This branch assumes uidlarge.jpg exists whenever uid.jpg does; it is outside the Try, so
         ' a missing file throws to the caller.
         If IO.File.Exists(AppConstants.cover_directory + cov.uid + ".jpg") Then
-            Me.GetVideoPanel().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + ".jpg")
+            Me.GetPreviewPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + ".jpg")
             Me.GetStopPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + "large.jpg")
         Else
             Dim tbBMP As New Bitmap(ImageResources.PaintBuffer2)
@@ -227,7 +227,7 @@ Partial Public Class main
                     Me.GetStopPicture().BackgroundImage = eCapImg
                     eCapImg = lcP.enlargeCover(eCapImg, 3)
                     eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
-                    Me.GetVideoPanel().BackgroundImage = eCapImg
+                    Me.GetPreviewPicture().BackgroundImage = eCapImg
 
                     Exit Sub
                 End If
@@ -242,7 +242,7 @@ Partial Public Class main
                 eCapImg.Save(AppConstants.cover_directory + cov.uid + "large.jpg")
                 eCapImg = lcP.enlargeCover(eCapImg, 3)
                 eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
-                Me.GetVideoPanel().BackgroundImage = eCapImg
+                Me.GetPreviewPicture().BackgroundImage = eCapImg
                 ' uid.jpg is saved last, after uidlarge.jpg, so the existence check on uid.jpg
                 ' normally finds both files present.
                 eCapImg.Save(AppConstants.cover_directory + cov.uid + ".jpg")
@@ -254,7 +254,7 @@ Partial Public Class main
                 Me.GetStopPicture().BackgroundImage = eCapImg
                 eCapImg = lcP.enlargeCover(eCapImg, 3)
                 eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
-                Me.GetVideoPanel().BackgroundImage = eCapImg
+                Me.GetPreviewPicture().BackgroundImage = eCapImg
             End Try
 
         End If
@@ -267,7 +267,7 @@ Partial Public Class main
         Try
 
             Me._isLoadingStream = True
-            Dim pxNode As DevExpress.XtraTreeList.TreeList = Me.GetChannelTree()
+            Dim pxNode As DevExpress.XtraTreeList.TreeList = Me.GetStreamList()
             If pxNode.Selection(0) Is Nothing Then Exit Sub
             selectedNode = pxNode.Selection(0)
             ' Set before anything else so a buffering event (state 2) raised while the stream
@@ -301,7 +301,7 @@ Partial Public Class main
                     Me.myPlayer = New playerLib.controlClass()
                     ' The window handles must be given before playMovie, since the player draws
                     ' into the video panel.
-                    Me.myPlayer.setHWND2(Me.GetVideoPanel().Handle, Me.Handle)
+                    Me.myPlayer.setHWND2(Me.GetPreviewPicture().Handle, Me.Handle)
                     Me.myPlayer.playMovie(selecteStream.getPlayingString())
                     Me.UpdateStatusImage(False)
                     ' Stops OnFocusedNodeChanged from replacing the cover while this stream
@@ -332,18 +332,18 @@ Partial Public Class main
         End Try
     End Sub
 #Region "UI_Elements"
-    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        My.Forms.frmOptions.ShowDialog()
+    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles OptionsButton.ItemClick, StartButton.ItemClick
+        My.Forms.settings.ShowDialog()
     End Sub
 
-    Private Sub OnPlayMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPlayMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartMenuItem.Click
         PlaySelected()
     End Sub
-    Private Sub OnEditStreamClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnEditStreamClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditSourceMenuItem.Click, RenameMenuItem.Click
         Try
 
-            If Me.GetChannelTree().Selection IsNot Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetChannelTree().Selection(0).Item(2)))
+            If Me.GetStreamList().Selection IsNot Nothing Then
+                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamList().Selection(0).Item(2)))
 
                 If Not selecteStream Is Nothing Then
                     Dim streamEdit As New editChannel
@@ -360,14 +360,14 @@ Partial Public Class main
 
 
     Private Sub AddStream()
-        My.Forms.udisp.editthisStream(Nothing)
-        My.Forms.udisp.ShowDialog()
+        My.Forms.editChannel.editthisStream(Nothing)
+        My.Forms.editChannel.ShowDialog()
     End Sub
-    Private Sub OnAddStreamClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnAddStreamClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewNavItem.LinkClicked
         AddStream()
     End Sub
 
-    Private Sub ProcessEvents()
+    Private Sub ProcessEvents() Handles myPlayer.refresh
         Application.DoEvents()
     End Sub
 
@@ -379,7 +379,7 @@ Partial Public Class main
     ''' Codes are 0 stopped, 1 playing, 2 buffering, 3 paused. States 0 and 2 read column 2 of
     ''' selectedNode, so a node must be selected before the player reports them.
     ''' </summary>
-    Private Sub OnPlayerStateChanged(ByVal xtype As Integer)
+    Private Sub OnPlayerStateChanged(ByVal xtype As Integer) Handles myPlayer.updateStatus
 
 
         Select Case xtype
@@ -417,7 +417,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub CloseMovie()
+    Private Sub CloseMovie() Handles CloseSourceButton.ItemClick
         If Not myPlayer Is Nothing Then
 
             myPlayer.closeMovie()
@@ -425,25 +425,25 @@ Partial Public Class main
         End If
     End Sub
 
-    Private Sub ShowDialogFromMenu(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub ShowDialogFromMenu(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles SourceButton.ItemClick
         My.Forms.CheckConnection.ShowDialog()
     End Sub
 
-    Private Sub OnSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StreamList.SelectionChanged
         ' Any selection change starts playback of the first selected node.
-        If GetChannelTree().Selection.Count = 0 Then Exit Sub
-        If GetChannelTree().Selection.Count >= 0 Then
-            selectedNode = GetChannelTree().Selection(0)
+        If GetStreamList().Selection.Count = 0 Then Exit Sub
+        If GetStreamList().Selection.Count >= 0 Then
+            selectedNode = GetStreamList().Selection(0)
         End If
 
         PlaySelected()
     End Sub
 
-    Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles StreamList.MouseUp
 
     End Sub
 
-    Private Sub OnFocusedNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs)
+    Private Sub OnFocusedNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles StreamList.FocusedNodeChanged
         Try
 
             ' While the flag is set, moving the focus neither changes selectedNode nor redraws the
@@ -494,13 +494,13 @@ Partial Public Class main
 
         ' "showAll" lists every language; any other filter text must match the stream's language
         ' exactly, with case.
-        If Me.GetLanguageFilter().Text = "showAll" Then
+        If Me.GetInfoComboBox().Text = "showAll" Then
 
-            Me.GetChannelTree().ClearNodes()
+            Me.GetStreamList().ClearNodes()
             _streamView.Clear()
             ' Nodes are added between BeginUnboundLoad and EndUnboundLoad so the tree updates once
             ' instead of once per stream.
-            Me.GetChannelTree().BeginUnboundLoad()
+            Me.GetStreamList().BeginUnboundLoad()
             For i As Integer = 0 To AppConstants.DefaultState.list.Count - 1
 
                 ' When GetAutoScrollCheck is checked, only favorites are listed.
@@ -513,15 +513,15 @@ Partial Public Class main
                 End If
 
             Next i
-            Me.GetChannelTree().EndUnboundLoad()
+            Me.GetStreamList().EndUnboundLoad()
 
         Else
-            Me.GetChannelTree().ClearNodes()
+            Me.GetStreamList().ClearNodes()
             _streamView.Clear()
-            Me.GetChannelTree().BeginUnboundLoad()
+            Me.GetStreamList().BeginUnboundLoad()
             For i As Integer = 0 To AppConstants.DefaultState.list.Count - 1
 
-                If CType(AppConstants.DefaultState.list.Item(i), stream).language = Me.GetLanguageFilter().Text Then
+                If CType(AppConstants.DefaultState.list.Item(i), stream).language = Me.GetInfoComboBox().Text Then
                     If Me.GetAutoScrollCheck().Checked Then
 
                         If CType(AppConstants.DefaultState.list.Item(i), stream).favorite Then
@@ -533,12 +533,12 @@ Partial Public Class main
 
                 End If
             Next i
-            Me.GetChannelTree().EndUnboundLoad()
+            Me.GetStreamList().EndUnboundLoad()
         End If
 
     End Sub
 
-    Private Sub OnFilterChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFilterChanged(ByVal sender As Object, ByVal e As EventArgs) Handles InfoComboBox.SelectedIndexChanged
         updateSelection()
     End Sub
 
@@ -580,21 +580,21 @@ Partial Public Class main
     End Sub
 
 
-    Private Sub OnAddMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub OnAddMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MenuButton.ItemClick, AddStreamButton.ItemClick
         AddStream()
     End Sub
 
     Private Sub DeleteSelectedStream()
         Try
-            If Not Me.GetChannelTree().Selection(0) Is Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetChannelTree().Selection(0).Item(2)))
+            If Not Me.GetStreamList().Selection(0) Is Nothing Then
+                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamList().Selection(0).Item(2)))
                 If Not selecteStream Is Nothing Then
 
                     ' Removes the stream from the in-memory list and then its node; the XML file
                     ' keeps the channel until SaveStreamList runs. Only the first selected node is
                     ' removed.
                     AppConstants.DefaultState.list.Remove(selecteStream)
-                    Me.GetChannelTree().Nodes.Remove(Me.GetChannelTree().Selection(0))
+                    Me.GetStreamList().Nodes.Remove(Me.GetStreamList().Selection(0))
                 End If
             End If
         Catch ex As Exception
@@ -603,11 +603,11 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub OnDeleteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDeleteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveStreamButton.ItemClick, RemoveSourceMenuItem.Click, DeleteNavItem.LinkClicked
         DeleteSelectedStream()
     End Sub
 
-    Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StreamList.KeyDown
         Dim key_pressed As Integer = e.KeyCode
         Select Case key_pressed
             Case Keys.Delete
@@ -617,7 +617,7 @@ Partial Public Class main
         End Select
     End Sub
 
-    Private Sub OnPlayStopClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPlayStopClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusPicture.Click
         ' With no active player this only closes whatever is loaded; an active player is closed if
         ' playing or paused, and otherwise the selection is played again.
         If Not _playerActive Then
@@ -634,7 +634,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub OnFavoriteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFavoriteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutMenuItem.Click
         SetFavorite(True)
     End Sub
 
@@ -642,22 +642,22 @@ Partial Public Class main
         Try
 
 
-            If Not Me.GetChannelTree().Selection Is Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetChannelTree().Selection(0).Item(2)))
+            If Not Me.GetStreamList().Selection Is Nothing Then
+                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamList().Selection(0).Item(2)))
                 If Not selecteStream Is Nothing Then
 
                     selecteStream.favorite = fav
                     If fav Then
                         ' Image index 0 marks a favorite and 1 a normal stream.
-                        Me.GetChannelTree().Selection(0).ImageIndex = 0
-                        Me.GetChannelTree().Selection(0).SelectImageIndex = 0
+                        Me.GetStreamList().Selection(0).ImageIndex = 0
+                        Me.GetStreamList().Selection(0).SelectImageIndex = 0
                     Else
-                        Me.GetChannelTree().Selection(0).ImageIndex = 1
-                        Me.GetChannelTree().Selection(0).SelectImageIndex = 1
+                        Me.GetStreamList().Selection(0).ImageIndex = 1
+                        Me.GetStreamList().Selection(0).SelectImageIndex = 1
                         ' With the favorites-only view on, an unfavorited stream leaves the tree
                         ' at once rather than on the next refresh.
                         If GetAutoScrollCheck().Checked Then
-                            Me.GetChannelTree().Nodes.Remove(Me.GetChannelTree().Selection(0))
+                            Me.GetStreamList().Nodes.Remove(Me.GetStreamList().Selection(0))
                         End If
                     End If
                 End If
@@ -668,12 +668,12 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub OnUnfavoriteClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnUnfavoriteClick(ByVal sender As Object, ByVal e As EventArgs) Handles StopMenuItem.Click
         SetFavorite(False)
 
     End Sub
 
-    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As EventArgs) Handles AutoScrollCheck.CheckedChanged
         updateSelection()
     End Sub
 
@@ -698,7 +698,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub OnSecondaryDialogMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub OnSecondaryDialogMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles DevOptionsButton.ItemClick
         My.Forms.CheckConnection.ShowDialog()
     End Sub
 #End Region
@@ -717,71 +717,71 @@ Partial Public Class main
         tsEdit = Nothing
     End Sub
 
-    Private Sub OnScheduleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnScheduleClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItem.Click, SettingsMenuItem.Click
         ShowRecordSchedule()
     End Sub
 #End Region
 
-    Private Sub OnNavGroupChanged(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarGroupEventArgs)
+    Private Sub OnNavGroupChanged(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarGroupEventArgs) Handles NavBar.ActiveGroupChanged
         ' Group names other than these two leave both panels as they are.
         If e.Group.Name = "alloperations" Then
-            Me.GetNavBarControl().Visible = True
+            Me.GetPreviewLayout().Visible = True
             Me._sidePanel.Visible = False
         ElseIf e.Group.Name = "channelList" Then
-            Me.GetNavBarControl().Visible = False
+            Me.GetPreviewLayout().Visible = False
             Me._sidePanel.Visible = True
         End If
     End Sub
 
-    Private Sub OnNavLinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs)
+    Private Sub OnNavLinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles NavBar.LinkClicked
         If e.Link.ItemName = "searchInICy" Then
             _sidePanel.searchCurStream()
         ElseIf e.Link.ItemName = "schedRecord" Then
             ShowRecordSchedule()
         ElseIf e.Link.ItemName = "updateXMLFile" Then
-            Dim sstate As Long = AppPaths.serviceState(AppConstants.updateURL, AppConstants.updateURL, String.Empty)
+            Dim sstate As Long = AppPaths.LaunchFile(AppConstants.updateURL, AppConstants.updateURL, String.Empty)
         ElseIf e.Link.ItemName = "updateEpg" Then
             _sidePanel.getBands()
         End If
     End Sub
 
-    Private Sub OnShown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
 
     End Sub
 
-    Private Sub OnUpdateXmlClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub OnUpdateXmlClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RefreshSourceButton.ItemClick, CloseFileButton.ItemClick
         Dim dlg2 As New updateXML
         dlg2.ShowDialog(Me)
         ' The tree is rebuilt after the dialog closes, whatever it returned.
         Me.updateSelection()
     End Sub
 
-    Private Sub OnRecordScheduleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnRecordScheduleClick(ByVal sender As Object, ByVal e As EventArgs) Handles RecordPicture.Click, RecordingNavItem.LinkClicked
         ShowRecordSchedule()
     End Sub
 
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayHideMenuItem.Click, ExitButton.ItemClick, CloseButton.ItemClick
         CloseApplication()
     End Sub
 
-    Private Sub OnShowWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShowWindow(ByVal sender As Object, ByVal e As EventArgs) Handles TrayShowMenuItem.Click
         Me.Visible = True
     End Sub
 
-    Private Sub OnActivated(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnActivated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
 
     End Sub
 
-    Private Sub OnTrayIconClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnTrayIconClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrayIcon.MouseClick
         Me.Visible = Not Me.Visible
 
     End Sub
 
-    Private Sub OnDeactivated(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnDeactivated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Deactivate
 
     End Sub
 
-    Private Sub OnIdle(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnIdle(ByVal sender As Object, ByVal e As EventArgs) Handles HideTimer.Tick
         ' Only clears the flag; nothing else runs for a pending action here.
         If Not _hasPendingAction Then Exit Sub
         _hasPendingAction = False

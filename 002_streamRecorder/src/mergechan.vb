@@ -5,6 +5,8 @@ Imports DevExpress.XtraEditors.Controls.ViewInfo
 Imports DevExpress.XtraEditors.Drawing
 
 Public Class mergechan
+    ' Ends a page id inside the variables line, and starts the recorded title that is compared.
+    Private mPath As String = "&"
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' recuperation du fichier a importer
@@ -66,10 +68,10 @@ Public Class mergechan
                         x.uid = s_id_t_c
 
                         'ajout dans la table du browser
-                        My.Forms.browser.addItemProc(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
+                        My.Forms.main.addItemProc(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
 
                         'ajout dans la table du recorded
-                        AppConstants.DefaultState.addItem(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
+                        AppConstants.DefaultState.add(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
                     End If
                 End If
             End If
@@ -154,10 +156,10 @@ Public Class mergechan
                     x.uid = s_id_t_c
 
                     'ajout dans la table du browser
-                    My.Forms.browser.addItemProc(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
+                    My.Forms.main.addItemProc(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
 
                     'ajout dans la table du recorded
-                    AppConstants.DefaultState.addItem(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
+                    AppConstants.DefaultState.add(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
                 End If
 
             Next

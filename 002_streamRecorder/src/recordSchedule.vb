@@ -55,7 +55,7 @@ Public Class recordSchedule
 
         ' This needs at least one selected row in the main stream tree. Column 2 of that row is
         ' read as the stream UID.
-        cannal = AppConstants.DefaultState.getStreamFromUID(CStr(AppHost.Forms.MainForm.StreamTree.Selection(0)(2)))
+        cannal = AppConstants.DefaultState.getStreamFromUID(CStr(My.Forms.main.GetStreamList().Selection(0)(2)))
         ' comboChannel is a DropDownList, so setting Text selects the matching item. That raises
         ' SelectedIndexChanged, which fills txtTitle.
         comboChannel.Text = cannal.title
@@ -319,7 +319,7 @@ Public Class recordSchedule
             videoSettingsCtl.PopulateLists()
         End If
     End Sub
-    Private Sub videoSettingsCtl_CloseLecteur() Handles videoSettingsCtl.closeVideoSettings
+    Private Sub videoSettingsCtl_CloseLecteur() Handles videoSettingsCtl.Saved
         Me.Width = 477
     End Sub
 
@@ -327,7 +327,7 @@ Public Class recordSchedule
     ''' Re-applies the selected preset and redraws, so the owner-drawn info lines show the edited
     ''' settings.
     ''' </summary>
-    Private Sub ComboFormat_Click() Handles videoSettingsCtl.settingsChanged
+    Private Sub ComboFormat_Click() Handles videoSettingsCtl.Changed
         ConversionPresets.ApplyPreset(ComboFormat.Text)
         ComboFormat.Refresh()
     End Sub
@@ -396,7 +396,7 @@ Public Class recordSchedule
             ConversionPresets.IsConfigured = False
         End If
         ' The selected preset is saved on every selection change.
-        AppPaths.writeConfig(StringTable.GetString(1064328799), StringTable.GetString(1064328750), ConversionPresets.SelectedPreset)
+        AppPaths.WriteSetting(StringTable.GetString(1064328799), StringTable.GetString(1064328750), ConversionPresets.SelectedPreset)
         ' The side panel is refreshed only while the form is widened.
         If Me.Width > 477 Then
             videoSettingsCtl.PopulateLists()

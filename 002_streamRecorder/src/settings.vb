@@ -49,7 +49,7 @@ Public Class settings
 
             ' If the folder cannot be listed, the outer Try swallows the error and the generator
             ' still runs. Inner Try: a file that cannot be deleted is skipped.
-            For Each f In My.Computer.FileSystem.GetFiles(thumbsFolder)
+            For Each f In My.Computer.FileSystem.GetFiles(AppConstants.cover_directory)
                 Try
                     IO.File.Delete(f)
                 Catch ex As Exception
@@ -75,7 +75,7 @@ Public Class settings
                 ApplicationHelpers.EnsureTrailingBackslash(AppState.sett_outputFolder)
                 ' The folder goes to the configuration file at once, even if the dialog is later
                 ' closed with the other button.
-                AppPaths.INIWrite("settings", "outputFolder", AppState.sett_outputFolder)
+                AppPaths.WriteSetting("settings", "outputFolder", AppState.sett_outputFolder)
                 Me.OutputPathTextBox.Text = AppState.sett_outputFolder
             End If
 
@@ -110,7 +110,7 @@ Public Class settings
 
             Dim xchannel As XmlElement = doc.CreateElement("version")
 
-            xchannel.InnerText = programVersion
+            xchannel.InnerText = AppConstants.StreamListVersion
             xRoot.AppendChild(xchannel)
 
             xchannel = doc.CreateElement("copy")
@@ -118,55 +118,55 @@ Public Class settings
             xchannel.InnerText = ""
             xRoot.AppendChild(xchannel)
             ' An empty list still produces a file with only version and copy.
-            For i2 As Integer = 0 To myTempList.list.Count - 1
+            For i2 As Integer = 0 To AppConstants.DefaultState.list.Count - 1
                 Dim xEntry As XmlElement = doc.CreateElement("channel")
 
                 Dim xName As XmlElement = doc.CreateElement("name")
-                xName.InnerText = DirectCast(myTempList.list.Item(i2), stream).title
+                xName.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).title
                 xEntry.AppendChild(xName)
 
                 Dim xLink As XmlElement = doc.CreateElement("swfVfy")
-                xLink.InnerText = DirectCast(myTempList.list.Item(i2), stream).swfVfy
+                xLink.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).swfVfy
                 xEntry.AppendChild(xLink)
 
                 Dim xmedia As XmlElement = doc.CreateElement("swfUrl")
-                xmedia.InnerText = DirectCast(myTempList.list.Item(i2), stream).swfURL
+                xmedia.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).swfURL
                 xEntry.AppendChild(xmedia)
 
                 Dim xurl As XmlElement = doc.CreateElement("link")
-                xurl.InnerText = DirectCast(myTempList.list.Item(i2), stream).link
+                xurl.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).link
                 xEntry.AppendChild(xurl)
 
                 Dim xextention As XmlElement = doc.CreateElement("pageURL")
-                xextention.InnerText = DirectCast(myTempList.list.Item(i2), stream).pageURL
+                xextention.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).pageURL
                 xEntry.AppendChild(xextention)
 
                 Dim xplayp As XmlElement = doc.CreateElement("playpath")
-                xplayp.InnerText = DirectCast(myTempList.list.Item(i2), stream).playPath
+                xplayp.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).playPath
                 xEntry.AppendChild(xplayp)
 
                 Dim xlang As XmlElement = doc.CreateElement("langue")
-                xlang.InnerText = DirectCast(myTempList.list.Item(i2), stream).language
+                xlang.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).language
                 xEntry.AppendChild(xlang)
 
                 Dim xextra As XmlElement = doc.CreateElement("xtra")
-                xextra.InnerText = DirectCast(myTempList.list.Item(i2), stream).xtra
+                xextra.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).xtra
                 xEntry.AppendChild(xextra)
 
                 Dim xDescription As XmlElement = doc.CreateElement("description")
-                xDescription.InnerText = DirectCast(myTempList.list.Item(i2), stream).description
+                xDescription.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).description
                 xEntry.AppendChild(xDescription)
 
                 Dim xImgUrl As XmlElement = doc.CreateElement("imgUrl")
-                xImgUrl.InnerText = DirectCast(myTempList.list.Item(i2), stream).imgURL
+                xImgUrl.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).imgURL
                 xEntry.AppendChild(xImgUrl)
 
                 Dim xuid As XmlElement = doc.CreateElement("uid")
-                xuid.InnerText = DirectCast(myTempList.list.Item(i2), stream).uid
+                xuid.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).uid
                 xEntry.AppendChild(xuid)
 
                 Dim xfav As XmlElement = doc.CreateElement("favorite")
-                xfav.InnerText = DirectCast(myTempList.list.Item(i2), stream).favorite
+                xfav.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).favorite
                 xEntry.AppendChild(xfav)
 
                 xRoot.AppendChild(xEntry)

@@ -233,7 +233,7 @@ Public Class updateXML
 
         ' Val returns 0 for non-numeric text, so the stored version is 0 if the label was never
         ' filled.
-        AppConstants.newVerLibrary = CInt(Val(VersionLabel.Text))
+        AppConstants.StreamListVersion = CInt(Val(VersionLabel.Text))
 
         saveLibrary()
 
