@@ -78,19 +78,19 @@ Public Class SlideshowControl
                 bmp = New Bitmap(New MemoryStream(wc.DownloadData(CType(Me.list.list.Item(i), stream).imgURL)))
                 Dim efx As New ImageEditor
                 Dim b As Bitmap
-                b = efx.resize(bmp, 170, 110, 2)
-                b = efx.addO1(b, 2)
-                b = efx.addO2(b, CType(Me.list.list.Item(i), stream).title, String.Empty, String.Empty)
+                b = efx.resizeCover(bmp, 170, 110, 2)
+                b = efx.enlargeCover(b, 2)
+                b = efx.addBlockToCover(b, CType(Me.list.list.Item(i), stream).title, String.Empty, String.Empty)
                 b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "m.png")
 
-                b = efx.resize(bmp, 16, 16, 0)
+                b = efx.resizeCover(bmp, 16, 16, 0)
                 b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "s.png")
 
-                b = efx.resize(bmp, 240, 172, 2)
+                b = efx.resizeCover(bmp, 240, 172, 2)
                 ' Saved before the overlays, so "a.png" is the plain large copy.
                 b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "a.png")
-                b = efx.addO1(b, 3)
-                b = efx.addO2(b, CType(Me.list.list.Item(i), stream).title, String.Empty, String.Empty)
+                b = efx.enlargeCover(b, 3)
+                b = efx.addBlockToCover(b, CType(Me.list.list.Item(i), stream).title, String.Empty, String.Empty)
                 b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "l.png")
                 Me.AddImage(b, i)
             Catch es As Exception

@@ -624,6 +624,8 @@ Partial Public Class main
         '
         Me.GetIconImageList().ImageStream = CType(resources.GetObject(StringTable.GetString(1064331278)), System.Windows.Forms.ImageListStreamer)
         Me.GetIconImageList().TransparentColor = System.Drawing.Color.Transparent
+        ' The icons are not in these sources: 2 blank placeholders take their places and keys.
+        Me.GetIconImageList().Images.AddStrip(New System.Drawing.Bitmap(16 * 2, 16))
         Me.GetIconImageList().Images.SetKeyName(0, StringTable.GetString(1064331491))
         Me.GetIconImageList().Images.SetKeyName(1, StringTable.GetString(1064331516))
         '

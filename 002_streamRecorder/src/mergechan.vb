@@ -36,25 +36,25 @@ Public Class mergechan
             Dim sCh As String = CStr(readFile(i))
             If sCh.Substring(0, 9) = "SWFObject" Then
                 ' titre
-                t_titre = FieldExtractor.ExtractBetween(readFile(i).ToString, "SWFObject", ".addVariable", 1, False)
+                t_titre = ShellHelper.ExtractBetween(readFile(i).ToString, "SWFObject", ".addVariable", 1, False)
                 ' When the line has no .addVariable, the title runs up to .addParam instead.
                 If (t_titre.Length = 0) Then
-                    t_titre = FieldExtractor.ExtractBetween(readFile(i).ToString, "SWFObject", ".addParam", 1, False)
+                    t_titre = ShellHelper.ExtractBetween(readFile(i).ToString, "SWFObject", ".addParam", 1, False)
                 End If
                 ' An entry is added only when both the title and the variables line give non-empty
                 ' text.
                 If (t_titre.Length > 0) Then
                     ' streamURL 
-                    t_page = FieldExtractor.ExtractBetween(readFile(i + 1).ToString, ".addVariable", ".addVariable", 1, False)
+                    t_page = ShellHelper.ExtractBetween(readFile(i + 1).ToString, ".addVariable", ".addVariable", 1, False)
                     If (t_page.Length > 0) Then
                         'ajout
                         Dim id_t_c As System.Guid = System.Guid.NewGuid()
                         Dim s_id_t_c As String = id_t_c.ToString
                         Dim x As New stream
                         x.title = t_titre
-                        x.link = FieldExtractor.ExtractBetween(t_page, "streamURL=", "&", 1, False)
-                        x.swfURL = FieldExtractor.ExtractBetween(t_page.ToString, "SWF_URL_START", "&", 1, False)
-                        x.pageURL = FieldExtractor.ExtractBetween(t_page.ToString, "streamPage?i=", mPath, 1, False)
+                        x.link = ShellHelper.ExtractBetween(t_page, "streamURL=", "&", 1, False)
+                        x.swfURL = ShellHelper.ExtractBetween(t_page.ToString, "SWF_URL_START", "&", 1, False)
+                        x.pageURL = ShellHelper.ExtractBetween(t_page.ToString, "streamPage?i=", mPath, 1, False)
                         x.playPath = String.Empty
                         x.swfVfy = String.Empty
                         ' "embed" marks entries from the text file, while the XML import puts the
@@ -133,7 +133,7 @@ Public Class mergechan
                         ' Prepending mPath gives ExtractBetween a start marker at position 0, so a
                         ' recorded title such as "news.flv" reduces to "news" and still matches an
                         ' incoming "NEWS".
-                        If FieldExtractor.ExtractBetween(mPath & DirectCast(AppConstants.DefaultState.list(it), stream).title, mPath, ".flv", 1, False).ToUpper = t_titre.ToUpper Then
+                        If ShellHelper.ExtractBetween(mPath & DirectCast(AppConstants.DefaultState.list(it), stream).title, mPath, ".flv", 1, False).ToUpper = t_titre.ToUpper Then
                             test_titre = True
                             Exit For
                         End If
