@@ -92,6 +92,15 @@ Public Module Dialogs
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.Visible AndAlso handled.Add(f) Then
                 Seen.Add(f.GetType().Name & ": " & f.Text)
+                ' A form shown again (a My.Forms default instance) is answered again: it leaves
+                ' handled when it hides.
+                Dim hidden As EventHandler = Nothing
+                hidden = Sub(s, ev)
+                             If f.Visible Then Return
+                             handled.Remove(f)
+                             RemoveHandler f.VisibleChanged, hidden
+                         End Sub
+                AddHandler f.VisibleChanged, hidden
                 If answers.Count > 0 Then
                     answers.Dequeue()(f)
                 Else
