@@ -34,6 +34,7 @@ Partial Class DownloadListControl
         Me.RepositoryItemProgressBarConvert = New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
         Me.RepositoryItemProgressBarDownload = New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
         Me.RepositoryItemProgressBarDone = New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+        Me.refreshTimer = New System.Windows.Forms.Timer(Me.components)
         CType(Me.viewDownload, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RepositoryItemProgressBarConvert, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RepositoryItemProgressBarDownload, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -44,6 +45,8 @@ Partial Class DownloadListControl
         '
         Me.ImageList3.ImageStream = CType(resources.GetObject("ImageList3.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImageList3.TransparentColor = System.Drawing.Color.Transparent
+        ' The pngs are not in these sources: 21 blank placeholders take their places and keys.
+        Me.ImageList3.Images.AddStrip(New System.Drawing.Bitmap(16 * 21, 16))
         Me.ImageList3.Images.SetKeyName(0, "100x100_star_5.png")
         Me.ImageList3.Images.SetKeyName(1, "png.png")
         Me.ImageList3.Images.SetKeyName(2, "pps.png")
@@ -70,6 +73,8 @@ Partial Class DownloadListControl
         '
         Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        ' The pngs are not in these sources: 19 blank placeholders take their places and keys.
+        Me.ImageList1.Images.AddStrip(New System.Drawing.Bitmap(16 * 19, 16))
         Me.ImageList1.Images.SetKeyName(0, "packet16.png")
         Me.ImageList1.Images.SetKeyName(1, "ClearFilter.png")
         Me.ImageList1.Images.SetKeyName(2, "Enabled.png")
@@ -155,6 +160,7 @@ Partial Class DownloadListControl
         Me.Progress.AppearanceCell.Options.UseTextOptions = True
         Me.Progress.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.Progress.Caption = "Progress"
+        Me.Progress.ColumnEdit = Me.RepositoryItemProgressBarDownload
         Me.Progress.FieldName = "Progress"
         Me.Progress.ImageAlignment = System.Drawing.StringAlignment.Center
         Me.Progress.Name = "Progress"
@@ -219,6 +225,11 @@ Partial Class DownloadListControl
         Me.RepositoryItemProgressBarDone.StartColor = System.Drawing.Color.FromArgb(CType(CType(162, Byte), Integer), CType(CType(173, Byte), Integer), CType(CType(179, Byte), Integer))
         Me.RepositoryItemProgressBarDone.UseParentBackground = True
         '
+        'refreshTimer
+        '
+        Me.refreshTimer.Enabled = True
+        Me.refreshTimer.Interval = 1000
+        '
         'DownloadListControl
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -243,5 +254,6 @@ Partial Class DownloadListControl
     Friend WithEvents RepositoryItemProgressBarConvert As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
     Friend WithEvents RepositoryItemProgressBarDownload As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
     Friend WithEvents RepositoryItemProgressBarDone As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+    Friend WithEvents refreshTimer As System.Windows.Forms.Timer
 
 End Class

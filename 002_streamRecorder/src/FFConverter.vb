@@ -67,7 +67,7 @@ Partial Public Class FFConverter
     ''' Expects "h:m:s". For example, "01:02:03" gives 3600 + 120 + 3 = 3723. Fewer than three parts
     ''' throws. Fractional seconds are rounded when stored in the Integer.
     ''' </summary>
-    Private Function convertHMSToSeconds(ByVal hms As String) As Integer
+    Friend Function convertHMSToSeconds(ByVal hms As String) As Integer
         Dim total As Integer
         Dim parts() As String = hms.Split(":"c)
         Dim hours As String = parts(0)
@@ -79,6 +79,31 @@ Partial Public Class FFConverter
         total = total + seconds
 
         Return total
+    End Function
+
+    Friend Function estimateRemaining(ByVal elapsedSeconds As Long, ByVal currentSecond As Integer) As Long
+        Dim estimate As Double
+        Dim remainingSeconds As Long
+        estimate = elapsedSeconds
+        ' For example, 30 s elapsed at second 60 of 600 gives 30 / 60 × 540 =
+        ' 270 s left. Running past the total would go negative, so the result
+        ' is clamped to 0.
+        If currentSecond - 0 > 0 Then
+            estimate = estimate / (currentSecond - 0)
+            estimate = estimate * (totalSecondsFilm - (currentSecond - 0))
+            remainingSeconds = estimate
+            If remainingSeconds < 0 Then remainingSeconds = 0
+        Else
+            remainingSeconds = 0
+        End If
+        Return remainingSeconds
+    End Function
+
+    Friend Function percentDone(ByVal currentSecond As Integer) As Integer
+        Dim percentage As Integer
+        percentage = 100
+        If totalSecondsFilm > 0 Then percentage = CInt(currentSecond / totalSecondsFilm * 100)
+        Return percentage
     End Function
 
     ''' <summary>
@@ -119,7 +144,6 @@ Partial Public Class FFConverter
             Dim rateText As String
             Dim timeText As String
             Dim countText As String
-            Dim estimate As Double
             Dim percentage As Integer
             Try
                 ffmpegPath = ResourceStrings.GetString(1064336040)
@@ -207,24 +231,12 @@ Partial Public Class FFConverter
                             timegetted = currentSecond
                             elapsed = Now.Subtract(startTime)
                             elapsedSeconds = elapsed.TotalSeconds
-                            estimate = elapsedSeconds
-                            ' For example, 30 s elapsed at second 60 of 600 gives 30 / 60 × 540 =
-                            ' 270 s left. Running past the total would go negative, so the result
-                            ' is clamped to 0.
-                            If currentSecond - 0 > 0 Then
-                                estimate = estimate / (currentSecond - 0)
-                                estimate = estimate * (totalSecondsFilm - (currentSecond - 0))
-                                remainingSeconds = estimate
-                                If remainingSeconds < 0 Then remainingSeconds = 0
-                            Else
-                                remainingSeconds = 0
-                            End If
+                            remainingSeconds = estimateRemaining(elapsedSeconds, currentSecond)
                             ' Raises one progress event per new media second. For example, 150 of
                             ' 600 gives 25%. A total of 0 always reports 100.
                             If currentSecond <> lastSecond Then
                                 lastSecond = currentSecond
-                                percentage = 100
-                                If totalSecondsFilm > 0 Then percentage = CInt(currentSecond / totalSecondsFilm * 100)
+                                percentage = percentDone(currentSecond)
                                 ' This is raised on the worker thread, so handlers must marshal to
                                 ' the UI thread themselves.
                                 RaiseEvent conversionRunning(percentage, frameNumber, currentSecond, remainingSeconds, currentTime)

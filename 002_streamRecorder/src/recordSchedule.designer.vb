@@ -496,6 +496,8 @@ Partial Class recordSchedule
         '
         Me.ImageList3.ImageStream = CType(resources.GetObject(StringTable.GetString(1064327848)), System.Windows.Forms.ImageListStreamer)
         Me.ImageList3.TransparentColor = System.Drawing.Color.Transparent
+        ' The images are not in these sources: 21 blank placeholders take their places and keys.
+        Me.ImageList3.Images.AddStrip(New System.Drawing.Bitmap(16 * 21, 16))
         Me.ImageList3.Images.SetKeyName(0, StringTable.GetString(1064327821))
         Me.ImageList3.Images.SetKeyName(1, StringTable.GetString(1064328039))
         Me.ImageList3.Images.SetKeyName(2, StringTable.GetString(1064328055))

@@ -17,6 +17,29 @@ Public Class recordSchedule
         AddHandler SimpleButton1.Click, AddressOf SimpleButton1_Click
     End Sub
 
+    ''' <summary>
+    ''' Records the chosen channel under the title, now for nowMinute minutes or at the later date,
+    ''' hour and minute for laterDuration minutes. The conversion takes the preset selected in
+    ''' ConversionPresets. A later time in the past keeps the dialog open after its warning.
+    ''' </summary>
+    Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If comboChannel.SelectedIndex < 0 OrElse Not ValidateLaterDateAndTime() Then Exit Sub
+        Dim unit As New recordUnit
+        ' comboChannel lists the channels in the order of DefaultState.list.
+        unit.channel = CType(AppConstants.DefaultState.list(comboChannel.SelectedIndex), stream)
+        unit.title = txtTitle.Text
+        If radioNow.Checked Then
+            unit.startTime = Now
+            unit.duration = CInt(nowMinute.Value)
+        Else
+            unit.startTime = New DateTime(DateEdit1.DateTime.Year, DateEdit1.DateTime.Month, DateEdit1.DateTime.Day, CInt(spinHour.Value), CInt(spinMinute.Value), 0)
+            unit.duration = CInt(laterDuration.Value)
+        End If
+        AppConstants.Recorders.Add(unit)
+        unit.start()
+        Me.Close()
+    End Sub
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
         Me.Close()
     End Sub
@@ -64,6 +87,8 @@ Public Class recordSchedule
         nowMinute.Value = AppConstants.DefaultDuration
         laterDuration.Value = AppConstants.DefaultDuration
 
+        ' The panel's lists are filled from the Supported collections, which start as Nothing.
+        ConversionPresets.LoadCollections()
         videoSettingsCtl = New EncoderSettingsControl
         Panel3.Controls.Add(videoSettingsCtl)
         videoSettingsCtl.Dock = DockStyle.Fill
