@@ -121,7 +121,7 @@ Partial Class settings
         Me.OkButton.Name = "OkButton"
         Me.OkButton.Size = New System.Drawing.Size(112, 27)
         Me.OkButton.TabIndex = 25
-        Me.OkButton.Text = "Annuler"
+        Me.OkButton.Text = "Sauvegarder"
         '
         'CancelButton
         '
@@ -129,7 +129,7 @@ Partial Class settings
         Me.CancelButton.Name = "CancelButton"
         Me.CancelButton.Size = New System.Drawing.Size(112, 27)
         Me.CancelButton.TabIndex = 26
-        Me.CancelButton.Text = "Sauvegarder"
+        Me.CancelButton.Text = "Annuler"
         '
         'ChannelBindingSource
         '
@@ -166,7 +166,7 @@ Partial Class settings
         Me.ExportHintLabel.Name = "ExportHintLabel"
         Me.ExportHintLabel.Size = New System.Drawing.Size(43, 13)
         Me.ExportHintLabel.TabIndex = 60
-        Me.ExportHintLabel.Text = "Langue"
+        Me.ExportHintLabel.Text = "Export"
         '
         'ExportButton
         '
@@ -174,7 +174,7 @@ Partial Class settings
         Me.ExportButton.Name = "ExportButton"
         Me.ExportButton.Size = New System.Drawing.Size(398, 23)
         Me.ExportButton.TabIndex = 59
-        Me.ExportButton.Text = "Mettre à jour les thumbs"
+        Me.ExportButton.Text = "Exporter la liste des chaînes (XML)"
         '
         'AutoStartCheckBox
         '

@@ -85,7 +85,7 @@ Public Class settings
     End Sub
 
     Private Sub BrowsePlayerButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowsePlayerButton.Click
-        OpenDialog.Filter = "Xml fille (*.xml)|*.xml"
+        OpenDialog.Filter = "Player (*.*)|*.*"
         If OpenDialog.ShowDialog() = DialogResult.OK Then
             PlayerLocationTextBox.Text = OpenDialog.FileNames(0)
         End If

@@ -278,6 +278,8 @@ Partial Class updateXML
         '
         Me.SmallGlyphList.ImageStream = CType(resources.GetObject("smallGlyph.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.SmallGlyphList.TransparentColor = System.Drawing.Color.Transparent
+        ' The icons are not in these sources: 2 blank placeholders take their places and keys.
+        Me.SmallGlyphList.Images.AddStrip(New System.Drawing.Bitmap(16 * 2, 16))
         Me.SmallGlyphList.Images.SetKeyName(0, "channelIco.ico")
         Me.SmallGlyphList.Images.SetKeyName(1, "channelIco2.ico")
         '
