@@ -137,6 +137,7 @@ Public Module DialogTests
         Check(IO.File.ReadAllBytes(target).SequenceEqual(data), "the file is downloaded")
 
         AppConstants.dc = True
+        AppConstants.downloadURL = Serve(folder, 50)
         dialog = New NewVersion
         dialog.Show()
         dialog.OkButton.PerformClick()
@@ -147,6 +148,18 @@ Public Module DialogTests
     End Sub
 
     ' The rules.
+
+    Public Sub TestAboutOpensFromRibbonAndOkCloses()
+        Dim window As main = MainWindow()
+        Dim shown As Boolean
+        Dialogs.OnNext(Sub(f)
+                           shown = TypeOf f Is About
+                           CType(f, About).OK_Button.PerformClick()
+                       End Sub)
+        window.GetAboutButton().PerformClick()
+        Check(shown, "About shown from the ribbon's About item")
+        Check(Not Global.streamRecorder.My.MyProject.Forms.About.Visible, "OK closes About")
+    End Sub
 
     Public Sub TestMergeSkipsTitleAlreadyListed()
         MainWindow()

@@ -698,6 +698,10 @@ Partial Public Class main
 
     End Sub
 
+    Private Sub ShowAbout(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles AboutButton.ItemClick
+        My.Forms.About.ShowDialog()
+    End Sub
+
     Private Sub OnSecondaryDialogMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles DevOptionsButton.ItemClick
         My.Forms.CheckConnection.ShowDialog()
     End Sub
