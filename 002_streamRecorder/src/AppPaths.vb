@@ -27,43 +27,45 @@ Public Module AppPaths
     End Function
 
     ''' <summary>
-    ''' Index of the key's line in the section, or of the line after the section's last one
-    ''' (negative, -index-1) when the key is missing; Integer.MinValue when the section is missing.
+    ''' Finds the key's line in the section (keyLine, -1 when missing) and the index after the
+    ''' section's last line (endLine, -1 when the section is missing).
     ''' </summary>
-    Private Function FindKey(ByVal lines As List(Of String), ByVal section As String, ByVal key As String) As Integer
+    Private Sub FindKey(ByVal lines As List(Of String), ByVal section As String, ByVal key As String, ByRef keyLine As Integer, ByRef endLine As Integer)
         Dim inSection As Boolean = False
-        Dim lastLine As Integer = Integer.MinValue
+        keyLine = -1
+        endLine = -1
         For i As Integer = 0 To lines.Count - 1
             Dim line As String = lines(i).Trim()
             If line.StartsWith("[") AndAlso line.EndsWith("]") Then
                 inSection = (line.Substring(1, line.Length - 2) = section)
-                If inSection Then lastLine = -(i + 1) - 1
+                If inSection Then endLine = i + 1
             ElseIf inSection AndAlso line.Length > 0 Then
-                If line.StartsWith(key & "=") Then Return i
-                lastLine = -(i + 1) - 1
+                If keyLine < 0 AndAlso line.StartsWith(key & "=") Then keyLine = i
+                endLine = i + 1
             End If
         Next
-        Return lastLine
-    End Function
+    End Sub
 
     Public Function ReadSetting(ByVal section As String, ByVal key As String, ByVal defaultValue As String) As String
         Dim lines As List(Of String) = ReadLines()
-        Dim index As Integer = FindKey(lines, section, key)
-        If index < 0 Then Return defaultValue
-        Return lines(index).Trim().Substring(key.Length + 1)
+        Dim keyLine, endLine As Integer
+        FindKey(lines, section, key, keyLine, endLine)
+        If keyLine < 0 Then Return defaultValue
+        Return lines(keyLine).Trim().Substring(key.Length + 1)
     End Function
 
     Public Sub WriteSetting(ByVal section As String, ByVal key As String, ByVal value As String)
         Dim lines As List(Of String) = ReadLines()
-        Dim index As Integer = FindKey(lines, section, key)
+        Dim keyLine, endLine As Integer
+        FindKey(lines, section, key, keyLine, endLine)
         Dim entry As String = key & "=" & value
-        If index >= 0 Then
-            lines(index) = entry
-        ElseIf index = Integer.MinValue Then
+        If keyLine >= 0 Then
+            lines(keyLine) = entry
+        ElseIf endLine < 0 Then
             lines.Add("[" & section & "]")
             lines.Add(entry)
         Else
-            lines.Insert(-index - 1, entry)
+            lines.Insert(endLine, entry)
         End If
         IO.File.WriteAllLines(settingsFile, lines.ToArray())
     End Sub
