@@ -99,12 +99,15 @@ Public Module DialogTests
             "SWFObjectSecond.addParam", ".addVariablestreamURL=rtmp://127.0.0.1/live/second&streamPage?i=12&.addVariable"})
         Dim count As Integer = AppConstants.DefaultState.list.Count
         Dim nodes As Integer = window.GetStreamList().Nodes.Count
-        Dim merge As New mergechan
-        merge.Show()
-        merge.ofd.FileName = folder & "channels.txt"
-        Dialogs.OnNext(AddressOf PressAccept)
-        merge.Button1.PerformClick()
-        merge.Close()
+        ' The file dialog is answered after this answer returns: the answering timer can't
+        ' fire again while it runs.
+        Dialogs.OnNext(Sub(f) f.BeginInvoke(Sub()
+                                                Dialogs.OnNext(AddressOf PressAccept)
+                                                CType(f, mergechan).ofd.FileName = folder & "channels.txt"
+                                                CType(f, mergechan).Button1.PerformClick()
+                                                f.Close()
+                                            End Sub))
+        window.GetFileNavItem().PerformClick()
         Check(AppConstants.DefaultState.list.Count = count + 2 AndAlso window.GetStreamList().Nodes.Count = nodes + 2, "two streams are imported")
         Dim first As stream = CType(AppConstants.DefaultState.list(count), stream)
         Check(first.title = "First" AndAlso first.link = "rtmp://127.0.0.1/live/first" AndAlso first.swfURL = "http://127.0.0.1/p.swf" AndAlso first.pageURL = "11", "with their fields")
@@ -156,7 +159,7 @@ Public Module DialogTests
                            shown = TypeOf f Is About
                            CType(f, About).OK_Button.PerformClick()
                        End Sub)
-        window.GetAboutButton().PerformClick()
+        window.GetSourceButton().PerformClick()
         Check(shown, "About shown from the ribbon's About item")
         Check(Not Global.streamRecorder.My.MyProject.Forms.About.Visible, "OK closes About")
     End Sub
@@ -194,10 +197,11 @@ Public Module DialogTests
         IO.File.WriteAllText(folder & "online.xml", "<articles>" & articles & "</articles>")
         AppPaths.WriteSetting("merge", "path", Serve(folder, 0))
         AppPaths.WriteSetting("merge", "file", "online.xml")
-        Dim merge As New mergechan
-        merge.Show()
-        merge.Button2.PerformClick()
-        merge.Close()
+        Dialogs.OnNext(Sub(f)
+                           CType(f, mergechan).Button2.PerformClick()
+                           f.Close()
+                       End Sub)
+        MainWindow().GetFileNavItem().PerformClick()
     End Sub
 
     ''' <summary>Answers a file dialog with the file name set before it opened.</summary>

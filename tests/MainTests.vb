@@ -168,14 +168,18 @@ Public Module MainTests
         Check(Not w.isPLaying AndAlso w.GetMessageItem().Caption = "stopped", "the short link plays nothing")
     End Sub
 
-    ' SaveStreamList (the exit button's CloseApplication): version, config, every field in order.
+    ' SaveStreamList (CloseApplication, when the close-to-tray box is answered No): version,
+    ' config, every field in order.
     Public Sub TestSaveStreamListWritesEveryField()
         Dim w As main = MainWindow()
         AppConstants.DefaultState = New streamList()
         AppConstants.DefaultState.add("T", "swfurl", "rtmp://l", "page", "play", "lang", "xtra", "vfy", "desc", "img", "u1", True)
         AppConstants.DefaultState.add("T2", "", "mmsh://m", "", "", "", "", "", "", "", "u2", False)
         AppConstants.StreamListVersion = 7
-        w.GetExitButton().PerformClick()
+        AppConstants.CloseToTray = True
+        Dialogs.Reply(DialogResult.No)
+        w.Close()
+        Pump(200)
         Dim doc As New Xml.XmlDocument()
         doc.Load(AppConstants.configfile)
         Dim root As Xml.XmlElement = doc.DocumentElement

@@ -366,6 +366,9 @@ Partial Public Class main
     Private Sub OnAddStreamClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewNavItem.LinkClicked
         AddStream()
     End Sub
+    Private Sub OnMergeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileNavItem.LinkClicked
+        My.Forms.mergechan.ShowDialog()
+    End Sub
 
     Private Sub ProcessEvents() Handles myPlayer.refresh
         Application.DoEvents()
@@ -425,7 +428,7 @@ Partial Public Class main
         End If
     End Sub
 
-    Private Sub ShowDialogFromMenu(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles SourceButton.ItemClick
+    Private Sub ShowDialogFromMenu(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         My.Forms.CheckConnection.ShowDialog()
     End Sub
 
@@ -698,7 +701,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub ShowAbout(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles AboutButton.ItemClick
+    Private Sub ShowAbout(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles AboutButton.ItemClick, SourceButton.ItemClick
         My.Forms.About.ShowDialog()
     End Sub
 
@@ -766,6 +769,7 @@ Partial Public Class main
 
     Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayHideMenuItem.Click, ExitButton.ItemClick, CloseButton.ItemClick
         CloseApplication()
+        End
     End Sub
 
     Private Sub OnShowWindow(ByVal sender As Object, ByVal e As EventArgs) Handles TrayShowMenuItem.Click

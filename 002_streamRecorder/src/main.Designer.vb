@@ -300,6 +300,7 @@ Partial Public Class main
         '
         Me.GetRibbonStatusBar().ItemLinks.Add(Me.GetCloseFileButton())
         Me.GetRibbonStatusBar().ItemLinks.Add(Me.GetDevOptionsButton())
+        Me.GetRibbonStatusBar().ItemLinks.Add(Me.GetMessageItem())
         Me.GetRibbonStatusBar().Location = New System.Drawing.Point(0, 512)
         Me.GetRibbonStatusBar().Name = StringTable.GetString(1064334450)
         Me.GetRibbonStatusBar().Ribbon = Me.GetMainRibbon()
@@ -909,6 +910,8 @@ Partial Public Class main
         Me.GetTrayIcon().BalloonTipText = StringTable.GetString(1064333218)
         Me.GetTrayIcon().ContextMenuStrip = Me.GetTrayMenu()
         Me.GetTrayIcon().Icon = CType(resources.GetObject(StringTable.GetString(1064333185)), System.Drawing.Icon)
+        ' The tray icon is not in these sources: a blank placeholder icon takes its place.
+        If Me.GetTrayIcon().Icon Is Nothing Then Me.GetTrayIcon().Icon = System.Drawing.Icon.FromHandle(New System.Drawing.Bitmap(16, 16).GetHicon())
         Me.GetTrayIcon().Text = StringTable.GetString(1064337201)
         Me.GetTrayIcon().Visible = True
         '
