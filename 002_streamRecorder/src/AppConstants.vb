@@ -28,7 +28,6 @@ Public Module AppConstants
         DefaultDuration = CInt(AppPaths.ReadSetting("settings", "defaultDuration", "60"))
         updateURL = AppPaths.ReadSetting("settings", "updateURL", String.Empty)
         downloadURL = AppPaths.ReadSetting("settings", "downloadURL", String.Empty)
-        IO.Directory.CreateDirectory(OutputFolder)
     End Sub
 
     Public Sub SaveSettings()
