@@ -769,6 +769,7 @@ Partial Public Class main
 
     Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayHideMenuItem.Click, ExitButton.ItemClick, CloseButton.ItemClick
         CloseApplication()
+        TrayIcon.Visible = False
         End
     End Sub
 
