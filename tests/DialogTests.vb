@@ -48,6 +48,9 @@ Public Module DialogTests
         options.Show()
 
         options.SaveDialog.FileName = folder & "export.xml"
+        Dialogs.Seen.Clear()
+        options.ExportButton.PerformClick()
+        Check(Not IO.File.Exists(folder & "export.xml") AndAlso Dialogs.Seen.Count = 1, "a cancelled export writes nothing and shows no error: " & String.Join("|", Dialogs.Seen))
         Dialogs.OnNext(AddressOf PressAccept)
         options.ExportButton.PerformClick()
         Dim doc As New Xml.XmlDocument
@@ -75,9 +78,21 @@ Public Module DialogTests
             entries &= "<stream><title>" & title & "</title><swfVfy/><swfURL/><link>rtmp://127.0.0.1/live/" & title & "</link><pageURL/><playPath/>" &
                 "<language>Germany</language><xtra/><description/><imgURL>" & imgURL & "</imgURL><uid>uid-" & title & "</uid><favorite>False</favorite></stream>"
         Next
-        IO.File.WriteAllText(folder & "tmpLibrary.xml", "<data><version>7</version><date>2024-01-01</date>" & entries & "</data>")
         Dim previous As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = folder
+        ' A library without its version: the error is shown and Update is off.
+        IO.File.WriteAllText(folder & "tmpLibrary.xml", "<data><date>2024-01-01</date>" & entries & "</data>")
+        Dim before As streamList = AppConstants.DefaultState
+        Dim canUpdate As Boolean = True
+        Dim answer As Action(Of Form) = Sub(f)
+                                            If TypeOf f Is updateXML Then canUpdate = CType(f, updateXML).UpdateButton.Enabled
+                                            f.DialogResult = DialogResult.Cancel
+                                        End Sub
+        Dialogs.OnNext(answer)
+        Dialogs.OnNext(answer)
+        window.GetRefreshSourceButton().PerformClick()
+        Check(Not canUpdate AndAlso Dialogs.Seen.Count = 2 AndAlso AppConstants.DefaultState Is before, "a half-read library can't replace the list")
+        IO.File.WriteAllText(folder & "tmpLibrary.xml", "<data><version>7</version><date>2024-01-01</date>" & entries & "</data>")
         window.GetInfoComboBox().Text = "Germany"
         Dialogs.OnNext(Sub(f) f.BeginInvoke(New MethodInvoker(Sub() CType(f, updateXML).UpdateButton.PerformClick())))
         Dialogs.Reply(DialogResult.Yes)
@@ -96,7 +111,8 @@ Public Module DialogTests
         Dim window As main = MainWindow()
         IO.File.WriteAllLines(folder & "channels.txt", {
             "SWFObjectFirst.addVariable", ".addVariablestreamURL=rtmp://127.0.0.1/live/first&SWF_URL_STARThttp://127.0.0.1/p.swf&streamPage?i=11&.addVariable",
-            "SWFObjectSecond.addParam", ".addVariablestreamURL=rtmp://127.0.0.1/live/second&streamPage?i=12&.addVariable"})
+            "SWFObjectSecond.addParam", ".addVariablestreamURL=rtmp://127.0.0.1/live/second&streamPage?i=12&.addVariable",
+            "SWFObjectThird.addVariable"})
         Dim count As Integer = AppConstants.DefaultState.list.Count
         Dim nodes As Integer = window.GetStreamList().Nodes.Count
         ' The file dialog is answered after this answer returns: the answering timer can't
@@ -108,7 +124,7 @@ Public Module DialogTests
                                                 f.Close()
                                             End Sub))
         window.GetFileNavItem().PerformClick()
-        Check(AppConstants.DefaultState.list.Count = count + 2 AndAlso window.GetStreamList().Nodes.Count = nodes + 2, "two streams are imported")
+        Check(AppConstants.DefaultState.list.Count = count + 2 AndAlso window.GetStreamList().Nodes.Count = nodes + 2, "two streams are imported, none from a last line without its variables")
         Dim first As stream = CType(AppConstants.DefaultState.list(count), stream)
         Check(first.title = "First" AndAlso first.link = "rtmp://127.0.0.1/live/first" AndAlso first.swfURL = "http://127.0.0.1/p.swf" AndAlso first.pageURL = "11", "with their fields")
         Check(CType(AppConstants.DefaultState.list(count + 1), stream).title = "Second", "the second one")
@@ -131,6 +147,10 @@ Public Module DialogTests
         MainWindow()
         AppConstants.downloadURL = Serve(folder, 2)
         Dim target As String = AppPaths.dn & "streamRecorderVF.msi"
+        ' A running program of this name is ended before the update is installed.
+        Dim program As String = folder & "streamRecorder"
+        IO.File.Copy("/bin/sleep", program)
+        Dim running As Process = Process.Start(program, "60")
 
         Dim dialog As New NewVersion
         dialog.Show()
@@ -138,6 +158,7 @@ Public Module DialogTests
         Check(WaitFor(Function() dialog.IsDisposed, 20000), "the dialog closes at the end")
         Check(dialog.DownloadBar.Maximum = data.Length, "the bar's end is the file size")
         Check(IO.File.ReadAllBytes(target).SequenceEqual(data), "the file is downloaded")
+        Check(running.HasExited, "the running program is ended")
 
         AppConstants.dc = True
         AppConstants.downloadURL = Serve(folder, 50)

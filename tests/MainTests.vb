@@ -25,6 +25,8 @@ Public Module MainTests
         Check(Dialogs.Seen.Count >= 2 AndAlso Dialogs.Seen(0).StartsWith("frmNoConfigFile"), "frmNoConfigFile first: " & String.Join("|", Dialogs.Seen))
         Check(Dialogs.Seen.Skip(1).Any(Function(s) Not s.StartsWith("frmNoConfigFile")), "then the load error box")
         Check(w.GetStreamList().Nodes.Count = 0 AndAlso AppConstants.DefaultState.list.Count = 0, "nothing loaded")
+        ' The stream nav item with no stream selected yet does nothing (and doesn't throw).
+        w.GetStreamNavItem().PerformClick()
         Check(IO.Directory.Exists(AppConstants.cover_directory), "cover folder made")
         Check(w.GetSplitContainer().Panel2.Controls.OfType(Of DownloadListControl)().Any(), "recordings panel")
         Check(w.GetInfoComboBox().Items.Contains("Germany") AndAlso w.GetInfoComboBox().Text = StringTable.GetString(1064332663), "filter combo: " & w.GetInfoComboBox().Text)
@@ -131,7 +133,7 @@ Public Module MainTests
         End Try
     End Sub
 
-    ' J4 (and J11): an mmsh:// link in the embedded player stand-in, an rtmp:// link in the
+    ' J4 (and J11): an mmsh:// link in the embedded player stand-in, rtmp:// links in the
     ' external player stand-in, a link shorter than four characters plays nothing.
     Public Sub TestPlayEmbeddedExternalAndShortLink()
         Dim log As String = TempFolder() & "player.log"
@@ -146,12 +148,13 @@ Public Module MainTests
         AddThroughDialog(w, "Short", "mms", "Spain", "")
         Dim tree = w.GetStreamList()
 
-        ' Before the stream nav item, the embedded player is not active: the code asks and stops.
+        ' With no active player, selecting the stream plays it; while it plays, playing again
+        ' asks first (answered No here).
         tree.FocusedNode = NodeOf(w, "Radio")
-        Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is Nothing, "asks, plays nothing")
-        w.GetStreamNavItem().PerformClick()
+        Check(Dialogs.Seen.Count = 0 AndAlso w.myPlayer IsNot Nothing AndAlso w.isPLaying, "plays in the embedded player")
+        Dim first As Object = w.myPlayer
         tree.PerformKeyDown(Keys.Enter)
-        Check(w.myPlayer IsNot Nothing AndAlso w.isPLaying, "plays in the embedded player")
+        Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is first AndAlso w.isPLaying, "asks while one plays")
         Check(WaitFor(Function() w.GetMessageItem().Caption = "plays", 2000), "status plays: " & w.GetMessageItem().Caption)
         Check(WaitFor(Function() w.GetLoadingTitleLabel().Text = "00:01", 3000), "counter moves: " & w.GetLoadingTitleLabel().Text)
         Check(w.GetLoadingDetailLabel().Text = StringTable.GetString(1064333057), "live: no remaining time")
@@ -162,9 +165,11 @@ Public Module MainTests
         Dim expected As String = ("noskin" & StreamOf("Ext").getExtPlayingString()).Replace(Chr(34), "").Trim()
         Check(WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllText(log).Trim() = expected, 5000), "external player started with " & expected)
         tree.FocusedNode = NodeOf(w, "Odd")
+        Dim odd As String = ("noskin" & StreamOf("Odd").getExtPlayingString()).Replace(Chr(34), "").Trim()
+        Check(WaitFor(Function() IO.File.ReadAllLines(log).Length = 2 AndAlso IO.File.ReadAllLines(log)(1).Trim() = odd, 5000), "an optional field is quoted whole: " & odd)
         tree.FocusedNode = NodeOf(w, "Short")
         Pump(1000)
-        Check(IO.File.ReadAllLines(log).Length = 1, "odd quotes and a short link start nothing")
+        Check(IO.File.ReadAllLines(log).Length = 2, "a short link starts nothing")
         Check(Not w.isPLaying AndAlso w.GetMessageItem().Caption = "stopped", "the short link plays nothing")
     End Sub
 
@@ -242,15 +247,13 @@ Public Module MainTests
     End Sub
 
     ' OnPlayerStateChanged/OnPlayStopClick: paused counts as playing (play/stop closes it);
-    ' buffering makes the player active but not playing (play/stop plays the selection again);
-    ' stopped makes it inactive (play/stop only closes).
+    ' stopped makes it inactive (play/stop only closes); buffering makes the player active but
+    ' not playing (play/stop asks whether to stop it); after a stop, playing starts again.
     Public Sub TestPlayerStateRules()
         Dim w As main = MainWindow()
         AddThroughDialog(w, "Rules", "mmsh://127.0.0.1/rules", "Peru", "")
         w.GetInfoComboBox().SelectedItem = "Peru"
         w.GetStreamList().FocusedNode = NodeOf(w, "Rules")
-        w.GetStreamNavItem().PerformClick()
-        w.GetStreamList().PerformKeyDown(Keys.Enter)
         Check(w.isPLaying, "plays")
         Dim state As MethodInfo = GetType(main).GetMethod("OnPlayerStateChanged", BindingFlags.NonPublic Or BindingFlags.Instance)
         state.Invoke(w, New Object() {3})
@@ -263,7 +266,10 @@ Public Module MainTests
         state.Invoke(w, New Object() {2})
         Check(Not w.isPLaying, "buffering is not playing")
         ClickOn(w.GetStatusPicture())
-        Check(w.myPlayer IsNot closed AndAlso w.isPLaying, "active, not playing: play/stop plays again")
+        Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is closed AndAlso Not w.isPLaying, "active, not playing: play/stop asks")
+        state.Invoke(w, New Object() {0})
+        w.GetStreamList().PerformKeyDown(Keys.Enter)
+        Check(w.myPlayer IsNot closed AndAlso w.isPLaying, "after a stop, play starts again")
         ClickOn(w.GetStatusPicture())
         Check(Not w.isPLaying, "stopped")
     End Sub

@@ -115,8 +115,7 @@ Public Module RecordTests
                                widths.Add(d.Width)
                                panel = CType(d.Panel3.Controls(0), EncoderSettingsControl)
                                panel.SizeCombo.SelectedIndex = 1
-                               ' The stored bitrate matches no item of the (hidden) list, and OK's Str needs a number.
-                               panel.ABitrateCombo.SelectedIndex = 0
+                               ' The stored bitrate matches no item of the (hidden) list: OK still saves it all.
                                preset = ConversionPresets.SelectedPreset
                                panel.OkButton.PerformClick()
                                widths.Add(d.Width)
@@ -128,6 +127,7 @@ Public Module RecordTests
         Check(widths.SequenceEqual({760, 477}), "the panel opens and OK closes it")
         Check(panel.FpsCombo.Items.Count > 0 AndAlso panel.ABitrateCombo.Items.Count > 0, "its lists are filled")
         Check(AppPaths.ReadSetting(preset & "/default", "vsize", Nothing) = CStr(panel.SizeCombo.Items(1)), "OK stores under the preset's section")
+        Check(AppPaths.ReadSetting("VideoCodec", "use", Nothing) = "false", "with no bitrate item picked, OK saves to the end")
     End Sub
 
     Public Sub TestRtmpDownloaderTakesNextNameWhenFileExists()

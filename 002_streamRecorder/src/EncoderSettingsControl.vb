@@ -217,7 +217,7 @@ Public NotInheritable Class EncoderSettingsControl
         AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "acodec", ACodecCombo.Text)
         AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "channels", FrequencyCombo.Text)
         AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "channel", ChannelCombo.Text)
-        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "bitrate", Trim(Str(ABitrateCombo.Text)))
+        AppPaths.WriteSetting(ConversionPresets.SelectedPreset & "/default", "bitrate", ABitrateCombo.Text)
 
         ' The checkbox changes the selected codec, so Changed is raised before the flag is
         ' written.

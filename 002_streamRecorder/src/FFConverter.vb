@@ -257,8 +257,8 @@ Partial Public Class FFConverter
                 End If
 
                 log += ResourceStrings.GetString(1064335384) & DateTime.Now.ToString()
-                ' Deletes the input after every run that reaches here, whatever the exit code.
-                File.Delete(mInFileName)
+                ' Deletes the input only after a run that ended well; a failed or cancelled run keeps it.
+                If ffmpegProcess.ExitCode = 0 Then File.Delete(mInFileName)
                 RaiseEvent conversionStopped()
 
             Catch ex As Exception

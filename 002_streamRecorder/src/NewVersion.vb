@@ -57,7 +57,7 @@ Public Class NewVersion
         Dim btabProcess As Process()
         btabProcess = Process.GetProcesses
         For CPTProcess As Integer = 0 To UBound(btabProcess)
-            If btabProcess(CPTProcess).ProcessName.ToUpper(New System.Globalization.CultureInfo("fr-FR", False)) = "STREAMRECORDER.EXE" Then
+            If btabProcess(CPTProcess).ProcessName.ToUpper(New System.Globalization.CultureInfo("fr-FR", False)) = "STREAMRECORDER" Then
                 btabProcess(CPTProcess).Kill()
             End If
         Next

@@ -207,8 +207,11 @@ Partial Public Class main
         ' This branch assumes uidlarge.jpg exists whenever uid.jpg does; it is outside the Try, so
         ' a missing file throws to the caller.
         If IO.File.Exists(AppConstants.cover_directory + cov.uid + ".jpg") Then
+            Dim oldPreview As Image = Me.GetPreviewPicture().BackgroundImage, oldStop As Image = Me.GetStopPicture().BackgroundImage
             Me.GetPreviewPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + ".jpg")
             Me.GetStopPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + "large.jpg")
+            If oldPreview IsNot Nothing Then oldPreview.Dispose()
+            If oldStop IsNot Nothing Then oldStop.Dispose()
         Else
             Dim tbBMP As New Bitmap(ImageResources.PaintBuffer2)
             Try
@@ -272,14 +275,14 @@ Partial Public Class main
             selectedNode = pxNode.Selection(0)
             ' Set before anything else so a buffering event (state 2) raised while the stream
             ' starts does not redraw the cover images; it is cleared again only when the player
-            ' reports state 0 or the user declines the prompt.
+            ' reports state 0 or the user stops the active player at the prompt.
             Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(pxNode.Selection(0).Item(2)))
             ' Every stream that is MMST or MMSH, or every stream when info_VLC_only is set, goes
             ' to the embedded player; all others go to an external process. A link shorter than
             ' four characters makes Substring throw, and the outer Catch then ends the call with
             ' nothing played.
             If AppConstants.info_VLC_only Or selecteStream.link.Substring(0, 4).ToUpper = "MMST" Or selecteStream.link.Substring(0, 4).ToUpper = "MMSH" Then
-                If Not _playerActive Then
+                If _playerActive Then
                     Dim pickMessage As Long
                     pickMessage = CInt(MsgBox("notsupported_ch_stop", MsgBoxStyle.YesNo))
                     If pickMessage = MsgBoxResult.Yes Then
@@ -324,6 +327,7 @@ Partial Public Class main
                     End If
                     proc.Start()
                 Catch ex As Exception
+                    MsgBox(ex.Message.ToString)
                 End Try
 
             End If
@@ -349,6 +353,7 @@ Partial Public Class main
                     Dim streamEdit As New editChannel
                     streamEdit.editthisStream(selecteStream)
                     CType(streamEdit, Form).ShowDialog()
+                    streamEdit.Dispose()
                     streamEdit = Nothing
                 End If
             End If
@@ -486,9 +491,9 @@ Partial Public Class main
 
         Dim uid As String = data.uid
 
-        ' Streams without a uid get a fresh GUID so the node still has a non-empty key in column
-        ' 2.
-        If uid.Length = 0 Then uid = System.Guid.NewGuid.ToString()
+        ' Streams without a uid get a fresh GUID, kept in the stream too, so the node still has a
+        ' non-empty key in column 2 that finds it.
+        If uid.Length = 0 Then uid = System.Guid.NewGuid.ToString() : data.uid = uid
         addItemProc(mytitle, myswfurl, myLink, pageLink, playPath, mylang, xtra, swfvfy, description, imgURL, uid, inFav)
     End Sub
 
@@ -622,7 +627,7 @@ Partial Public Class main
 
     Private Sub OnPlayStopClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusPicture.Click
         ' With no active player this only closes whatever is loaded; an active player is closed if
-        ' playing or paused, and otherwise the selection is played again.
+        ' playing or paused, and otherwise PlaySelected asks whether to stop it.
         If Not _playerActive Then
             CloseMovie()
         Else
@@ -721,6 +726,7 @@ Partial Public Class main
         tsEdit = New recordSchedule
 
         CType(tsEdit, Form).ShowDialog()
+        tsEdit.Dispose()
         tsEdit = Nothing
     End Sub
 

@@ -881,6 +881,7 @@ Partial Class main
     End Sub
 
     Private Sub UpdateStatusImage(ByVal playing As Boolean)
+        If StatusPicture.Image IsNot Nothing Then StatusPicture.Image.Dispose()
         If playing Then
             StatusPicture.Image = New System.Drawing.Bitmap(ImageResources.StopIcon())
         Else
@@ -889,14 +890,15 @@ Partial Class main
     End Sub
 
     Private Sub OnStreamItemClick() Handles StreamNavItem.LinkClicked
+        If StreamList.Selection.Count > 0 Then
+            selectedNode = StreamList.Selection(0)
+        End If
+        If selectedNode Is Nothing Then Exit Sub
         modifyStatus(StringTable.GetString(1064332728))
         ShowThumbnail(AppConstants.DefaultState.getStreamFromUID(CStr(selectedNode(2))), StringTable.GetString(1064329830), System.Drawing.Color.Red)
         _skipFocusUpdate = False
         _playerActive = True
         UpdateStatusImage(True)
-        If StreamList.Selection.Count > 0 Then
-            selectedNode = StreamList.Selection(0)
-        End If
     End Sub
 
     Private Sub UpdateCounters(ByVal elapsed As Integer, ByVal remaining As Integer) Handles myPlayer.playing

@@ -45,6 +45,9 @@ Public Class mergechan
                 ' text.
                 If (t_titre.Length > 0) Then
                     ' streamURL 
+                    ' Cleared first: on the last line the lookup below fails, and Resume Next must
+                    ' not leave the previous entry's text here.
+                    t_page = String.Empty
                     t_page = ShellHelper.ExtractBetween(readFile(i + 1).ToString, ".addVariable", ".addVariable", 1, False)
                     If (t_page.Length > 0) Then
                         'ajout

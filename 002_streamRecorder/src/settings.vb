@@ -98,7 +98,7 @@ Public Class settings
     Private Sub ExportButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportButton.Click
         Try
             SaveDialog.Filter = "Xml fille (*.xml)|*.xml"
-            SaveDialog.ShowDialog()
+            If SaveDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim f As String = SaveDialog.FileNames(0)
 
             Dim doc As New System.Xml.XmlDocument

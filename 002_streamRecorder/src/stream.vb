@@ -23,23 +23,23 @@ Public Class stream
     End Function
 
     Public Function getRecordingString() As String
-        Dim inValue As String = "-v -o " & Chr(34) & Me.link
-        If Me.swfVfy.Length > 0 Then inValue += Chr(34) & " swfVfy " & Me.swfVfy
-        If Me.swfURL.Length > 0 Then inValue += Chr(34) & " swfVfy " & Me.swfURL
-        If Me.pageURL.Length > 0 Then inValue += Chr(34) & " pageUrl " & Me.pageURL
-        If Me.playPath.Length > 0 Then inValue += Chr(34) & " playpath " & Me.playPath
-        If Me.xtra.Length > 0 Then inValue += Chr(34) & " " & Me.xtra
+        Dim inValue As String = "-v -o " & Chr(34) & Me.link & Chr(34)
+        If Me.swfVfy.Length > 0 Then inValue += " swfVfy " & Chr(34) & Me.swfVfy & Chr(34)
+        If Me.swfURL.Length > 0 Then inValue += " swfUrl " & Chr(34) & Me.swfURL & Chr(34)
+        If Me.pageURL.Length > 0 Then inValue += " pageUrl " & Chr(34) & Me.pageURL & Chr(34)
+        If Me.playPath.Length > 0 Then inValue += " playpath " & Chr(34) & Me.playPath & Chr(34)
+        If Me.xtra.Length > 0 Then inValue += " " & Chr(34) & Me.xtra & Chr(34)
         inValue += " --hashes"
         Return inValue
     End Function
 
     Public Function getExtPlayingString() As String
         Dim inValue As String = "/c streamripper " & Me.link
-        If Me.swfVfy.Length > 0 Then inValue += Chr(34) & " swfVfy " & Me.swfVfy
-        If Me.swfURL.Length > 0 Then inValue += Chr(34) & " swfVfy " & Me.swfURL
-        If Me.pageURL.Length > 0 Then inValue += Chr(34) & " pageUrl " & Me.pageURL
-        If Me.playPath.Length > 0 Then inValue += Chr(34) & " playpath " & Me.playPath
-        If Me.xtra.Length > 0 Then inValue += Chr(34) & " " & Me.xtra & "&address"
+        If Me.swfVfy.Length > 0 Then inValue += " swfVfy " & Chr(34) & Me.swfVfy & Chr(34)
+        If Me.swfURL.Length > 0 Then inValue += " swfUrl " & Chr(34) & Me.swfURL & Chr(34)
+        If Me.pageURL.Length > 0 Then inValue += " pageUrl " & Chr(34) & Me.pageURL & Chr(34)
+        If Me.playPath.Length > 0 Then inValue += " playpath " & Chr(34) & Me.playPath & Chr(34)
+        If Me.xtra.Length > 0 Then inValue += " " & Chr(34) & Me.xtra & "&address" & Chr(34)
         inValue = inValue + " session_only " & AppConstants.PlayingTrailer & ""
         Return inValue
     End Function

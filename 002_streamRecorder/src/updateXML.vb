@@ -60,8 +60,8 @@ Public Class updateXML
         ' never fetched.
         myXmlUpdate.XmlResolver = Nothing
 
-        ' Any missing element or unparseable value throws, and the empty Catch below drops it
-        ' silently. The form then keeps whatever was filled before the failure.
+        ' Any missing element or unparseable value throws. The Catch below shows the error and
+        ' turns Update off, so a half-read library never replaces the list.
         Try
 
 
@@ -120,7 +120,8 @@ Public Class updateXML
             ChannelTreeList.EndUnboundLoad()
 
         Catch ex As Exception
-
+            UpdateButton.Enabled = False
+            MsgBox(ex.Message.ToString())
         End Try
 
     End Sub
@@ -129,7 +130,7 @@ Public Class updateXML
     ''' Rebuilds the whole library file from myStreamListUpdate and overwrites
     ''' AppConstants.libraryFile.
     ''' </summary>
-    Private Sub saveLibrary()
+    Private Function saveLibrary() As Boolean
         Dim xmlDoc As XmlDocument
         Dim xmlRoot As XmlElement
 
@@ -216,14 +217,15 @@ Public Class updateXML
             xmlDoc.AppendChild(streamListElt)
 
             xmlDoc.Save(AppConstants.libraryFile)
+            Return True
 
         Catch ex As Exception
-            ' Save errors are only shown in a message box, not rethrown, so btnUpdate_Click
-            ' continues after a failed save.
+            ' Save errors are shown in a message box; btnUpdate_Click then stops.
             MsgBox(ex.Message.ToString())
+            Return False
         End Try
 
-    End Sub
+    End Function
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         Me.Close()
@@ -231,11 +233,10 @@ Public Class updateXML
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateButton.Click
 
+        If Not saveLibrary() Then Exit Sub
         ' Val returns 0 for non-numeric text, so the stored version is 0 if the label was never
         ' filled.
         AppConstants.StreamListVersion = CInt(Val(VersionLabel.Text))
-
-        saveLibrary()
 
         ' The same streamList instance is handed over. Later changes to myStreamListUpdate are
         ' visible through DefaultState.
