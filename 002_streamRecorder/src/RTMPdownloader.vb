@@ -160,8 +160,8 @@ Public Class RTMPdownloader
 
                             Dim b As Double
 
-                            b = seconds / elapsedSeconds
-                            RaiseEvent rtmpRunning(1000, seconds, mPercentDone, b, intTIME, CInt(mRemainingSeconds))
+                            If elapsedSeconds > 0 Then b = seconds / elapsedSeconds
+                            RaiseEvent rtmpRunning(mDuration, seconds, mPercentDone, b, intTIME, CInt(mRemainingSeconds))
                         End If
                     End If
                     mStatusDownloader = ts
@@ -172,7 +172,8 @@ Public Class RTMPdownloader
                     log = log & ts & vbCrLf
                 Loop
 
-                mStatus = 0
+                ' The exit code, unless cancel has already marked the run.
+                If mStatus <> Asc("*") Then mStatus = rtmpdumpProcess.ExitCode
 
                 mStatusDownloader = ts
             Else

@@ -76,17 +76,21 @@ Public Class SlideshowControl
                 ' The downloaded original is kept, so each size is resized from it rather than
                 ' from an already captioned copy.
                 bmp = New Bitmap(New MemoryStream(wc.DownloadData(CType(Me.list.list.Item(i), stream).imgURL)))
+                wc.Dispose()
                 Dim efx As New ImageEditor
                 Dim b As Bitmap
                 b = efx.resizeCover(bmp, 170, 110, 2)
                 b = efx.enlargeCover(b, 2)
                 b = efx.addBlockToCover(b, CType(Me.list.list.Item(i), stream).title, String.Empty, String.Empty)
                 b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "m.png")
+                b.Dispose()
 
                 b = efx.resizeCover(bmp, 16, 16, 0)
                 b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "s.png")
+                b.Dispose()
 
                 b = efx.resizeCover(bmp, 240, 172, 2)
+                bmp.Dispose()
                 ' Saved before the overlays, so "a.png" is the plain large copy.
                 b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "a.png")
                 b = efx.enlargeCover(b, 3)
@@ -102,6 +106,8 @@ line2:
 
     End Sub
     Private Sub del(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
+        ' Stop only stops a download that is still running; a finished one has raised Completed.
+        If Me.job Is Nothing OrElse Not Me.job.IsAlive Then Exit Sub
         Me.job.Abort()
         RaiseCompleted()
 

@@ -185,7 +185,7 @@ Public Class recordSchedule
             Dim selected As Boolean = isSelected(e.State)
 
             'paint rectangle
-            objGrp.FillRectangle(whBrush, e.Bounds)
+            objGrp.FillRectangle(If(selected, bsBrush, whBrush), e.Bounds)
             Dim imgItem As Image = ImageList3.Images.Item(e.Index)
             ' The image is centred vertically: with a bounds height of 40 and an image of 16, it
             ' is drawn at Top + 12.
@@ -283,6 +283,9 @@ Public Class recordSchedule
             whBrush.Dispose()
             bkBrush.Dispose()
             grBrush.Dispose()
+            wsBrush.Dispose()
+            fnt.Dispose()
+            small_fnt.Dispose()
 
             bsBrush = Nothing
             whBrush = Nothing
