@@ -7,7 +7,7 @@ namespace playerLib
     /// The extern members have no managed body; each call goes to the native object through the
     /// DispId shown.
     /// </summary>
-    [ComImport, ComSourceInterfaces("playerLib._IcontrolEvents\0\0"), TypeLibType((short)2), Guid("33BADE95-73B3-405D-8F98-1BCFD1492E54"), ClassInterface((short)0)]
+    [ComImport, ComSourceInterfaces("playerLib._IcontrolEvents\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("33BADE95-73B3-405D-8F98-1BCFD1492E54"), ClassInterface(ClassInterfaceType.None)]
     public class controlClass : Icontrol, control, _IcontrolEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1)]

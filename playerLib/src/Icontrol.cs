@@ -6,7 +6,7 @@ namespace playerLib
     /// <summary>
     /// Dispatch IDs must match the native type library, because calls are routed by these numbers.
     /// </summary>
-    [ComImport, Guid("E5EA07AA-A22A-42A4-BD9E-3D6353D33BE9"), TypeLibType((short)4288)]
+    [ComImport, Guid("E5EA07AA-A22A-42A4-BD9E-3D6353D33BE9"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     public interface Icontrol
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1)]

@@ -19,7 +19,7 @@ namespace playerLib
     /// Dispatch-only event interface; the player matches handlers by these DispIds, not by method
     /// name.
     /// </summary>
-    [ComImport, Guid("1AE2736C-DDC4-4E6F-8B5E-F4957C8F2777"), TypeLibType((short)4096), InterfaceType((short)2)]
+    [ComImport, Guid("1AE2736C-DDC4-4E6F-8B5E-F4957C8F2777"), TypeLibType(TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _IcontrolEvents
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1)]

@@ -26,12 +26,11 @@ namespace playerLib
         /// <summary>
         /// Position and duration are passed through unchanged, with no check or conversion.
         /// </summary>
-        public void playing(int a, int b)
+        public void playing(int position, int duration)
         {
             if (m_playingDelegate != null)
             {
-                m_playingDelegate(a, b);
-                return;
+                m_playingDelegate(position, duration);
             }
         }
 
@@ -40,7 +39,6 @@ namespace playerLib
             if (m_FailedDelegate != null)
             {
                 m_FailedDelegate();
-                return;
             }
         }
 
@@ -49,16 +47,14 @@ namespace playerLib
             if (m_refreshDelegate != null)
             {
                 m_refreshDelegate();
-                return;
             }
         }
 
-        public void updateStatus(int a)
+        public void updateStatus(int status)
         {
             if (m_updateStatusDelegate != null)
             {
-                m_updateStatusDelegate(a);
-                return;
+                m_updateStatusDelegate(status);
             }
         }
 

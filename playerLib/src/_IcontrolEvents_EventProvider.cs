@@ -5,7 +5,7 @@ namespace playerLib
     using System.Security.Permissions;
     using System.Collections;
         
-    internal sealed partial class _IcontrolEvents_EventProvider
+    internal sealed class _IcontrolEvents_EventProvider
         : _IcontrolEvents_Event, IDisposable
     { 
         /// <summary>
@@ -18,13 +18,10 @@ namespace playerLib
         
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPointContainer  cpc = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) m_ConnectionPointContainer;
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint  tempConnectionPoint = null;
-            // This fixed GUID identifies the event interface whose connection point is requested.
+            // The GUID of the event interface identifies the connection point requested.
             // FindConnectionPoint fails if the control does not expose it.
-            Guid  tmpGuid = new Guid(new byte[] { 108, 115, 226, 26, 196, 221, 111, 78, 139, 94, 244, 149, 124, 143, 39, 119 });
-            cpc.FindConnectionPoint(ref tmpGuid, out tempConnectionPoint);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) tempConnectionPoint;
+            Guid  eventsGuid = typeof(_IcontrolEvents).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out m_ConnectionPoint);
             // A fresh list is created on every Init, because the last removal sets the list to
             // null along with the connection point.
             m_aEventSinkHelpers = new ArrayList();
@@ -43,11 +40,9 @@ namespace playerLib
                 // Each handler gets its own sink and its own Advise call, so it can be unadvised
                 // alone by its cookie without affecting other subscribers.
                 _IcontrolEvents_SinkHelper  helper = new _IcontrolEvents_SinkHelper();
-                int tempCookie;
                 // If Advise throws, the helper is never added to the list, so no registered cookie
                 // is left untracked.
-                this.m_ConnectionPoint.Advise(helper, out tempCookie);
-                helper.m_dwCookie = tempCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_playingDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
@@ -104,9 +99,7 @@ namespace playerLib
                     this.Init();
                 }
                 _IcontrolEvents_SinkHelper  helper = new _IcontrolEvents_SinkHelper();
-                int tempCookie;
-                this.m_ConnectionPoint.Advise(helper, out tempCookie);
-                helper.m_dwCookie = tempCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_FailedDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
@@ -153,9 +146,7 @@ namespace playerLib
                     this.Init();
                 }
                 _IcontrolEvents_SinkHelper  helper = new _IcontrolEvents_SinkHelper();
-                int tempCookie;
-                this.m_ConnectionPoint.Advise(helper, out tempCookie);
-                helper.m_dwCookie = tempCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_refreshDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
@@ -199,9 +190,7 @@ namespace playerLib
                     this.Init();
                 }
                 _IcontrolEvents_SinkHelper  helper = new _IcontrolEvents_SinkHelper();
-                int tempCookie;
-                this.m_ConnectionPoint.Advise(helper, out tempCookie);
-                helper.m_dwCookie = tempCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_updateStatusDelegate = handler;
                 this.m_aEventSinkHelpers.Add(helper);
             }
@@ -249,6 +238,56 @@ namespace playerLib
             // Suppressing finalization after the explicit call keeps the garbage collector from
             // running it a second time.
             GC.SuppressFinalize(this);
+        }
+
+        event _IcontrolEvents_playingEventHandler _IcontrolEvents_Event.playing
+        {
+            add { add_playing(value); }
+            remove { remove_playing(value); }
+        }
+
+        event _IcontrolEvents_FailedEventHandler _IcontrolEvents_Event.Failed
+        {
+            add { add_Failed(value); }
+            remove { remove_Failed(value); }
+        }
+
+        event _IcontrolEvents_refreshEventHandler _IcontrolEvents_Event.refresh
+        {
+            add { add_refresh(value); }
+            remove { remove_refresh(value); }
+        }
+
+        event _IcontrolEvents_updateStatusEventHandler _IcontrolEvents_Event.updateStatus
+        {
+            add { add_updateStatus(value); }
+            remove { remove_updateStatus(value); }
+        }
+
+        /// <summary>
+        /// Unadvises every sink and releases the connection point; Dispose calls it.
+        /// </summary>
+#pragma warning disable CS0465
+        public void Finalize()
+#pragma warning restore CS0465
+        {
+            lock (this)
+            {
+                if (m_ConnectionPoint == null)
+                {
+                    return;
+                }
+                if (m_aEventSinkHelpers != null)
+                {
+                    foreach (_IcontrolEvents_SinkHelper helper in m_aEventSinkHelpers)
+                    {
+                        m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    }
+                }
+                Marshal.ReleaseComObject(m_ConnectionPoint);
+                m_ConnectionPoint = null;
+                m_aEventSinkHelpers = null;
+            }
         }
     }
 }
