@@ -19,7 +19,7 @@ namespace PlayerStandIn
     [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
     public class PlayerControl : control
     {
-        /// <summary>The player's status codes, as the program reads them (main.2.vb OnPlayerStateChanged).</summary>
+        /// <summary>The player's status codes, as the program reads them (main.Handlers.vb OnPlayerStateChanged).</summary>
         public const int Stopped = 0, Playing = 1, Buffering = 2, Paused = 3;
 
         private readonly Stopwatch _clock = new Stopwatch();
