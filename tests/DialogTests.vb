@@ -146,7 +146,7 @@ Public Module DialogTests
         IO.File.WriteAllBytes(folder & "streamRecorderVF.msi", data)
         MainWindow()
         AppConstants.downloadURL = Serve(folder, 2)
-        Dim target As String = AppPaths.dn & "streamRecorderVF.msi"
+        Dim target As String = AppPaths.downloadFolder & "streamRecorderVF.msi"
         ' A running program of this name is ended before the update is installed.
         Dim program As String = folder & "streamRecorder"
         IO.File.Copy("/bin/sleep", program)
@@ -199,9 +199,9 @@ Public Module DialogTests
         Dim d As New Downloader
         Dim failure As Exception = Nothing
         Dim ended As Boolean = False
-        AddHandler d.AETRANSFERERROR, Sub(ex) failure = ex
-        AddHandler d.AEEND, Sub() ended = True
-        d.cf("missing.msi", TempFolder() & "missing.msi")
+        AddHandler d.TransferError, Sub(ex) failure = ex
+        AddHandler d.TransferEnd, Sub() ended = True
+        d.DownloadFile("missing.msi", TempFolder() & "missing.msi")
         Check(WaitFor(Function() failure IsNot Nothing, 10000) AndAlso Not ended, "the error event is raised")
         Check(TypeOf failure Is Net.WebException, failure.ToString())
     End Sub

@@ -5,7 +5,7 @@
 Public Module AppPaths
     Public dataFolder As String
     Public settingsFile As String
-    Public dn As String
+    Public downloadFolder As String
 
     Public Sub Initialize()
         Dim sep As Char = IO.Path.DirectorySeparatorChar
@@ -14,9 +14,9 @@ Public Module AppPaths
         AppConstants.configfile = dataFolder & "channels.xml"
         AppConstants.libraryFile = dataFolder & "library.xml"
         AppConstants.cover_directory = dataFolder & "covers" & sep
-        dn = dataFolder & "downloads" & sep
+        downloadFolder = dataFolder & "downloads" & sep
         IO.Directory.CreateDirectory(AppConstants.cover_directory)
-        IO.Directory.CreateDirectory(dn)
+        IO.Directory.CreateDirectory(downloadFolder)
     End Sub
 
     Private Function ReadLines() As List(Of String)
@@ -87,9 +87,5 @@ Public Module AppPaths
 
     Public Function MailTo(ByVal target As String, ByVal args As String, ByVal dir As String) As Long
         Return LaunchFile("mailto:" & target, args, dir)
-    End Function
-
-    Public Function ds(ByVal path As String) As Boolean
-        Return IO.File.Exists(path)
     End Function
 End Module

@@ -12,7 +12,7 @@ Public Class NewVersion
     Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
 
         If Not mDownloader Is Nothing Then
-            mDownloader.acs()
+            mDownloader.Cancel()
         End If
 
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -24,32 +24,31 @@ Public Class NewVersion
         Try
 
             'Suppression de la version précédente si présente
-            If AppPaths.ds(AppPaths.dn & "streamRecorderVF.msi") Then
-                File.Delete(AppPaths.dn & "streamRecorderVF.msi")
+            If File.Exists(AppPaths.downloadFolder & "streamRecorderVF.msi") Then
+                File.Delete(AppPaths.downloadFolder & "streamRecorderVF.msi")
             End If
 
             OkButton.Enabled = False
 
             'Téléchargement de la nouvelle version
             mDownloader = New Downloader()
-            mDownloader.cf("streamRecorderVF.msi", AppPaths.dn & "streamRecorderVF.msi")
+            mDownloader.DownloadFile("streamRecorderVF.msi", AppPaths.downloadFolder & "streamRecorderVF.msi")
 
         Catch ex As Exception
             MessageBox.Show("Erreur: " & ex.Message)
         End Try
     End Sub
 
-    Private Sub mDownloader_AETotalSize(ByVal totalSize As Long) Handles mDownloader.AETotalSize
-        DownloadBar.Value = Convert.ToInt32(totalSize)
-        StatusLabel.Text = Downloader.ce(totalSize) & " sur " & Downloader.ce(DownloadBar.Maximum)
+    Private Sub mDownloader_BytesReceived(ByVal bytesReceived As Long) Handles mDownloader.BytesReceived
+        DownloadBar.Value = Convert.ToInt32(bytesReceived)
+        StatusLabel.Text = Downloader.FormatSize(bytesReceived) & " sur " & Downloader.FormatSize(DownloadBar.Maximum)
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
-    Private Sub mDownloader_AEEND() Handles mDownloader.AEEND
+    Private Sub mDownloader_TransferEnd() Handles mDownloader.TransferEnd
 
         DownloadBar.Value = DownloadBar.Maximum
-        Dim intFileSize As Long
-        intFileSize = AppPaths.LaunchFile(AppPaths.dn & "streamRecorderVF.msi", "", "")
+        AppPaths.LaunchFile(AppPaths.downloadFolder & "streamRecorderVF.msi", "", "")
 
         AppConstants.dc = False
         Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -66,11 +65,11 @@ Public Class NewVersion
 
     End Sub
 
-    Private Sub mDownloader_AETRANSFERERROR(ByVal ex As System.Exception) Handles mDownloader.AETRANSFERERROR
+    Private Sub mDownloader_TransferError(ByVal ex As System.Exception) Handles mDownloader.TransferError
         Me.Close()
     End Sub
 
-    Private Sub mDownloader_AETransferBegin(ByVal totalSize As Long) Handles mDownloader.AETransferBegin
+    Private Sub mDownloader_TransferBegin(ByVal totalSize As Long) Handles mDownloader.TransferBegin
 
         DownloadBar.Value = 0
         DownloadBar.Maximum = Convert.ToInt32(totalSize)
