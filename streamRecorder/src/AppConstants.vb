@@ -11,7 +11,7 @@ Public Module AppConstants
     Public StreamListVersion As Integer
     Public updateURL As String
     Public downloadURL As String
-    Public PlayingTrailer As String
+    Public PlayerLocation As String
     Public info_VLC_only As Boolean
     Public CloseToTray As Boolean
     Public DefaultDuration As Integer
@@ -21,7 +21,7 @@ Public Module AppConstants
 
     Public Sub LoadSettings()
         info_VLC_only = CBool(AppPaths.ReadSetting("settings", "useUniquePlayer", "False"))
-        PlayingTrailer = AppPaths.ReadSetting("settings", "playerLocation", String.Empty)
+        PlayerLocation = AppPaths.ReadSetting("settings", "playerLocation", String.Empty)
         OutputFolder = AppPaths.ReadSetting("settings", "outputFolder", AppPaths.dataFolder & "recordings" & IO.Path.DirectorySeparatorChar)
         AutoStart = CBool(AppPaths.ReadSetting("settings", "autoStart", "False"))
         CloseToTray = CBool(AppPaths.ReadSetting("settings", "closeToTray", "True"))
@@ -32,7 +32,7 @@ Public Module AppConstants
 
     Public Sub SaveSettings()
         AppPaths.WriteSetting("settings", "useUniquePlayer", CStr(info_VLC_only))
-        AppPaths.WriteSetting("settings", "playerLocation", PlayingTrailer)
+        AppPaths.WriteSetting("settings", "playerLocation", PlayerLocation)
         AppPaths.WriteSetting("settings", "outputFolder", OutputFolder)
         AppPaths.WriteSetting("settings", "autoStart", CStr(AutoStart))
         AppPaths.WriteSetting("settings", "closeToTray", CStr(CloseToTray))

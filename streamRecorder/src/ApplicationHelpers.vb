@@ -42,7 +42,7 @@ Public Module ApplicationHelpers
     ''' <summary>
     ''' Appends the platform's directory separator to a folder path that does not end with it.
     ''' </summary>
-    Public Sub EnsureTrailingBackslash(ByRef path As String)
+    Public Sub EnsureTrailingSeparator(ByRef path As String)
         If String.IsNullOrEmpty(path) Then Exit Sub
         If Not path.EndsWith(IO.Path.DirectorySeparatorChar) Then path &= IO.Path.DirectorySeparatorChar
     End Sub

@@ -60,7 +60,7 @@ Public Class SlideshowControl
                 If chkExist = True Then
                     ' The "l.png" copy is written last for each item, so finding it means the item
                     ' was already done.
-                    If System.IO.File.Exists(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "l.png") Then
+                    If System.IO.File.Exists(AppConstants.cover_directory & CType(Me.list.list.Item(i), stream).uid & "l.png") Then
                         GoTo line2
                     End If
 
@@ -82,20 +82,20 @@ Public Class SlideshowControl
                 b = efx.resizeCover(bmp, 170, 110, 2)
                 b = efx.enlargeCover(b, 2)
                 b = efx.addBlockToCover(b, CType(Me.list.list.Item(i), stream).title, String.Empty, String.Empty)
-                b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "m.png")
+                b.Save(AppConstants.cover_directory & CType(Me.list.list.Item(i), stream).uid & "m.png")
                 b.Dispose()
 
                 b = efx.resizeCover(bmp, 16, 16, 0)
-                b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "s.png")
+                b.Save(AppConstants.cover_directory & CType(Me.list.list.Item(i), stream).uid & "s.png")
                 b.Dispose()
 
                 b = efx.resizeCover(bmp, 240, 172, 2)
                 bmp.Dispose()
                 ' Saved before the overlays, so "a.png" is the plain large copy.
-                b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "a.png")
+                b.Save(AppConstants.cover_directory & CType(Me.list.list.Item(i), stream).uid & "a.png")
                 b = efx.enlargeCover(b, 3)
                 b = efx.addBlockToCover(b, CType(Me.list.list.Item(i), stream).title, String.Empty, String.Empty)
-                b.Save(AppState.AppPath & CType(Me.list.list.Item(i), stream).uid & "l.png")
+                b.Save(AppConstants.cover_directory & CType(Me.list.list.Item(i), stream).uid & "l.png")
                 Me.AddImage(b, i)
             Catch es As Exception
             End Try

@@ -316,7 +316,7 @@ Partial Public Class main
                 Try
                     Dim proc As New System.Diagnostics.Process
                     If selecteStream.link.Substring(0, 4).ToUpper = "MMST" Or selecteStream.link.Substring(0, 4).ToUpper = "MMSH" Then
-                        proc.StartInfo.FileName = AppConstants.PlayingTrailer
+                        proc.StartInfo.FileName = AppConstants.PlayerLocation
                         proc.StartInfo.UseShellExecute = True
                         proc.StartInfo.Arguments = selecteStream.link
                     Else

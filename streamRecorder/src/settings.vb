@@ -2,7 +2,7 @@ Imports System.Xml
 
 Public Class settings
     ''' <summary>
-    ''' Closes without copying anything from the form into AppState. The output folder and
+    ''' Closes without copying anything from the form into AppConstants. The output folder and
     ''' auto-start flag may already have been changed by their own handlers.
     ''' </summary>
     Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
@@ -22,22 +22,22 @@ Public Class settings
         ' Setting Checked raises CheckedChanged, which enables the player controls to match. If
         ' the stored value is True, no event fires, and the designer already has those controls
         ' disabled.
-        Me.PlayerCheckBox.Checked = AppState.sett_useUniquePlayer
-        Me.PlayerLocationTextBox.Text = AppState.sett_playerLocation
-        Me.OutputPathTextBox.Text = AppState.sett_outputFolder
+        Me.PlayerCheckBox.Checked = AppConstants.info_VLC_only
+        Me.PlayerLocationTextBox.Text = AppConstants.PlayerLocation
+        Me.OutputPathTextBox.Text = AppConstants.OutputFolder
         ' This raises AutoStartCheckBox_CheckedChanged, which writes the same value back to
-        ' AppState.
-        Me.AutoStartCheckBox.Checked = AppState.sett_autoStart
+        ' AppConstants.
+        Me.AutoStartCheckBox.Checked = AppConstants.AutoStart
 
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' Only the player settings are copied here. The output folder is written when it is
         ' browsed, and auto-start is set when the box is toggled.
-        AppState.sett_useUniquePlayer = Me.PlayerCheckBox.Checked
-        AppState.sett_playerLocation = Me.PlayerLocationTextBox.Text
+        AppConstants.info_VLC_only = Me.PlayerCheckBox.Checked
+        AppConstants.PlayerLocation = Me.PlayerLocationTextBox.Text
 
-        AppState.setsave()
+        AppConstants.SaveSettings()
 
         Me.Close()
     End Sub
@@ -71,12 +71,12 @@ Public Class settings
         Try
             FolderDialog.ShowDialog()
             If FolderDialog.SelectedPath <> String.Empty Then
-                AppState.sett_outputFolder = FolderDialog.SelectedPath
-                ApplicationHelpers.EnsureTrailingBackslash(AppState.sett_outputFolder)
+                AppConstants.OutputFolder = FolderDialog.SelectedPath
+                ApplicationHelpers.EnsureTrailingSeparator(AppConstants.OutputFolder)
                 ' The folder goes to the configuration file at once, even if the dialog is later
                 ' closed with the other button.
-                AppPaths.WriteSetting("settings", "outputFolder", AppState.sett_outputFolder)
-                Me.OutputPathTextBox.Text = AppState.sett_outputFolder
+                AppPaths.WriteSetting("settings", "outputFolder", AppConstants.OutputFolder)
+                Me.OutputPathTextBox.Text = AppConstants.OutputFolder
             End If
 
         Catch ex As Exception
@@ -92,7 +92,7 @@ Public Class settings
     End Sub
 
     Private Sub AutoStartCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoStartCheckBox.CheckedChanged
-        AppState.sett_autoStart = Me.AutoStartCheckBox.Checked
+        AppConstants.AutoStart = Me.AutoStartCheckBox.Checked
     End Sub
 
     Private Sub ExportButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportButton.Click

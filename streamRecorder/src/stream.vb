@@ -40,7 +40,7 @@ Public Class stream
         If Me.pageURL.Length > 0 Then inValue += " pageUrl " & Chr(34) & Me.pageURL & Chr(34)
         If Me.playPath.Length > 0 Then inValue += " playpath " & Chr(34) & Me.playPath & Chr(34)
         If Me.xtra.Length > 0 Then inValue += " " & Chr(34) & Me.xtra & "&address" & Chr(34)
-        inValue = inValue + " session_only " & AppConstants.PlayingTrailer & ""
+        inValue = inValue + " session_only " & AppConstants.PlayerLocation & ""
         Return inValue
     End Function
 End Class
