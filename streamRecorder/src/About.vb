@@ -25,8 +25,8 @@ Public Class About
     Private Sub mail(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
 
         ' The mail target is built from LinkLabel2's displayed text, with the product name as the
-        ' subject; the returned value is not read.
-        Dim kk As Long = AppPaths.MailTo("" & LinkLabel2.Text & "?Subject=" & Application.ProductName, "", "")
+        ' subject.
+        AppPaths.MailTo("" & LinkLabel2.Text & "?Subject=" & Application.ProductName, "", "")
 
     End Sub
 

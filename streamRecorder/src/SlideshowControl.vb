@@ -61,13 +61,13 @@ Public Class SlideshowControl
                     ' The "l.png" copy is written last for each item, so finding it means the item
                     ' was already done.
                     If System.IO.File.Exists(AppConstants.cover_directory & CType(Me.list.list.Item(i), stream).uid & "l.png") Then
-                        GoTo line2
+                        GoTo nextItem
                     End If
 
                 End If
 
                 If CType(Me.list.list.Item(i), stream).imgURL.Length = 0 Then
-                    GoTo line2
+                    GoTo nextItem
                 End If
 
                 Dim bmp As Bitmap
@@ -100,12 +100,12 @@ Public Class SlideshowControl
             Catch es As Exception
             End Try
 ' Skipped or failed items still advance the index, so the progress bar jumps past them.
-line2:
+nextItem:
         Next
         RaiseCompleted()
 
     End Sub
-    Private Sub del(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
+    Private Sub SimpleButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         ' Stop only stops a download that is still running; a finished one has raised Completed.
         If Me.job Is Nothing OrElse Not Me.job.IsAlive Then Exit Sub
         Me.job.Abort()

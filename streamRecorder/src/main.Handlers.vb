@@ -127,13 +127,12 @@ Partial Public Class main
 
 
     Public Sub addItemProc(ByVal mytitle As String, ByVal mySWFURL As String, ByVal myLink As String, ByVal myPageURL As String, ByVal myplaypath As String, ByVal myLang As String, ByVal myXtra As String, ByVal SwfVfy As String, ByVal description As String, ByVal imgURL As String, ByVal uid As String, ByVal inFav As Boolean)
-        Dim mynode As TreeListNode = Nothing
         With Me.GetStreamList()
             ' Column order is title, language, uid. Every handler finds the stream through
             ' Item(2), so the uid must stay in the third column.
-            Dim node As TreeListNode = .AppendNode(New Object() {mytitle, myLang, uid}, mynode)
+            Dim node As TreeListNode = .AppendNode(New Object() {mytitle, myLang, uid}, Nothing)
 
-            node.ImageIndex = CInt(ApplicationHelpers.GetOrAddImageIndex(1, GetIconImageList(), CStr(node.Item(2))))
+            node.ImageIndex = ApplicationHelpers.GetOrAddImageIndex(1, GetIconImageList(), CStr(node.Item(2)))
             node.SelectImageIndex = node.ImageIndex
         End With
 
@@ -270,13 +269,12 @@ Partial Public Class main
         Try
 
             Me._isLoadingStream = True
-            Dim pxNode As DevExpress.XtraTreeList.TreeList = Me.GetStreamList()
-            If pxNode.Selection(0) Is Nothing Then Exit Sub
-            selectedNode = pxNode.Selection(0)
+            If Me.GetStreamList().Selection(0) Is Nothing Then Exit Sub
+            selectedNode = Me.GetStreamList().Selection(0)
             ' Set before anything else so a buffering event (state 2) raised while the stream
             ' starts does not redraw the cover images; it is cleared again only when the player
             ' reports state 0 or the user stops the active player at the prompt.
-            Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(pxNode.Selection(0).Item(2)))
+            Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamList().Selection(0).Item(2)))
             ' Every stream that is MMST or MMSH, or every stream when info_VLC_only is set, goes
             ' to the embedded player; all others go to an external process. A link shorter than
             ' four characters makes Substring throw, and the outer Catch then ends the call with
@@ -352,9 +350,8 @@ Partial Public Class main
                 If Not selecteStream Is Nothing Then
                     Dim streamEdit As New editChannel
                     streamEdit.editthisStream(selecteStream)
-                    CType(streamEdit, Form).ShowDialog()
+                    streamEdit.ShowDialog()
                     streamEdit.Dispose()
-                    streamEdit = Nothing
                 End If
             End If
         Catch ex As Exception
@@ -460,7 +457,7 @@ Partial Public Class main
             Me.selectedNode = e.Node
 
             ShowStreamImages(AppConstants.DefaultState.getStreamFromUID(CStr(selectedNode.Item(2))))
-            selectedNode.ImageIndex = CInt(ApplicationHelpers.GetOrAddImageIndex(1, GetIconImageList(), CStr(selectedNode.Item(2))))
+            selectedNode.ImageIndex = ApplicationHelpers.GetOrAddImageIndex(1, GetIconImageList(), CStr(selectedNode.Item(2)))
             selectedNode.SelectImageIndex = selectedNode.ImageIndex
         Catch ex As Exception
 
@@ -616,8 +613,7 @@ Partial Public Class main
     End Sub
 
     Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StreamList.KeyDown
-        Dim key_pressed As Integer = e.KeyCode
-        Select Case key_pressed
+        Select Case e.KeyCode
             Case Keys.Delete
                 DeleteSelectedStream()
             Case Keys.Enter
@@ -690,10 +686,6 @@ Partial Public Class main
         Try
 
             doc.Load(AppConstants.configfile)
-            Dim nodes As XmlNodeList = doc.GetElementsByTagName("channel")
-
-            Dim num_channels As Integer = nodes.Count()
-
             ' Any failure here, whether a missing or unreadable file, no "return" element or a
             ' non-integer version, ends in frmNoConfigFile.
             Dim version As Integer = CInt(doc.DocumentElement.GetElementsByTagName("return")(0).InnerText)
@@ -719,15 +711,9 @@ Partial Public Class main
 
 
     Private Sub ShowRecordSchedule()
-        Dim tsEdit As recordSchedule
-        If Not selectedNode Is Nothing Then
-
-        End If
-        tsEdit = New recordSchedule
-
-        CType(tsEdit, Form).ShowDialog()
+        Dim tsEdit As New recordSchedule
+        tsEdit.ShowDialog()
         tsEdit.Dispose()
-        tsEdit = Nothing
     End Sub
 
     Private Sub OnScheduleClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItem.Click, SettingsMenuItem.Click
@@ -752,7 +738,7 @@ Partial Public Class main
         ElseIf e.Link.ItemName = "schedRecord" Then
             ShowRecordSchedule()
         ElseIf e.Link.ItemName = "updateXMLFile" Then
-            Dim sstate As Long = AppPaths.LaunchFile(AppConstants.updateURL, AppConstants.updateURL, String.Empty)
+            AppPaths.LaunchFile(AppConstants.updateURL, AppConstants.updateURL, String.Empty)
         ElseIf e.Link.ItemName = "updateEpg" Then
             _sidePanel.getBands()
         End If

@@ -820,7 +820,6 @@ Partial Class main
         InfoComboBox.Items.Add(StringTable.GetString(1064333785))
         Dim lastVersion As String
         Dim culture As System.Globalization.CultureInfo
-        Dim result As Long
         ' Several specific cultures share one region, such as en-US and es-US. The
         ' StringCollection keeps each English region name only once.
         For Each culture In cultures
@@ -838,7 +837,7 @@ Partial Class main
         ' that value, not on every start.
         If lastVersion <> StringTable.GetString(1064332636) Then
             AppPaths.WriteSetting(StringTable.GetString(1064332667), StringTable.GetString(1064332616), StringTable.GetString(1064332636))
-            result = AppPaths.LaunchFile(StringTable.GetString(1064332579), String.Empty, String.Empty)
+            AppPaths.LaunchFile(StringTable.GetString(1064332579), String.Empty, String.Empty)
         End If
         ApplySettings()
         CheckForUpdates()
@@ -859,7 +858,6 @@ Partial Class main
             ' Any failure, whether load, missing element or non-numeric version, is swallowed and
             ' the check simply does nothing.
             doc.Load(StringTable.GetString(1064332773))
-            Dim count As Integer = doc.GetElementsByTagName(StringTable.GetString(1064332709)).Count
             Dim version As Integer = CInt(doc.DocumentElement.GetElementsByTagName(StringTable.GetString(1064332726))(0).InnerText)
             ' Any difference opens the dialog, whether the remote number is higher or lower.
             If AppConstants.StreamListVersion <> version Then

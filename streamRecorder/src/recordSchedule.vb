@@ -40,7 +40,7 @@ Public Class recordSchedule
         Me.Close()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
+    Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
         Me.Close()
     End Sub
 
@@ -71,17 +71,17 @@ Public Class recordSchedule
 
         loadListFormat()
 
-        Dim cannal As stream
+        Dim channel As stream
         For i As Integer = 0 To AppConstants.DefaultState.list.Count - 1
             comboChannel.Items.Add(CType(AppConstants.DefaultState.list(i), stream).title)
         Next
 
         ' This needs at least one selected row in the main stream tree. Column 2 of that row is
         ' read as the stream UID.
-        cannal = AppConstants.DefaultState.getStreamFromUID(CStr(My.Forms.main.GetStreamList().Selection(0)(2)))
+        channel = AppConstants.DefaultState.getStreamFromUID(CStr(My.Forms.main.GetStreamList().Selection(0)(2)))
         ' comboChannel is a DropDownList, so setting Text selects the matching item. That raises
         ' SelectedIndexChanged, which fills txtTitle.
-        comboChannel.Text = cannal.title
+        comboChannel.Text = channel.title
         ' DefaultDuration must lie within 1 to 360, the Minimum and Maximum of both spinners, or
         ' the assignment throws.
         nowMinute.Value = AppConstants.DefaultDuration
@@ -140,7 +140,6 @@ Public Class recordSchedule
         imgLst.Add(System.Drawing.SystemIcons.Information)
         Me.idealFormatInfo.Add(18, StringTable.GetString(1064327500))
         imgLst.Add(System.Drawing.SystemIcons.Information)
-        imgLst = Nothing
 
         ' This replaces the designer's limit of 100.
         ComboFormat.MaxDropDownItems = 6
@@ -347,7 +346,7 @@ Public Class recordSchedule
             videoSettingsCtl.PopulateLists()
         End If
     End Sub
-    Private Sub videoSettingsCtl_CloseLecteur() Handles videoSettingsCtl.Saved
+    Private Sub videoSettingsCtl_Saved() Handles videoSettingsCtl.Saved
         Me.Width = 477
     End Sub
 
@@ -355,7 +354,7 @@ Public Class recordSchedule
     ''' Re-applies the selected preset and redraws, so the owner-drawn info lines show the edited
     ''' settings.
     ''' </summary>
-    Private Sub ComboFormat_Click() Handles videoSettingsCtl.Changed
+    Private Sub videoSettingsCtl_Changed() Handles videoSettingsCtl.Changed
         ConversionPresets.ApplyPreset(ComboFormat.Text)
         ComboFormat.Refresh()
     End Sub

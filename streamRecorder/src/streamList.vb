@@ -3,7 +3,6 @@ Public Class streamList
 
     Public Sub add(ByVal mytitle As String, ByVal mySWFURL As String, ByVal myLink As String, ByVal myPageURL As String, ByVal myplaypath As String, ByVal myLang As String, ByVal myXtra As String, ByVal SwfVfy As String, ByVal description As String, ByVal inURLimg As String, ByVal inUID As String, ByVal inFavorite As Boolean)
         Dim inStream As New stream
-        Dim myUID As Guid
         inStream.title = mytitle
         inStream.swfURL = mySWFURL
         inStream.link = myLink
@@ -16,8 +15,7 @@ Public Class streamList
         inStream.imgURL = inURLimg
         inStream.favorite = inFavorite
         If inUID.Length = 0 Then
-            myUID = Guid.NewGuid
-            inStream.uid = myUID.ToString
+            inStream.uid = Guid.NewGuid.ToString
         Else
             inStream.uid = inUID
         End If

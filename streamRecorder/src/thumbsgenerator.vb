@@ -13,7 +13,7 @@ Public Class thumbsgenerator
         If Me.thumbsgeneratorPanCtl IsNot Nothing Then Me.thumbsgeneratorPanCtl.StartDownload(AppConstants.DefaultState, False)
     End Sub
 
-    Private Sub cozCloseCallBack() Handles thumbsgeneratorPanCtl.Completed
+    Private Sub thumbsgeneratorPanCtl_Completed() Handles thumbsgeneratorPanCtl.Completed
         Me.Close()
     End Sub
 End Class

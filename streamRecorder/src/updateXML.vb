@@ -220,18 +220,18 @@ Public Class updateXML
             Return True
 
         Catch ex As Exception
-            ' Save errors are shown in a message box; btnUpdate_Click then stops.
+            ' Save errors are shown in a message box; UpdateButton_Click then stops.
             MsgBox(ex.Message.ToString())
             Return False
         End Try
 
     End Function
 
-    Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         Me.Close()
     End Sub
 
-    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateButton.Click
+    Private Sub UpdateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateButton.Click
 
         If Not saveLibrary() Then Exit Sub
         ' Val returns 0 for non-numeric text, so the stored version is 0 if the label was never
@@ -272,7 +272,7 @@ Public Class updateXML
         Me.Close()
     End Sub
     Private WithEvents thumbsgeneratorPanCtl As SlideshowControl
-    Private Sub updateXML_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ChannelPanel.Paint
+    Private Sub ChannelPanel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ChannelPanel.Paint
 
     End Sub
 End Class
