@@ -40,9 +40,8 @@ Partial Public Class FFConverter
     ''' name". The API also needs the file to exist.
     ''' </summary>
     Private Function GetShortPathName(ByVal path As String, ByVal size As PathBufferSize) As String
-        Dim result As Integer
         Dim buffer As New StringBuilder(size)
-        result = GetShortPathName(path, buffer, size)
+        GetShortPathName(path, buffer, size)
         Return buffer.ToString()
     End Function
 
@@ -88,9 +87,9 @@ Partial Public Class FFConverter
         ' For example, 30 s elapsed at second 60 of 600 gives 30 / 60 × 540 =
         ' 270 s left. Running past the total would go negative, so the result
         ' is clamped to 0.
-        If currentSecond - 0 > 0 Then
-            estimate = estimate / (currentSecond - 0)
-            estimate = estimate * (totalSecondsFilm - (currentSecond - 0))
+        If currentSecond > 0 Then
+            estimate = estimate / (currentSecond)
+            estimate = estimate * (totalSecondsFilm - (currentSecond))
             remainingSeconds = estimate
             If remainingSeconds < 0 Then remainingSeconds = 0
         Else
@@ -124,9 +123,6 @@ Partial Public Class FFConverter
 
     Private Sub RunnerFFmpeg()
         Try
-            Dim tmp As FileStream
-            Dim tmp_FileStream As FileStream
-
             Dim commandLine As String
             Dim ffmpegPath As String
             Dim inShortPath As String
@@ -147,7 +143,7 @@ Partial Public Class FFConverter
             Dim percentage As Integer
             Try
                 ffmpegPath = ResourceStrings.GetString(1064336040)
-                inShortPath = GetShortPathName(mInFileName, CType(256, PathBufferSize))
+                inShortPath = GetShortPathName(mInFileName, PathBufferSize.Standard)
                 If inShortPath = String.Empty Then
                     inShortPath = mInFileName
                 End If
@@ -162,16 +158,13 @@ Partial Public Class FFConverter
                 ' the name is already taken, mOutFileName is replaced and callers see the new
                 ' name.
                 If Not File.Exists(mOutFileName) Then
-                    tmp = File.Create(mOutFileName)
-                    tmp.Close()
+                    File.Create(mOutFileName).Close()
                 Else
                     mOutFileName = ShellHelper.NextAvailableFileName(mOutFileName, String.Empty)
-
-                    tmp_FileStream = File.Create(mOutFileName)
-                    tmp_FileStream.Close()
+                    File.Create(mOutFileName).Close()
                 End If
 
-                outShortPath = GetShortPathName(mOutFileName, CType(256, PathBufferSize))
+                outShortPath = GetShortPathName(mOutFileName, PathBufferSize.Standard)
                 If outShortPath = String.Empty Then
                     outShortPath = mOutFileName
                 End If

@@ -33,9 +33,8 @@ Public Class RTMPdownloader
             ByVal lpszLongPath As System.Text.StringBuilder, ByVal lngBuffer As Integer) As Integer
 
     Private Function GetShortPath(ByVal e As String, ByVal bufferSize As Long) As String
-        Dim result As Integer
         Dim sb As New System.Text.StringBuilder(CInt(bufferSize))
-        result = GetShortPathName(e, sb, bufferSize)
+        GetShortPathName(e, sb, bufferSize)
         Return sb.ToString
     End Function
 
@@ -54,9 +53,8 @@ Public Class RTMPdownloader
         End Try
     End Sub
 
-    Private Shadows Function CalculerSSDepuisSSMMHH(ByVal e As String) As Integer
-        Dim ins As String = e
-        Dim l1 As String() = ins.Split(New Char() {CChar(":")})
+    Private Function CalculerSSDepuisSSMMHH(ByVal e As String) As Integer
+        Dim l1 As String() = e.Split(New Char() {CChar(":")})
         Dim hours As String = l1(0)
         Dim minutes As String = l1(1)
         Dim secs As String = l1(2)
@@ -76,32 +74,25 @@ Public Class RTMPdownloader
         On Error Resume Next
     End Sub
 
-    Private Shadows Sub download()
+    Private Sub download()
         Try
             Dim commande As String
             Dim commandePath As String
             Dim mOutFile As String
-            Dim mInRTMPdykURL As String
-            Dim fs As System.IO.FileStream
-            Dim f As System.IO.FileStream
             Dim ts As String
 
 
             commandePath = "rtmpdump.exe"
 
-            mInRTMPdykURL = mInRTMPURL
-
             If Not (System.IO.File.Exists(mOutFileName)) Then
-                fs = System.IO.File.Create(mOutFileName)
-                fs.Close()
+                System.IO.File.Create(mOutFileName).Close()
             Else
                 mOutFileName = ShellHelper.NextAvailableFileName(mOutFileName, String.Empty)
-                f = System.IO.File.Create(mOutFileName)
-                f.Close()
+                System.IO.File.Create(mOutFileName).Close()
             End If
 
 
-            mOutFile = GetShortPath(mOutFileName, 256)
+            mOutFile = GetShortPath(mOutFileName, PathBufferSize.Standard)
             If mOutFile = String.Empty Then
                 mOutFile = mOutFileName
             End If
@@ -144,9 +135,9 @@ Public Class RTMPdownloader
 
                         Dim fRemainingSeconds As Double = elapsedSeconds
                         Dim mRemainingSeconds As Long
-                        If intTIME - 0 > 0 Then
-                            fRemainingSeconds = fRemainingSeconds / (intTIME - 0)
-                            fRemainingSeconds = fRemainingSeconds * (mDuration - (intTIME - 0))
+                        If intTIME > 0 Then
+                            fRemainingSeconds = fRemainingSeconds / (intTIME)
+                            fRemainingSeconds = fRemainingSeconds * (mDuration - (intTIME))
                             mRemainingSeconds = fRemainingSeconds
                             If mRemainingSeconds < 0 Then mRemainingSeconds = 0
                         Else

@@ -38,7 +38,7 @@ Public Module ShellHelper
 End Module
 
 ''' <summary>
-''' The buffer length FFConverter gives GetShortPathName.
+''' The buffer length FFConverter and RTMPdownloader give GetShortPathName.
 ''' </summary>
 Public Enum PathBufferSize As Integer
     Standard = 256
