@@ -7,7 +7,7 @@ Public Module DialogTests
 
     Public Sub TestEditChannelAddsThenEdits()
         Dim window As main = MainWindow()
-        window.GetInfoComboBox().Text = "France"
+        window.GetLanguageFilter().Text = "France"
         Dialogs.OnNext(Sub(f)
                            Dim d As editChannel = CType(f, editChannel)
                            d.TitleBox.Text = "Added"
@@ -15,13 +15,13 @@ Public Module DialogTests
                            d.LinkBox.Text = "rtmp://127.0.0.1/live/added"
                            d.OkButton.PerformClick()
                        End Sub)
-        window.GetMenuButton().PerformClick()
+        window.GetAddStreamToolbarButton().PerformClick()
         Dim added As stream = CType(AppConstants.DefaultState.list(AppConstants.DefaultState.list.Count - 1), stream)
         Check(added.title = "Added" AndAlso added.link = "rtmp://127.0.0.1/live/added" AndAlso added.uid.Length > 0, "the new stream is in the list")
-        Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = window.GetStreamList().Nodes.First(Function(n) CStr(n(2)) = added.uid)
+        Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = window.GetStreamTree().Nodes.First(Function(n) CStr(n(2)) = added.uid)
         Check(CStr(node(0)) = "Added" AndAlso CStr(node(1)) = "France", "and in the tree")
 
-        window.GetStreamList().FocusedNode = node
+        window.GetStreamTree().FocusedNode = node
         Dim shown As String = Nothing
         Dialogs.OnNext(Sub(f)
                            Dim d As editChannel = CType(f, editChannel)
@@ -32,7 +32,7 @@ Public Module DialogTests
                        End Sub)
         window.GetEditSourceMenuItem().PerformClick()
         Check(shown = "Added" AndAlso added.title = "Edited" AndAlso added.favorite, "the stream is edited")
-        Check(window.GetStreamList().Nodes.Any(Function(n) CStr(n(2)) = added.uid AndAlso CStr(n(0)) = "Edited"), "its row is edited")
+        Check(window.GetStreamTree().Nodes.Any(Function(n) CStr(n(2)) = added.uid AndAlso CStr(n(0)) = "Edited"), "its row is edited")
     End Sub
 
     Public Sub TestOptionsExportAndThumbnails()
@@ -93,7 +93,7 @@ Public Module DialogTests
         window.GetRefreshSourceButton().PerformClick()
         Check(Not canUpdate AndAlso Dialogs.Seen.Count = 2 AndAlso AppConstants.DefaultState Is before, "a half-read library can't replace the list")
         IO.File.WriteAllText(folder & "tmpLibrary.xml", "<data><version>7</version><date>2024-01-01</date>" & entries & "</data>")
-        window.GetInfoComboBox().Text = "Germany"
+        window.GetLanguageFilter().Text = "Germany"
         Dialogs.OnNext(Sub(f) f.BeginInvoke(New MethodInvoker(Sub() CType(f, updateXML).UpdateButton.PerformClick())))
         Dialogs.Reply(DialogResult.Yes)
         window.GetRefreshSourceButton().PerformClick()
@@ -102,7 +102,7 @@ Public Module DialogTests
         library.Load(AppConstants.libraryFile)
         Check(library.GetElementsByTagName("stream").Count = 3 AndAlso AppConstants.StreamListVersion = 7, "the library is saved")
         Check(AppConstants.DefaultState.list.Count = 3 AndAlso CType(AppConstants.DefaultState.list(2), stream).title = "Three", "it is the channel list")
-        Check(window.GetStreamList().Nodes.Select(Function(n) CStr(n(0))).SequenceEqual({"One", "Two", "Three"}), "the tree shows it")
+        Check(window.GetStreamTree().Nodes.Select(Function(n) CStr(n(0))).SequenceEqual({"One", "Two", "Three"}), "the tree shows it")
         Check(IO.File.Exists(AppConstants.cover_directory & "uid-Three" & "l.png"), "the slideshow makes the thumbnails")
     End Sub
 
@@ -114,7 +114,7 @@ Public Module DialogTests
             "SWFObjectSecond.addParam", ".addVariablestreamURL=rtmp://127.0.0.1/live/second&streamPage?i=12&.addVariable",
             "SWFObjectThird.addVariable"})
         Dim count As Integer = AppConstants.DefaultState.list.Count
-        Dim nodes As Integer = window.GetStreamList().Nodes.Count
+        Dim nodes As Integer = window.GetStreamTree().Nodes.Count
         ' The file dialog is answered after this answer returns: the answering timer can't
         ' fire again while it runs.
         Dialogs.OnNext(Sub(f) f.BeginInvoke(Sub()
@@ -124,7 +124,7 @@ Public Module DialogTests
                                                 f.Close()
                                             End Sub))
         window.GetFileNavItem().PerformClick()
-        Check(AppConstants.DefaultState.list.Count = count + 2 AndAlso window.GetStreamList().Nodes.Count = nodes + 2, "two streams are imported, none from a last line without its variables")
+        Check(AppConstants.DefaultState.list.Count = count + 2 AndAlso window.GetStreamTree().Nodes.Count = nodes + 2, "two streams are imported, none from a last line without its variables")
         Dim first As stream = CType(AppConstants.DefaultState.list(count), stream)
         Check(first.title = "First" AndAlso first.link = "rtmp://127.0.0.1/live/first" AndAlso first.swfURL = "http://127.0.0.1/p.swf" AndAlso first.pageURL = "11", "with their fields")
         Check(CType(AppConstants.DefaultState.list(count + 1), stream).title = "Second", "the second one")
@@ -180,7 +180,7 @@ Public Module DialogTests
                            shown = TypeOf f Is About
                            CType(f, About).OK_Button.PerformClick()
                        End Sub)
-        window.GetSourceButton().PerformClick()
+        window.GetAboutToolbarButton().PerformClick()
         Check(shown, "About shown from the ribbon's About item")
         Check(Not Global.streamRecorder.My.MyProject.Forms.About.Visible, "OK closes About")
     End Sub

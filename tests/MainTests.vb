@@ -24,12 +24,12 @@ Public Module MainTests
         Check(w.Visible, "the window is shown")
         Check(Dialogs.Seen.Count >= 2 AndAlso Dialogs.Seen(0).StartsWith("frmNoConfigFile"), "frmNoConfigFile first: " & String.Join("|", Dialogs.Seen))
         Check(Dialogs.Seen.Skip(1).Any(Function(s) Not s.StartsWith("frmNoConfigFile")), "then the load error box")
-        Check(w.GetStreamList().Nodes.Count = 0 AndAlso AppConstants.DefaultState.list.Count = 0, "nothing loaded")
+        Check(w.GetStreamTree().Nodes.Count = 0 AndAlso AppConstants.DefaultState.list.Count = 0, "nothing loaded")
         ' The stream nav item with no stream selected yet does nothing (and doesn't throw).
         w.GetStreamNavItem().PerformClick()
         Check(IO.Directory.Exists(AppConstants.cover_directory), "cover folder made")
         Check(w.GetSplitContainer().Panel2.Controls.OfType(Of DownloadListControl)().Any(), "recordings panel")
-        Check(w.GetInfoComboBox().Items.Contains("Germany") AndAlso w.GetInfoComboBox().Text = StringTable.GetString(1064332663), "filter combo: " & w.GetInfoComboBox().Text)
+        Check(w.GetLanguageFilter().Items.Contains("Germany") AndAlso w.GetLanguageFilter().Text = StringTable.GetString(1064332663), "filter combo: " & w.GetLanguageFilter().Text)
         Check(AppPaths.ReadSetting(StringTable.GetString(1064332667), StringTable.GetString(1064332616), "") = StringTable.GetString(1064332636), "first-run setting stored")
     End Sub
 
@@ -37,9 +37,9 @@ Public Module MainTests
     ' exit, validated at the next start.
     Public Sub TestChannelListEditFilterDeleteSaveAndRestart()
         Dim w As main = MainWindow()
-        Dim tree = w.GetStreamList()
+        Dim tree = w.GetStreamTree()
         Dim before As Integer = AppConstants.DefaultState.list.Count
-        w.GetInfoComboBox().SelectedItem = "Iceland"
+        w.GetLanguageFilter().SelectedItem = "Iceland"
         Check(tree.Nodes.Count = 0, "no Iceland stream yet")
         AddThroughDialog(w, "Alpha", "rtmp://127.0.0.1/live/a", "Iceland", "")
         AddThroughDialog(w, "Beta", "rtmp://127.0.0.1/live/b", "Iceland", "")
@@ -55,23 +55,23 @@ Public Module MainTests
         Check(Rows(w) = "Alpha 2/Iceland,Beta/Iceland", "edited, tree refreshed for the filter: " & Rows(w))
 
         tree.FocusedNode = NodeOf(w, "Beta")
-        w.GetCutMenuItem().PerformClick()
+        w.GetFavoriteMenuItem().PerformClick()
         Check(NodeOf(w, "Beta").ImageIndex = 0 AndAlso StreamOf("Beta").favorite, "favourite icon")
-        w.GetAutoScrollCheck().Checked = True
+        w.GetFavoritesOnlyCheck().Checked = True
         Check(Rows(w) = "Beta/Iceland", "favourites only: " & Rows(w))
         tree.FocusedNode = NodeOf(w, "Beta")
-        w.GetStopMenuItem().PerformClick()
+        w.GetUnfavoriteMenuItem().PerformClick()
         Check(tree.Nodes.Count = 0 AndAlso Not StreamOf("Beta").favorite, "unfavourited leaves the favourites view")
-        w.GetAutoScrollCheck().Checked = False
+        w.GetFavoritesOnlyCheck().Checked = False
 
-        w.GetInfoComboBox().SelectedItem = "Nepal"
+        w.GetLanguageFilter().SelectedItem = "Nepal"
         Check(Rows(w) = "Gamma/Nepal", "language filter: " & Rows(w))
         tree.FocusedNode = NodeOf(w, "Gamma")
         tree.PerformKeyDown(Keys.Delete)
         Check(tree.Nodes.Count = 0 AndAlso StreamOf("Gamma") Is Nothing, "Del removes")
         tree.PerformKeyDown(Keys.Delete)
         Check(AppConstants.DefaultState.list.Count = before + 2, "Del with nothing selected does nothing")
-        w.GetInfoComboBox().SelectedItem = "Iceland"
+        w.GetLanguageFilter().SelectedItem = "Iceland"
         tree.FocusedNode = NodeOf(w, "Beta")
         w.GetRemoveSourceMenuItem().PerformClick()
         Check(Rows(w) = "Alpha 2/Iceland" AndAlso AppConstants.DefaultState.list.Count = before + 1, "menu removes: " & Rows(w))
@@ -115,18 +115,18 @@ Public Module MainTests
             AddThroughDialog(w, "Covered", "rtmp://127.0.0.1/live/c", "Italy", "http://127.0.0.1:" & port & "/cover.png")
             AddThroughDialog(w, "Plain", "rtmp://127.0.0.1/live/p", "Italy", "")
             Dim covered As stream = StreamOf("Covered"), plain As stream = StreamOf("Plain")
-            w.GetStreamList().FocusedNode = NodeOf(w, "Covered")
+            w.GetStreamTree().FocusedNode = NodeOf(w, "Covered")
             Check(coverHits = 1, "cover requested once: " & coverHits)
             Check(IO.File.Exists(AppConstants.cover_directory & covered.uid & ".jpg") AndAlso IO.File.Exists(AppConstants.cover_directory & covered.uid & "large.jpg"), "cover cached")
             Dim shown As Bitmap = CType(w.GetPreviewPicture().BackgroundImage, Bitmap)
-            Check(shown.Size = New Size(246, 178) AndAlso w.GetStopPicture().BackgroundImage.Size = New Size(240, 172), "cover sizes")
+            Check(shown.Size = New Size(246, 178) AndAlso w.GetCoverPicture().BackgroundImage.Size = New Size(240, 172), "cover sizes")
             Check(shown.GetPixel(123, 60).R > 200 AndAlso shown.GetPixel(123, 60).G < 60, "the served picture is shown")
             Check(NodeOf(w, "Covered").ImageIndex > 1, "the tree icon is the cached cover")
 
-            w.GetStreamList().FocusedNode = NodeOf(w, "Plain")
+            w.GetStreamTree().FocusedNode = NodeOf(w, "Plain")
             Check(w.GetPreviewPicture().BackgroundImage IsNot shown AndAlso w.GetPreviewPicture().BackgroundImage.Size = New Size(246, 178), "placeholder cover shown")
             Check(Not IO.File.Exists(AppConstants.cover_directory & plain.uid & ".jpg") AndAlso NodeOf(w, "Plain").ImageIndex = 1, "placeholder not cached")
-            w.GetStreamList().FocusedNode = NodeOf(w, "Covered")
+            w.GetStreamTree().FocusedNode = NodeOf(w, "Covered")
             Check(coverHits = 1 AndAlso CType(w.GetPreviewPicture().BackgroundImage, Bitmap).GetPixel(123, 60).R > 200, "second time from the cache")
         Finally
             listener.Close()
@@ -146,7 +146,7 @@ Public Module MainTests
                                                                             End Sub)
         AddThroughDialog(w, "Odd", "rtmp://127.0.0.1/live/odd", "Spain", "", Sub(d) d.SwfVfyBox.Text = "1")
         AddThroughDialog(w, "Short", "mms", "Spain", "")
-        Dim tree = w.GetStreamList()
+        Dim tree = w.GetStreamTree()
 
         ' With no active player, selecting the stream plays it; while it plays, playing again
         ' asks first (answered No here).
@@ -156,8 +156,8 @@ Public Module MainTests
         tree.PerformKeyDown(Keys.Enter)
         Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is first AndAlso w.isPLaying, "asks while one plays")
         Check(WaitFor(Function() w.GetMessageItem().Caption = "plays", 2000), "status plays: " & w.GetMessageItem().Caption)
-        Check(WaitFor(Function() w.GetLoadingTitleLabel().Text = "00:01", 3000), "counter moves: " & w.GetLoadingTitleLabel().Text)
-        Check(w.GetLoadingDetailLabel().Text = StringTable.GetString(1064333057), "live: no remaining time")
+        Check(WaitFor(Function() w.GetElapsedLabel().Text = "00:01", 3000), "counter moves: " & w.GetElapsedLabel().Text)
+        Check(w.GetRemainingLabel().Text = StringTable.GetString(1064333057), "live: no remaining time")
         ClickOn(w.GetStatusPicture())
         Check(Not w.isPLaying AndAlso WaitFor(Function() w.GetMessageItem().Caption = "stopped", 2000), "play/stop stops")
 
@@ -204,15 +204,15 @@ Public Module MainTests
         AppConstants.DefaultState.add("C", "", "rtmp://c", "", "", "germany", "", "", "", "", "c", True)
         AppConstants.DefaultState.add("D", "", "rtmp://d", "", "", "France", "", "", "", "", "d", True)
         Dim shown = Function(filter As String, favOnly As Boolean) As String
-                        w.GetAutoScrollCheck().Checked = favOnly
-                        w.GetInfoComboBox().Text = filter
+                        w.GetFavoritesOnlyCheck().Checked = favOnly
+                        w.GetLanguageFilter().Text = filter
                         w.updateSelection()
-                        Return String.Join(",", w.GetStreamList().Nodes.Select(Function(n) CStr(n(0))))
+                        Return String.Join(",", w.GetStreamTree().Nodes.Select(Function(n) CStr(n(0))))
                     End Function
         Check(shown("Germany", False) = "A,B", "exact language")
         Check(shown("Germany", True) = "A", "favourites of the language")
         Check(shown(StringTable.GetString(1064332663), False) = "", "the show-all entry matches no language")
-        w.GetAutoScrollCheck().Checked = False
+        w.GetFavoritesOnlyCheck().Checked = False
     End Sub
 
     ' getStreamFromUID: the first stream with the uid, Nothing for none; an empty uid gets a GUID.
@@ -252,8 +252,8 @@ Public Module MainTests
     Public Sub TestPlayerStateRules()
         Dim w As main = MainWindow()
         AddThroughDialog(w, "Rules", "mmsh://127.0.0.1/rules", "Peru", "")
-        w.GetInfoComboBox().SelectedItem = "Peru"
-        w.GetStreamList().FocusedNode = NodeOf(w, "Rules")
+        w.GetLanguageFilter().SelectedItem = "Peru"
+        w.GetStreamTree().FocusedNode = NodeOf(w, "Rules")
         Check(w.isPLaying, "plays")
         Dim state As MethodInfo = GetType(main).GetMethod("OnPlayerStateChanged", BindingFlags.NonPublic Or BindingFlags.Instance)
         state.Invoke(w, New Object() {3})
@@ -268,7 +268,7 @@ Public Module MainTests
         ClickOn(w.GetStatusPicture())
         Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is closed AndAlso Not w.isPLaying, "active, not playing: play/stop asks")
         state.Invoke(w, New Object() {0})
-        w.GetStreamList().PerformKeyDown(Keys.Enter)
+        w.GetStreamTree().PerformKeyDown(Keys.Enter)
         Check(w.myPlayer IsNot closed AndAlso w.isPLaying, "after a stop, play starts again")
         ClickOn(w.GetStatusPicture())
         Check(Not w.isPLaying, "stopped")
@@ -292,11 +292,11 @@ Public Module MainTests
     End Sub
 
     Private Function Rows(ByVal w As main) As String
-        Return String.Join(",", w.GetStreamList().Nodes.Select(Function(n) CStr(n(0)) & "/" & CStr(n(1))))
+        Return String.Join(",", w.GetStreamTree().Nodes.Select(Function(n) CStr(n(0)) & "/" & CStr(n(1))))
     End Function
 
     Private Function NodeOf(ByVal w As main, ByVal title As String) As TreeListNode
-        Return w.GetStreamList().Nodes.FirstOrDefault(Function(n) CStr(n(0)) = title)
+        Return w.GetStreamTree().Nodes.FirstOrDefault(Function(n) CStr(n(0)) = title)
     End Function
 
     Private Function StreamOf(ByVal title As String) As stream

@@ -50,7 +50,7 @@ Public Module RecordTests
         AppConstants.DefaultState.add("Rec", "", link, "", "", "", "", "", "", "", "", False)
         Dim channel As stream = CType(AppConstants.DefaultState.list(AppConstants.DefaultState.list.Count - 1), stream)
         window.addItemProc(channel.title, "", channel.link, "", "", "", "", "", "", "", channel.uid, False)
-        window.GetStreamList().FocusedNode = window.GetStreamList().Nodes(window.GetStreamList().Nodes.Count - 1)
+        window.GetStreamTree().FocusedNode = window.GetStreamTree().Nodes(window.GetStreamTree().Nodes.Count - 1)
     End Sub
 
     ''' <summary>Opens the schedule dialog as main does, sets it with setUp and presses its record button.</summary>

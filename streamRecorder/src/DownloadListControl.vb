@@ -21,8 +21,8 @@ Public Class DownloadListControl
     ''' </summary>
     Public Sub searchCurStream()
         getBands()
-        If My.Forms.main.GetStreamList().Selection.Count = 0 Then Exit Sub
-        Dim uid As String = CStr(My.Forms.main.GetStreamList().Selection(0)(2))
+        If My.Forms.main.GetStreamTree().Selection.Count = 0 Then Exit Sub
+        Dim uid As String = CStr(My.Forms.main.GetStreamTree().Selection(0)(2))
         For i As Integer = AppConstants.Recorders.Count - 1 To 0 Step -1
             If CType(AppConstants.Recorders(i), recordUnit).channel.uid = uid Then
                 viewDownload.FocusedNode = viewDownload.Nodes(i)

@@ -23,21 +23,21 @@ Partial Public Class main
         Dim SuperToolTip5 As DevExpress.Utils.SuperToolTip = New DevExpress.Utils.SuperToolTip()
         Dim ToolTipTitleItem5 As DevExpress.Utils.ToolTipTitleItem = New DevExpress.Utils.ToolTipTitleItem()
         Dim ToolTipItem5 As DevExpress.Utils.ToolTipItem = New DevExpress.Utils.ToolTipItem()
-        Me.SetHideTimer(New System.Windows.Forms.Timer(Me.components))
+        Me.SetPendingActionTimer(New System.Windows.Forms.Timer(Me.components))
         Me.SetHideFileProgressBar(New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar())
         Me.SetRecorderProgressBar(New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar())
         Me.SetPlaylistProgressBar(New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar())
         Me.SetMainRibbon(New DevExpress.XtraBars.Ribbon.RibbonControl())
-        Me.SetMenuButton(New DevExpress.XtraBars.BarButtonItem())
-        Me.SetStartButton(New DevExpress.XtraBars.BarButtonItem())
-        Me.SetSourceButton(New DevExpress.XtraBars.BarButtonItem())
+        Me.SetAddStreamToolbarButton(New DevExpress.XtraBars.BarButtonItem())
+        Me.SetOptionsToolbarButton(New DevExpress.XtraBars.BarButtonItem())
+        Me.SetAboutToolbarButton(New DevExpress.XtraBars.BarButtonItem())
         Me.SetRefreshSourceButton(New DevExpress.XtraBars.BarButtonItem())
         Me.SetCloseSourceButton(New DevExpress.XtraBars.BarButtonItem())
         Me.SetImageProcList(New DevExpress.XtraBars.BarListItem())
-        Me.SetDevOptionsButton(New DevExpress.XtraBars.BarButtonItem())
+        Me.SetCheckConnectionButton(New DevExpress.XtraBars.BarButtonItem())
         Me.SetRemoveStreamButton(New DevExpress.XtraBars.BarButtonItem())
         Me.SetRibbonStatusBar(New DevExpress.XtraBars.Ribbon.RibbonStatusBar())
-        Me.SetCloseFileButton(New DevExpress.XtraBars.BarButtonItem())
+        Me.SetRefreshSourceStatusButton(New DevExpress.XtraBars.BarButtonItem())
         Me.SetMessageItem(New DevExpress.XtraBars.BarStaticItem())
         Me.SetTimerItem(New DevExpress.XtraBars.BarStaticItem())
         Me.SetExitButton(New DevExpress.XtraBars.BarButtonItem())
@@ -49,21 +49,21 @@ Partial Public Class main
         Me.SetVideoGroup(New DevExpress.XtraNavBar.NavBarGroup())
         Me.SetGroupContainer(New DevExpress.XtraNavBar.NavBarGroupControlContainer())
         Me.SetMainLayout(New System.Windows.Forms.TableLayoutPanel())
-        Me.SetStreamList(New DevExpress.XtraTreeList.TreeList())
+        Me.SetStreamTree(New DevExpress.XtraTreeList.TreeList())
         Me.SetTitleColumn(New DevExpress.XtraTreeList.Columns.TreeListColumn())
-        Me.SetSortColumn(New DevExpress.XtraTreeList.Columns.TreeListColumn())
-        Me.SetNameColumn(New DevExpress.XtraTreeList.Columns.TreeListColumn())
+        Me.SetLanguageColumn(New DevExpress.XtraTreeList.Columns.TreeListColumn())
+        Me.SetUidColumn(New DevExpress.XtraTreeList.Columns.TreeListColumn())
         Me.SetListMenu(New System.Windows.Forms.ContextMenuStrip(Me.components))
         Me.SetEditSourceMenuItem(New System.Windows.Forms.ToolStripMenuItem())
-        Me.SetExitMenuItem(New System.Windows.Forms.ToolStripMenuItem())
+        Me.SetScheduleMenuItem(New System.Windows.Forms.ToolStripMenuItem())
         Me.SetTraySeparator(New System.Windows.Forms.ToolStripSeparator())
         Me.SetRenameMenuItem(New System.Windows.Forms.ToolStripMenuItem())
         Me.SetRemoveSourceMenuItem(New System.Windows.Forms.ToolStripMenuItem())
         Me.SetEditSeparator(New System.Windows.Forms.ToolStripSeparator())
-        Me.SetCutMenuItem(New System.Windows.Forms.ToolStripMenuItem())
+        Me.SetFavoriteMenuItem(New System.Windows.Forms.ToolStripMenuItem())
         Me.SetCutSeparator(New System.Windows.Forms.ToolStripSeparator())
-        Me.SetStartMenuItem(New System.Windows.Forms.ToolStripMenuItem())
-        Me.SetStopMenuItem(New System.Windows.Forms.ToolStripMenuItem())
+        Me.SetPlayMenuItem(New System.Windows.Forms.ToolStripMenuItem())
+        Me.SetUnfavoriteMenuItem(New System.Windows.Forms.ToolStripMenuItem())
         Me.SetFirstSeparator(New System.Windows.Forms.ToolStripSeparator())
         Me.SetSettingsMenuItem(New System.Windows.Forms.ToolStripMenuItem())
         Me.SetRecordProgressBar(New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar())
@@ -71,10 +71,10 @@ Partial Public Class main
         Me.SetStatusProgressBar(New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar())
         Me.SetIconImageList(New System.Windows.Forms.ImageList(Me.components))
         Me.SetInfoTablePanel(New System.Windows.Forms.TableLayoutPanel())
-        Me.SetInfoComboBox(New System.Windows.Forms.ComboBox())
+        Me.SetLanguageFilter(New System.Windows.Forms.ComboBox())
         Me.SetStatusLabel(New System.Windows.Forms.Label())
         Me.SetButtonsTablePanel(New System.Windows.Forms.TableLayoutPanel())
-        Me.SetAutoScrollCheck(New DevExpress.XtraEditors.CheckEdit())
+        Me.SetFavoritesOnlyCheck(New DevExpress.XtraEditors.CheckEdit())
         Me.SetHiddenNavItem(New DevExpress.XtraNavBar.NavBarItem())
         Me.SetFileGroup(New DevExpress.XtraNavBar.NavBarGroup())
         Me.SetFileNavItem(New DevExpress.XtraNavBar.NavBarItem())
@@ -86,12 +86,12 @@ Partial Public Class main
         Me.SetNavBarItem8(New DevExpress.XtraNavBar.NavBarItem())
         Me.SetPreviewLayout(New System.Windows.Forms.TableLayoutPanel())
         Me.SetControlBarPanel(New System.Windows.Forms.TableLayoutPanel())
-        Me.SetStopPicture(New System.Windows.Forms.PictureBox())
+        Me.SetCoverPicture(New System.Windows.Forms.PictureBox())
         Me.SetStatusPicture(New System.Windows.Forms.PictureBox())
         Me.SetRecordPicture(New System.Windows.Forms.PictureBox())
         Me.SetLoadingPanel(New System.Windows.Forms.TableLayoutPanel())
-        Me.SetLoadingDetailLabel(New System.Windows.Forms.Label())
-        Me.SetLoadingTitleLabel(New System.Windows.Forms.Label())
+        Me.SetRemainingLabel(New System.Windows.Forms.Label())
+        Me.SetElapsedLabel(New System.Windows.Forms.Label())
         Me.SetPreviewPanel(New System.Windows.Forms.Panel())
         Me.SetPreviewPicture(New System.Windows.Forms.PictureBox())
         Me.SetLookAndFeel(New DevExpress.LookAndFeel.DefaultLookAndFeel(Me.components))
@@ -101,7 +101,7 @@ Partial Public Class main
         Me.SetTrayMenu(New System.Windows.Forms.ContextMenuStrip(Me.components))
         Me.SetTrayShowMenuItem(New System.Windows.Forms.ToolStripMenuItem())
         Me.SetTrayMenuSeparator(New System.Windows.Forms.ToolStripSeparator())
-        Me.SetTrayHideMenuItem(New System.Windows.Forms.ToolStripMenuItem())
+        Me.SetTrayExitMenuItem(New System.Windows.Forms.ToolStripMenuItem())
         Me.SetRecordingNavItem(New DevExpress.XtraNavBar.NavBarItem())
         CType(Me.GetHideFileProgressBar(), System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GetRecorderProgressBar(), System.ComponentModel.ISupportInitialize).BeginInit()
@@ -113,17 +113,17 @@ Partial Public Class main
         Me.GetNavBar().SuspendLayout()
         Me.GetGroupContainer().SuspendLayout()
         Me.GetMainLayout().SuspendLayout()
-        CType(Me.GetStreamList(), System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GetStreamTree(), System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GetListMenu().SuspendLayout()
         CType(Me.GetRecordProgressBar(), System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GetUploadProgressBar(), System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GetStatusProgressBar(), System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GetInfoTablePanel().SuspendLayout()
         Me.GetButtonsTablePanel().SuspendLayout()
-        CType(Me.GetAutoScrollCheck().Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GetFavoritesOnlyCheck().Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GetPreviewLayout().SuspendLayout()
         Me.GetControlBarPanel().SuspendLayout()
-        CType(Me.GetStopPicture(), System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GetCoverPicture(), System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GetStatusPicture(), System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GetRecordPicture(), System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GetLoadingPanel().SuspendLayout()
@@ -134,8 +134,8 @@ Partial Public Class main
         '
         'hideTimer
         '
-        Me.GetHideTimer().Enabled = True
-        Me.GetHideTimer().Interval = 500
+        Me.GetPendingActionTimer().Enabled = True
+        Me.GetPendingActionTimer().Interval = 500
         '
         'rpbHideFile
         '
@@ -195,7 +195,7 @@ Partial Public Class main
         Me.GetMainRibbon().ExpandCollapseItem.Id = 0
         Me.GetMainRibbon().ExpandCollapseItem.Name = String.Empty
         Me.GetMainRibbon().Font = New System.Drawing.Font(StringTable.GetString(1064335699), 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GetMainRibbon().Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.GetMainRibbon().ExpandCollapseItem, Me.GetMenuButton(), Me.GetStartButton(), Me.GetSourceButton(), Me.GetRefreshSourceButton(), Me.GetCloseSourceButton(), Me.GetImageProcList(), Me.GetDevOptionsButton(), Me.GetRemoveStreamButton()})
+        Me.GetMainRibbon().Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.GetMainRibbon().ExpandCollapseItem, Me.GetAddStreamToolbarButton(), Me.GetOptionsToolbarButton(), Me.GetAboutToolbarButton(), Me.GetRefreshSourceButton(), Me.GetCloseSourceButton(), Me.GetImageProcList(), Me.GetCheckConnectionButton(), Me.GetRemoveStreamButton()})
         Me.GetMainRibbon().Location = New System.Drawing.Point(0, 0)
         Me.GetMainRibbon().MaxItemId = 37
         Me.GetMainRibbon().Name = StringTable.GetString(1064336764)
@@ -207,52 +207,52 @@ Partial Public Class main
         Me.GetMainRibbon().ShowToolbarCustomizeItem = False
         Me.GetMainRibbon().Size = New System.Drawing.Size(841, 49)
         Me.GetMainRibbon().StatusBar = Me.GetRibbonStatusBar()
-        Me.GetMainRibbon().Toolbar.ItemLinks.Add(Me.GetSourceButton())
+        Me.GetMainRibbon().Toolbar.ItemLinks.Add(Me.GetAboutToolbarButton())
         Me.GetMainRibbon().Toolbar.ItemLinks.Add(Me.GetRemoveStreamButton())
-        Me.GetMainRibbon().Toolbar.ItemLinks.Add(Me.GetMenuButton())
-        Me.GetMainRibbon().Toolbar.ItemLinks.Add(Me.GetStartButton())
+        Me.GetMainRibbon().Toolbar.ItemLinks.Add(Me.GetAddStreamToolbarButton())
+        Me.GetMainRibbon().Toolbar.ItemLinks.Add(Me.GetOptionsToolbarButton())
         Me.GetMainRibbon().Toolbar.ShowCustomizeItem = False
         Me.GetMainRibbon().ToolbarLocation = DevExpress.XtraBars.Ribbon.RibbonQuickAccessToolbarLocation.Above
         '
         'BarSubItem1
         '
-        Me.GetMenuButton().Caption = StringTable.GetString(1064335056)
-        Me.GetMenuButton().Glyph = ImageResources.Application_24x24()
-        Me.GetMenuButton().Id = 15
-        Me.GetMenuButton().Name = StringTable.GetString(1064335010)
+        Me.GetAddStreamToolbarButton().Caption = StringTable.GetString(1064335056)
+        Me.GetAddStreamToolbarButton().Glyph = ImageResources.Application_24x24()
+        Me.GetAddStreamToolbarButton().Id = 15
+        Me.GetAddStreamToolbarButton().Name = StringTable.GetString(1064335010)
         ToolTipTitleItem1.Text = StringTable.GetString(1064334983)
         ToolTipItem1.LeftIndent = 6
         ToolTipItem1.Text = StringTable.GetString(1064334984)
         SuperToolTip1.Items.Add(ToolTipTitleItem1)
         SuperToolTip1.Items.Add(ToolTipItem1)
-        Me.GetMenuButton().SuperTip = SuperToolTip1
+        Me.GetAddStreamToolbarButton().SuperTip = SuperToolTip1
         '
         'cmbRes
         '
-        Me.GetStartButton().Caption = StringTable.GetString(1064333931)
-        Me.GetStartButton().Glyph = ImageResources.Start_24x24()
-        Me.GetStartButton().Id = 20
-        Me.GetStartButton().Name = StringTable.GetString(1064335187)
+        Me.GetOptionsToolbarButton().Caption = StringTable.GetString(1064333931)
+        Me.GetOptionsToolbarButton().Glyph = ImageResources.Start_24x24()
+        Me.GetOptionsToolbarButton().Id = 20
+        Me.GetOptionsToolbarButton().Name = StringTable.GetString(1064335187)
         ToolTipTitleItem2.Text = StringTable.GetString(1064334983)
         ToolTipItem2.LeftIndent = 6
         ToolTipItem2.Text = StringTable.GetString(1064335151)
         SuperToolTip2.Items.Add(ToolTipTitleItem2)
         SuperToolTip2.Items.Add(ToolTipItem2)
-        Me.GetStartButton().SuperTip = SuperToolTip2
+        Me.GetOptionsToolbarButton().SuperTip = SuperToolTip2
         '
         'ccSource
         '
-        Me.GetSourceButton().Caption = StringTable.GetString(1064335107)
-        Me.GetSourceButton().Description = StringTable.GetString(1064335107)
-        Me.GetSourceButton().Glyph = ImageResources.MakeCall_16x16()
-        Me.GetSourceButton().Id = 30
-        Me.GetSourceButton().Name = StringTable.GetString(1064335134)
+        Me.GetAboutToolbarButton().Caption = StringTable.GetString(1064335107)
+        Me.GetAboutToolbarButton().Description = StringTable.GetString(1064335107)
+        Me.GetAboutToolbarButton().Glyph = ImageResources.MakeCall_16x16()
+        Me.GetAboutToolbarButton().Id = 30
+        Me.GetAboutToolbarButton().Name = StringTable.GetString(1064335134)
         ToolTipTitleItem3.Text = StringTable.GetString(1064334983)
         ToolTipItem3.LeftIndent = 6
         ToolTipItem3.Text = StringTable.GetString(1064335337)
         SuperToolTip3.Items.Add(ToolTipTitleItem3)
         SuperToolTip3.Items.Add(ToolTipItem3)
-        Me.GetSourceButton().SuperTip = SuperToolTip3
+        Me.GetAboutToolbarButton().SuperTip = SuperToolTip3
         '
         'btnRefreshSource
         '
@@ -278,10 +278,10 @@ Partial Public Class main
         '
         'btnDevOpt
         '
-        Me.GetDevOptionsButton().Caption = StringTable.GetString(1064335312)
-        Me.GetDevOptionsButton().Glyph = ImageResources.DoNotFragmentDeclaration_16x16()
-        Me.GetDevOptionsButton().Id = 34
-        Me.GetDevOptionsButton().Name = StringTable.GetString(1064335270)
+        Me.GetCheckConnectionButton().Caption = StringTable.GetString(1064335312)
+        Me.GetCheckConnectionButton().Glyph = ImageResources.DoNotFragmentDeclaration_16x16()
+        Me.GetCheckConnectionButton().Id = 34
+        Me.GetCheckConnectionButton().Name = StringTable.GetString(1064335270)
         '
         'BarButtonItem8
         '
@@ -298,8 +298,8 @@ Partial Public Class main
         '
         'RibbonStatusBar
         '
-        Me.GetRibbonStatusBar().ItemLinks.Add(Me.GetCloseFileButton())
-        Me.GetRibbonStatusBar().ItemLinks.Add(Me.GetDevOptionsButton())
+        Me.GetRibbonStatusBar().ItemLinks.Add(Me.GetRefreshSourceStatusButton())
+        Me.GetRibbonStatusBar().ItemLinks.Add(Me.GetCheckConnectionButton())
         Me.GetRibbonStatusBar().ItemLinks.Add(Me.GetMessageItem())
         Me.GetRibbonStatusBar().Location = New System.Drawing.Point(0, 512)
         Me.GetRibbonStatusBar().Name = StringTable.GetString(1064334450)
@@ -308,10 +308,10 @@ Partial Public Class main
         '
         'btnCloseFile
         '
-        Me.GetCloseFileButton().Alignment = DevExpress.XtraBars.BarItemLinkAlignment.Right
-        Me.GetCloseFileButton().Caption = StringTable.GetString(1064336701)
-        Me.GetCloseFileButton().Id = 22
-        Me.GetCloseFileButton().Name = StringTable.GetString(1064334413)
+        Me.GetRefreshSourceStatusButton().Alignment = DevExpress.XtraBars.BarItemLinkAlignment.Right
+        Me.GetRefreshSourceStatusButton().Caption = StringTable.GetString(1064336701)
+        Me.GetRefreshSourceStatusButton().Id = 22
+        Me.GetRefreshSourceStatusButton().Name = StringTable.GetString(1064334413)
         '
         'barMsg
         '
@@ -410,7 +410,7 @@ Partial Public Class main
         '
         Me.GetMainLayout().ColumnCount = 1
         Me.GetMainLayout().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.GetMainLayout().Controls.Add(Me.GetStreamList(), 0, 0)
+        Me.GetMainLayout().Controls.Add(Me.GetStreamTree(), 0, 0)
         Me.GetMainLayout().Controls.Add(Me.GetInfoTablePanel(), 0, 1)
         Me.GetMainLayout().Controls.Add(Me.GetButtonsTablePanel(), 0, 2)
         Me.GetMainLayout().Dock = System.Windows.Forms.DockStyle.Fill
@@ -426,43 +426,43 @@ Partial Public Class main
         '
         'tlData
         '
-        Me.GetStreamList().Appearance.FocusedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        Me.GetStreamList().Appearance.FocusedRow.Options.UseBackColor = True
-        Me.GetStreamList().Appearance.HideSelectionRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        Me.GetStreamList().Appearance.HideSelectionRow.Options.UseBackColor = True
-        Me.GetStreamList().Appearance.SelectedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        Me.GetStreamList().Appearance.SelectedRow.Options.UseBackColor = True
-        Me.GetStreamList().Columns.AddRange(New DevExpress.XtraTreeList.Columns.TreeListColumn() {Me.GetTitleColumn(), Me.GetSortColumn(), Me.GetNameColumn()})
-        Me.GetStreamList().ContextMenuStrip = Me.GetListMenu()
-        Me.GetStreamList().Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GetStreamList().FixedLineWidth = 1
-        Me.GetStreamList().Location = New System.Drawing.Point(0, 0)
-        Me.GetStreamList().Margin = New System.Windows.Forms.Padding(0)
-        Me.GetStreamList().Name = StringTable.GetString(1064334623)
-        Me.GetStreamList().OptionsBehavior.AllowIncrementalSearch = True
-        Me.GetStreamList().OptionsBehavior.AutoNodeHeight = False
-        Me.GetStreamList().OptionsBehavior.CloseEditorOnLostFocus = False
-        Me.GetStreamList().OptionsBehavior.Editable = False
-        Me.GetStreamList().OptionsBehavior.SmartMouseHover = False
-        Me.GetStreamList().OptionsLayout.AddNewColumns = False
-        Me.GetStreamList().OptionsLayout.StoreAppearance = True
-        Me.GetStreamList().OptionsSelection.EnableAppearanceFocusedCell = False
-        Me.GetStreamList().OptionsSelection.MultiSelect = True
-        Me.GetStreamList().OptionsSelection.UseIndicatorForSelection = True
-        Me.GetStreamList().OptionsView.EnableAppearanceEvenRow = True
-        Me.GetStreamList().OptionsView.ShowFocusedFrame = False
-        Me.GetStreamList().OptionsView.ShowHorzLines = False
-        Me.GetStreamList().OptionsView.ShowIndentAsRowStyle = True
-        Me.GetStreamList().OptionsView.ShowIndicator = False
-        Me.GetStreamList().OptionsView.ShowRoot = False
-        Me.GetStreamList().OptionsView.ShowVertLines = False
-        Me.GetStreamList().Padding = New System.Windows.Forms.Padding(3, 0, 0, 0)
-        Me.GetStreamList().RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.GetRecordProgressBar(), Me.GetUploadProgressBar(), Me.GetStatusProgressBar()})
-        Me.GetStreamList().SelectImageList = Me.GetIconImageList()
-        Me.GetStreamList().ShowButtonMode = DevExpress.XtraTreeList.ShowButtonModeEnum.ShowAlways
-        Me.GetStreamList().Size = New System.Drawing.Size(224, 278)
-        Me.GetStreamList().TabIndex = 35
-        Me.GetStreamList().TreeLineStyle = DevExpress.XtraTreeList.LineStyle.None
+        Me.GetStreamTree().Appearance.FocusedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.GetStreamTree().Appearance.FocusedRow.Options.UseBackColor = True
+        Me.GetStreamTree().Appearance.HideSelectionRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.GetStreamTree().Appearance.HideSelectionRow.Options.UseBackColor = True
+        Me.GetStreamTree().Appearance.SelectedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.GetStreamTree().Appearance.SelectedRow.Options.UseBackColor = True
+        Me.GetStreamTree().Columns.AddRange(New DevExpress.XtraTreeList.Columns.TreeListColumn() {Me.GetTitleColumn(), Me.GetLanguageColumn(), Me.GetUidColumn()})
+        Me.GetStreamTree().ContextMenuStrip = Me.GetListMenu()
+        Me.GetStreamTree().Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GetStreamTree().FixedLineWidth = 1
+        Me.GetStreamTree().Location = New System.Drawing.Point(0, 0)
+        Me.GetStreamTree().Margin = New System.Windows.Forms.Padding(0)
+        Me.GetStreamTree().Name = StringTable.GetString(1064334623)
+        Me.GetStreamTree().OptionsBehavior.AllowIncrementalSearch = True
+        Me.GetStreamTree().OptionsBehavior.AutoNodeHeight = False
+        Me.GetStreamTree().OptionsBehavior.CloseEditorOnLostFocus = False
+        Me.GetStreamTree().OptionsBehavior.Editable = False
+        Me.GetStreamTree().OptionsBehavior.SmartMouseHover = False
+        Me.GetStreamTree().OptionsLayout.AddNewColumns = False
+        Me.GetStreamTree().OptionsLayout.StoreAppearance = True
+        Me.GetStreamTree().OptionsSelection.EnableAppearanceFocusedCell = False
+        Me.GetStreamTree().OptionsSelection.MultiSelect = True
+        Me.GetStreamTree().OptionsSelection.UseIndicatorForSelection = True
+        Me.GetStreamTree().OptionsView.EnableAppearanceEvenRow = True
+        Me.GetStreamTree().OptionsView.ShowFocusedFrame = False
+        Me.GetStreamTree().OptionsView.ShowHorzLines = False
+        Me.GetStreamTree().OptionsView.ShowIndentAsRowStyle = True
+        Me.GetStreamTree().OptionsView.ShowIndicator = False
+        Me.GetStreamTree().OptionsView.ShowRoot = False
+        Me.GetStreamTree().OptionsView.ShowVertLines = False
+        Me.GetStreamTree().Padding = New System.Windows.Forms.Padding(3, 0, 0, 0)
+        Me.GetStreamTree().RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.GetRecordProgressBar(), Me.GetUploadProgressBar(), Me.GetStatusProgressBar()})
+        Me.GetStreamTree().SelectImageList = Me.GetIconImageList()
+        Me.GetStreamTree().ShowButtonMode = DevExpress.XtraTreeList.ShowButtonModeEnum.ShowAlways
+        Me.GetStreamTree().Size = New System.Drawing.Size(224, 278)
+        Me.GetStreamTree().TabIndex = 35
+        Me.GetStreamTree().TreeLineStyle = DevExpress.XtraTreeList.LineStyle.None
         '
         'tcTitle
         '
@@ -478,23 +478,23 @@ Partial Public Class main
         '
         'tcName
         '
-        Me.GetSortColumn().Caption = StringTable.GetString(1064334026)
-        Me.GetSortColumn().FieldName = StringTable.GetString(1064334026)
-        Me.GetSortColumn().Name = StringTable.GetString(1064334026)
-        Me.GetSortColumn().SortOrder = System.Windows.Forms.SortOrder.Ascending
-        Me.GetSortColumn().Visible = True
-        Me.GetSortColumn().VisibleIndex = 1
-        Me.GetSortColumn().Width = 82
+        Me.GetLanguageColumn().Caption = StringTable.GetString(1064334026)
+        Me.GetLanguageColumn().FieldName = StringTable.GetString(1064334026)
+        Me.GetLanguageColumn().Name = StringTable.GetString(1064334026)
+        Me.GetLanguageColumn().SortOrder = System.Windows.Forms.SortOrder.Ascending
+        Me.GetLanguageColumn().Visible = True
+        Me.GetLanguageColumn().VisibleIndex = 1
+        Me.GetLanguageColumn().Width = 82
         '
         'tcUrl
         '
-        Me.GetNameColumn().Caption = StringTable.GetString(1064334832)
-        Me.GetNameColumn().FieldName = StringTable.GetString(1064334832)
-        Me.GetNameColumn().Name = StringTable.GetString(1064334832)
+        Me.GetUidColumn().Caption = StringTable.GetString(1064334832)
+        Me.GetUidColumn().FieldName = StringTable.GetString(1064334832)
+        Me.GetUidColumn().Name = StringTable.GetString(1064334832)
         '
         'ctxTreeList
         '
-        Me.GetListMenu().Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GetEditSourceMenuItem(), Me.GetExitMenuItem(), Me.GetTraySeparator(), Me.GetRenameMenuItem(), Me.GetRemoveSourceMenuItem(), Me.GetEditSeparator(), Me.GetCutMenuItem(), Me.GetCutSeparator(), Me.GetStartMenuItem(), Me.GetStopMenuItem(), Me.GetFirstSeparator(), Me.GetSettingsMenuItem()})
+        Me.GetListMenu().Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GetEditSourceMenuItem(), Me.GetScheduleMenuItem(), Me.GetTraySeparator(), Me.GetRenameMenuItem(), Me.GetRemoveSourceMenuItem(), Me.GetEditSeparator(), Me.GetFavoriteMenuItem(), Me.GetCutSeparator(), Me.GetPlayMenuItem(), Me.GetUnfavoriteMenuItem(), Me.GetFirstSeparator(), Me.GetSettingsMenuItem()})
         Me.GetListMenu().Name = StringTable.GetString(1064334790)
         Me.GetListMenu().Size = New System.Drawing.Size(218, 204)
         '
@@ -507,10 +507,10 @@ Partial Public Class main
         '
         'mnuAddSource
         '
-        Me.GetExitMenuItem().Image = ImageResources.Add_Blue_16x16()
-        Me.GetExitMenuItem().Name = StringTable.GetString(1064334728)
-        Me.GetExitMenuItem().Size = New System.Drawing.Size(217, 22)
-        Me.GetExitMenuItem().Text = StringTable.GetString(1064331893)
+        Me.GetScheduleMenuItem().Image = ImageResources.Add_Blue_16x16()
+        Me.GetScheduleMenuItem().Name = StringTable.GetString(1064334728)
+        Me.GetScheduleMenuItem().Size = New System.Drawing.Size(217, 22)
+        Me.GetScheduleMenuItem().Text = StringTable.GetString(1064331893)
         '
         'toolStripSeparator
         '
@@ -538,10 +538,10 @@ Partial Public Class main
         '
         'tmbCut
         '
-        Me.GetCutMenuItem().Image = ImageResources.Cut_16x16()
-        Me.GetCutMenuItem().Name = StringTable.GetString(1064331948)
-        Me.GetCutMenuItem().Size = New System.Drawing.Size(217, 22)
-        Me.GetCutMenuItem().Text = StringTable.GetString(1064331914)
+        Me.GetFavoriteMenuItem().Image = ImageResources.Cut_16x16()
+        Me.GetFavoriteMenuItem().Name = StringTable.GetString(1064331948)
+        Me.GetFavoriteMenuItem().Size = New System.Drawing.Size(217, 22)
+        Me.GetFavoriteMenuItem().Text = StringTable.GetString(1064331914)
         '
         'tmbCopy
         '
@@ -550,16 +550,16 @@ Partial Public Class main
         '
         'tmbPaste
         '
-        Me.GetStartMenuItem().Image = ImageResources.Paste_16x16()
-        Me.GetStartMenuItem().Name = StringTable.GetString(1064332157)
-        Me.GetStartMenuItem().Size = New System.Drawing.Size(217, 22)
-        Me.GetStartMenuItem().Text = StringTable.GetString(1064332070)
+        Me.GetPlayMenuItem().Image = ImageResources.Paste_16x16()
+        Me.GetPlayMenuItem().Name = StringTable.GetString(1064332157)
+        Me.GetPlayMenuItem().Size = New System.Drawing.Size(217, 22)
+        Me.GetPlayMenuItem().Text = StringTable.GetString(1064332070)
         '
         'tmbDel
         '
-        Me.GetStopMenuItem().Name = StringTable.GetString(1064332080)
-        Me.GetStopMenuItem().Size = New System.Drawing.Size(217, 22)
-        Me.GetStopMenuItem().Text = StringTable.GetString(1064332262)
+        Me.GetUnfavoriteMenuItem().Name = StringTable.GetString(1064332080)
+        Me.GetUnfavoriteMenuItem().Size = New System.Drawing.Size(217, 22)
+        Me.GetUnfavoriteMenuItem().Text = StringTable.GetString(1064332262)
         '
         'ToolStripMenuItem1
         '
@@ -635,7 +635,7 @@ Partial Public Class main
         Me.GetInfoTablePanel().ColumnCount = 2
         Me.GetInfoTablePanel().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.50607!))
         Me.GetInfoTablePanel().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 74.49393!))
-        Me.GetInfoTablePanel().Controls.Add(Me.GetInfoComboBox(), 1, 0)
+        Me.GetInfoTablePanel().Controls.Add(Me.GetLanguageFilter(), 1, 0)
         Me.GetInfoTablePanel().Controls.Add(Me.GetStatusLabel(), 0, 0)
         Me.GetInfoTablePanel().Dock = System.Windows.Forms.DockStyle.Fill
         Me.GetInfoTablePanel().Location = New System.Drawing.Point(0, 278)
@@ -648,14 +648,14 @@ Partial Public Class main
         '
         'ComboBox1
         '
-        Me.GetInfoComboBox().Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GetInfoComboBox().DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.GetInfoComboBox().FormattingEnabled = True
-        Me.GetInfoComboBox().Location = New System.Drawing.Point(60, 3)
-        Me.GetInfoComboBox().Name = StringTable.GetString(1064331441)
-        Me.GetInfoComboBox().Size = New System.Drawing.Size(161, 21)
-        Me.GetInfoComboBox().Sorted = True
-        Me.GetInfoComboBox().TabIndex = 2
+        Me.GetLanguageFilter().Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GetLanguageFilter().DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.GetLanguageFilter().FormattingEnabled = True
+        Me.GetLanguageFilter().Location = New System.Drawing.Point(60, 3)
+        Me.GetLanguageFilter().Name = StringTable.GetString(1064331441)
+        Me.GetLanguageFilter().Size = New System.Drawing.Size(161, 21)
+        Me.GetLanguageFilter().Sorted = True
+        Me.GetLanguageFilter().TabIndex = 2
         '
         'Label2
         '
@@ -673,7 +673,7 @@ Partial Public Class main
         Me.GetButtonsTablePanel().ColumnCount = 2
         Me.GetButtonsTablePanel().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.40614!))
         Me.GetButtonsTablePanel().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 74.59386!))
-        Me.GetButtonsTablePanel().Controls.Add(Me.GetAutoScrollCheck(), 1, 0)
+        Me.GetButtonsTablePanel().Controls.Add(Me.GetFavoritesOnlyCheck(), 1, 0)
         Me.GetButtonsTablePanel().Dock = System.Windows.Forms.DockStyle.Fill
         Me.GetButtonsTablePanel().Location = New System.Drawing.Point(0, 303)
         Me.GetButtonsTablePanel().Margin = New System.Windows.Forms.Padding(0)
@@ -685,16 +685,16 @@ Partial Public Class main
         '
         'CheckEdit1
         '
-        Me.GetAutoScrollCheck().Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GetAutoScrollCheck().Location = New System.Drawing.Point(59, 3)
-        Me.GetAutoScrollCheck().MenuManager = Me.GetMainRibbon()
-        Me.GetAutoScrollCheck().Name = StringTable.GetString(1064331625)
-        Me.GetAutoScrollCheck().Properties.Appearance.Image = ImageResources.Paste_16x16()
-        Me.GetAutoScrollCheck().Properties.Appearance.Options.UseImage = True
-        Me.GetAutoScrollCheck().Properties.Caption = StringTable.GetString(1064331591)
-        Me.GetAutoScrollCheck().Properties.PictureChecked = ImageResources.Paste_16x16()
-        Me.GetAutoScrollCheck().Size = New System.Drawing.Size(162, 19)
-        Me.GetAutoScrollCheck().TabIndex = 38
+        Me.GetFavoritesOnlyCheck().Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GetFavoritesOnlyCheck().Location = New System.Drawing.Point(59, 3)
+        Me.GetFavoritesOnlyCheck().MenuManager = Me.GetMainRibbon()
+        Me.GetFavoritesOnlyCheck().Name = StringTable.GetString(1064331625)
+        Me.GetFavoritesOnlyCheck().Properties.Appearance.Image = ImageResources.Paste_16x16()
+        Me.GetFavoritesOnlyCheck().Properties.Appearance.Options.UseImage = True
+        Me.GetFavoritesOnlyCheck().Properties.Caption = StringTable.GetString(1064331591)
+        Me.GetFavoritesOnlyCheck().Properties.PictureChecked = ImageResources.Paste_16x16()
+        Me.GetFavoritesOnlyCheck().Size = New System.Drawing.Size(162, 19)
+        Me.GetFavoritesOnlyCheck().TabIndex = 38
         '
         'NavBarItem1
         '
@@ -776,7 +776,7 @@ Partial Public Class main
         Me.GetControlBarPanel().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.GetControlBarPanel().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 55.0!))
         Me.GetControlBarPanel().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 51.0!))
-        Me.GetControlBarPanel().Controls.Add(Me.GetStopPicture(), 0, 0)
+        Me.GetControlBarPanel().Controls.Add(Me.GetCoverPicture(), 0, 0)
         Me.GetControlBarPanel().Controls.Add(Me.GetStatusPicture(), 3, 0)
         Me.GetControlBarPanel().Controls.Add(Me.GetRecordPicture(), 4, 0)
         Me.GetControlBarPanel().Controls.Add(Me.GetLoadingPanel(), 1, 0)
@@ -791,15 +791,15 @@ Partial Public Class main
         '
         'PictureBox3
         '
-        Me.GetStopPicture().BackColor = System.Drawing.Color.Transparent
-        Me.GetStopPicture().BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.GetStopPicture().Dock = System.Windows.Forms.DockStyle.Fill
-        Me.GetStopPicture().Location = New System.Drawing.Point(2, 2)
-        Me.GetStopPicture().Margin = New System.Windows.Forms.Padding(2)
-        Me.GetStopPicture().Name = StringTable.GetString(1064333164)
-        Me.GetStopPicture().Size = New System.Drawing.Size(76, 47)
-        Me.GetStopPicture().TabIndex = 5
-        Me.GetStopPicture().TabStop = False
+        Me.GetCoverPicture().BackColor = System.Drawing.Color.Transparent
+        Me.GetCoverPicture().BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.GetCoverPicture().Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GetCoverPicture().Location = New System.Drawing.Point(2, 2)
+        Me.GetCoverPicture().Margin = New System.Windows.Forms.Padding(2)
+        Me.GetCoverPicture().Name = StringTable.GetString(1064333164)
+        Me.GetCoverPicture().Size = New System.Drawing.Size(76, 47)
+        Me.GetCoverPicture().TabIndex = 5
+        Me.GetCoverPicture().TabStop = False
         '
         'PictureBox2
         '
@@ -827,8 +827,8 @@ Partial Public Class main
         '
         Me.GetLoadingPanel().ColumnCount = 1
         Me.GetLoadingPanel().ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.GetLoadingPanel().Controls.Add(Me.GetLoadingDetailLabel(), 0, 1)
-        Me.GetLoadingPanel().Controls.Add(Me.GetLoadingTitleLabel(), 0, 0)
+        Me.GetLoadingPanel().Controls.Add(Me.GetRemainingLabel(), 0, 1)
+        Me.GetLoadingPanel().Controls.Add(Me.GetElapsedLabel(), 0, 0)
         Me.GetLoadingPanel().Location = New System.Drawing.Point(80, 0)
         Me.GetLoadingPanel().Margin = New System.Windows.Forms.Padding(0)
         Me.GetLoadingPanel().Name = StringTable.GetString(1064333149)
@@ -840,29 +840,29 @@ Partial Public Class main
         '
         'Label4
         '
-        Me.GetLoadingDetailLabel().Anchor = System.Windows.Forms.AnchorStyles.Left
-        Me.GetLoadingDetailLabel().AutoSize = True
-        Me.GetLoadingDetailLabel().Font = New System.Drawing.Font(StringTable.GetString(1064335699), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GetLoadingDetailLabel().ForeColor = System.Drawing.Color.Gray
-        Me.GetLoadingDetailLabel().Location = New System.Drawing.Point(3, 26)
-        Me.GetLoadingDetailLabel().Margin = New System.Windows.Forms.Padding(3, 0, 0, 0)
-        Me.GetLoadingDetailLabel().Name = StringTable.GetString(1064333109)
-        Me.GetLoadingDetailLabel().Size = New System.Drawing.Size(70, 13)
-        Me.GetLoadingDetailLabel().TabIndex = 3
-        Me.GetLoadingDetailLabel().Text = StringTable.GetString(1064333057)
+        Me.GetRemainingLabel().Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.GetRemainingLabel().AutoSize = True
+        Me.GetRemainingLabel().Font = New System.Drawing.Font(StringTable.GetString(1064335699), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GetRemainingLabel().ForeColor = System.Drawing.Color.Gray
+        Me.GetRemainingLabel().Location = New System.Drawing.Point(3, 26)
+        Me.GetRemainingLabel().Margin = New System.Windows.Forms.Padding(3, 0, 0, 0)
+        Me.GetRemainingLabel().Name = StringTable.GetString(1064333109)
+        Me.GetRemainingLabel().Size = New System.Drawing.Size(70, 13)
+        Me.GetRemainingLabel().TabIndex = 3
+        Me.GetRemainingLabel().Text = StringTable.GetString(1064333057)
         '
         'Label3
         '
-        Me.GetLoadingTitleLabel().Anchor = System.Windows.Forms.AnchorStyles.Left
-        Me.GetLoadingTitleLabel().AutoSize = True
-        Me.GetLoadingTitleLabel().Font = New System.Drawing.Font(StringTable.GetString(1064335699), 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GetLoadingTitleLabel().ForeColor = System.Drawing.Color.DimGray
-        Me.GetLoadingTitleLabel().Location = New System.Drawing.Point(0, 5)
-        Me.GetLoadingTitleLabel().Margin = New System.Windows.Forms.Padding(0, 5, 0, 0)
-        Me.GetLoadingTitleLabel().Name = StringTable.GetString(1064333085)
-        Me.GetLoadingTitleLabel().Size = New System.Drawing.Size(106, 21)
-        Me.GetLoadingTitleLabel().TabIndex = 2
-        Me.GetLoadingTitleLabel().Text = StringTable.GetString(1064333293)
+        Me.GetElapsedLabel().Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.GetElapsedLabel().AutoSize = True
+        Me.GetElapsedLabel().Font = New System.Drawing.Font(StringTable.GetString(1064335699), 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GetElapsedLabel().ForeColor = System.Drawing.Color.DimGray
+        Me.GetElapsedLabel().Location = New System.Drawing.Point(0, 5)
+        Me.GetElapsedLabel().Margin = New System.Windows.Forms.Padding(0, 5, 0, 0)
+        Me.GetElapsedLabel().Name = StringTable.GetString(1064333085)
+        Me.GetElapsedLabel().Size = New System.Drawing.Size(106, 21)
+        Me.GetElapsedLabel().TabIndex = 2
+        Me.GetElapsedLabel().Text = StringTable.GetString(1064333293)
         '
         'Panel1
         '
@@ -917,7 +917,7 @@ Partial Public Class main
         '
         'ctxSysTray
         '
-        Me.GetTrayMenu().Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GetTrayShowMenuItem(), Me.GetTrayMenuSeparator(), Me.GetTrayHideMenuItem()})
+        Me.GetTrayMenu().Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GetTrayShowMenuItem(), Me.GetTrayMenuSeparator(), Me.GetTrayExitMenuItem()})
         Me.GetTrayMenu().Name = StringTable.GetString(1064334790)
         Me.GetTrayMenu().Size = New System.Drawing.Size(194, 54)
         '
@@ -935,10 +935,10 @@ Partial Public Class main
         '
         'sysTrayExit
         '
-        Me.GetTrayHideMenuItem().Image = ImageResources.Delete_16x16()
-        Me.GetTrayHideMenuItem().Name = StringTable.GetString(1064332333)
-        Me.GetTrayHideMenuItem().Size = New System.Drawing.Size(193, 22)
-        Me.GetTrayHideMenuItem().Text = StringTable.GetString(1064332290)
+        Me.GetTrayExitMenuItem().Image = ImageResources.Delete_16x16()
+        Me.GetTrayExitMenuItem().Name = StringTable.GetString(1064332333)
+        Me.GetTrayExitMenuItem().Size = New System.Drawing.Size(193, 22)
+        Me.GetTrayExitMenuItem().Text = StringTable.GetString(1064332290)
         '
         'NavBarItem9
         '
@@ -971,7 +971,7 @@ Partial Public Class main
         Me.GetNavBar().ResumeLayout(False)
         Me.GetGroupContainer().ResumeLayout(False)
         Me.GetMainLayout().ResumeLayout(False)
-        CType(Me.GetStreamList(), System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GetStreamTree(), System.ComponentModel.ISupportInitialize).EndInit()
         Me.GetListMenu().ResumeLayout(False)
         CType(Me.GetRecordProgressBar(), System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GetUploadProgressBar(), System.ComponentModel.ISupportInitialize).EndInit()
@@ -979,10 +979,10 @@ Partial Public Class main
         Me.GetInfoTablePanel().ResumeLayout(False)
         Me.GetInfoTablePanel().PerformLayout()
         Me.GetButtonsTablePanel().ResumeLayout(False)
-        CType(Me.GetAutoScrollCheck().Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GetFavoritesOnlyCheck().Properties, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GetPreviewLayout().ResumeLayout(False)
         Me.GetControlBarPanel().ResumeLayout(False)
-        CType(Me.GetStopPicture(), System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GetCoverPicture(), System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GetStatusPicture(), System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GetRecordPicture(), System.ComponentModel.ISupportInitialize).EndInit()
         Me.GetLoadingPanel().ResumeLayout(False)

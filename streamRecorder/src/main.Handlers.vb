@@ -127,7 +127,7 @@ Partial Public Class main
 
 
     Public Sub addItemProc(ByVal mytitle As String, ByVal mySWFURL As String, ByVal myLink As String, ByVal myPageURL As String, ByVal myplaypath As String, ByVal myLang As String, ByVal myXtra As String, ByVal SwfVfy As String, ByVal description As String, ByVal imgURL As String, ByVal uid As String, ByVal inFav As Boolean)
-        With Me.GetStreamList()
+        With Me.GetStreamTree()
             ' Column order is title, language, uid. Every handler finds the stream through
             ' Item(2), so the uid must stay in the third column.
             Dim node As TreeListNode = .AppendNode(New Object() {mytitle, myLang, uid}, Nothing)
@@ -206,9 +206,9 @@ Partial Public Class main
         ' This branch assumes uidlarge.jpg exists whenever uid.jpg does; it is outside the Try, so
         ' a missing file throws to the caller.
         If IO.File.Exists(AppConstants.cover_directory + cov.uid + ".jpg") Then
-            Dim oldPreview As Image = Me.GetPreviewPicture().BackgroundImage, oldStop As Image = Me.GetStopPicture().BackgroundImage
+            Dim oldPreview As Image = Me.GetPreviewPicture().BackgroundImage, oldStop As Image = Me.GetCoverPicture().BackgroundImage
             Me.GetPreviewPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + ".jpg")
-            Me.GetStopPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + "large.jpg")
+            Me.GetCoverPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + "large.jpg")
             If oldPreview IsNot Nothing Then oldPreview.Dispose()
             If oldStop IsNot Nothing Then oldStop.Dispose()
         Else
@@ -224,9 +224,9 @@ Partial Public Class main
                     lcP = New ImageEditor
                     eCapImg = lcP.resizeCover(tbBMP, 240, 172, 2)
 
-                    ' The stop picture gets the plain 240x172 cover; the video panel gets the
+                    ' The cover picture gets the plain 240x172 cover; the video panel gets the
                     ' enlarged one with the title block.
-                    Me.GetStopPicture().BackgroundImage = eCapImg
+                    Me.GetCoverPicture().BackgroundImage = eCapImg
                     eCapImg = lcP.enlargeCover(eCapImg, 3)
                     eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
                     Me.GetPreviewPicture().BackgroundImage = eCapImg
@@ -240,7 +240,7 @@ Partial Public Class main
                 eCapImg = lcP.resizeCover(tbBMP, 16, 16, 0)
                 eCapImg.Save(AppConstants.cover_directory + cov.uid + ".jpg")
                 eCapImg = lcP.resizeCover(tbBMP, 240, 172, 2)
-                Me.GetStopPicture().BackgroundImage = eCapImg
+                Me.GetCoverPicture().BackgroundImage = eCapImg
                 eCapImg.Save(AppConstants.cover_directory + cov.uid + "large.jpg")
                 eCapImg = lcP.enlargeCover(eCapImg, 3)
                 eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
@@ -253,7 +253,7 @@ Partial Public Class main
                 Dim lcP As New ImageEditor
                 Dim eCapImg As Bitmap = lcP.resizeCover(tbBMP, 240, 172, 2)
 
-                Me.GetStopPicture().BackgroundImage = eCapImg
+                Me.GetCoverPicture().BackgroundImage = eCapImg
                 eCapImg = lcP.enlargeCover(eCapImg, 3)
                 eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
                 Me.GetPreviewPicture().BackgroundImage = eCapImg
@@ -269,12 +269,12 @@ Partial Public Class main
         Try
 
             Me._isLoadingStream = True
-            If Me.GetStreamList().Selection(0) Is Nothing Then Exit Sub
-            selectedNode = Me.GetStreamList().Selection(0)
+            If Me.GetStreamTree().Selection(0) Is Nothing Then Exit Sub
+            selectedNode = Me.GetStreamTree().Selection(0)
             ' Set before anything else so a buffering event (state 2) raised while the stream
             ' starts does not redraw the cover images; it is cleared again only when the player
             ' reports state 0 or the user stops the active player at the prompt.
-            Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamList().Selection(0).Item(2)))
+            Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
             ' Every stream that is MMST or MMSH, or every stream when info_VLC_only is set, goes
             ' to the embedded player; all others go to an external process. A link shorter than
             ' four characters makes Substring throw, and the outer Catch then ends the call with
@@ -334,18 +334,18 @@ Partial Public Class main
         End Try
     End Sub
 #Region "UI_Elements"
-    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles OptionsButton.ItemClick, StartButton.ItemClick
+    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles OptionsButton.ItemClick, OptionsToolbarButton.ItemClick
         My.Forms.settings.ShowDialog()
     End Sub
 
-    Private Sub OnPlayMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartMenuItem.Click
+    Private Sub OnPlayMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlayMenuItem.Click
         PlaySelected()
     End Sub
     Private Sub OnEditStreamClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditSourceMenuItem.Click, RenameMenuItem.Click
         Try
 
-            If Me.GetStreamList().Selection IsNot Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamList().Selection(0).Item(2)))
+            If Me.GetStreamTree().Selection IsNot Nothing Then
+                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
 
                 If Not selecteStream Is Nothing Then
                     Dim streamEdit As New editChannel
@@ -434,21 +434,21 @@ Partial Public Class main
         My.Forms.CheckConnection.ShowDialog()
     End Sub
 
-    Private Sub OnSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StreamList.SelectionChanged
+    Private Sub OnSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StreamTree.SelectionChanged
         ' Any selection change starts playback of the first selected node.
-        If GetStreamList().Selection.Count = 0 Then Exit Sub
-        If GetStreamList().Selection.Count >= 0 Then
-            selectedNode = GetStreamList().Selection(0)
+        If GetStreamTree().Selection.Count = 0 Then Exit Sub
+        If GetStreamTree().Selection.Count >= 0 Then
+            selectedNode = GetStreamTree().Selection(0)
         End If
 
         PlaySelected()
     End Sub
 
-    Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles StreamList.MouseUp
+    Private Sub OnListMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles StreamTree.MouseUp
 
     End Sub
 
-    Private Sub OnFocusedNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles StreamList.FocusedNodeChanged
+    Private Sub OnFocusedNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles StreamTree.FocusedNodeChanged
         Try
 
             ' While the flag is set, moving the focus neither changes selectedNode nor redraws the
@@ -499,17 +499,17 @@ Partial Public Class main
 
         ' "showAll" lists every language; any other filter text must match the stream's language
         ' exactly, with case.
-        If Me.GetInfoComboBox().Text = "showAll" Then
+        If Me.GetLanguageFilter().Text = "showAll" Then
 
-            Me.GetStreamList().ClearNodes()
+            Me.GetStreamTree().ClearNodes()
             _streamView.Clear()
             ' Nodes are added between BeginUnboundLoad and EndUnboundLoad so the tree updates once
             ' instead of once per stream.
-            Me.GetStreamList().BeginUnboundLoad()
+            Me.GetStreamTree().BeginUnboundLoad()
             For i As Integer = 0 To AppConstants.DefaultState.list.Count - 1
 
-                ' When GetAutoScrollCheck is checked, only favorites are listed.
-                If Me.GetAutoScrollCheck().Checked Then
+                ' When FavoritesOnlyCheck is checked, only favorites are listed.
+                If Me.GetFavoritesOnlyCheck().Checked Then
                     If CType(AppConstants.DefaultState.list.Item(i), stream).favorite Then
                         AddStreamNode(CType(AppConstants.DefaultState.list.Item(i), stream))
                     End If
@@ -518,16 +518,16 @@ Partial Public Class main
                 End If
 
             Next i
-            Me.GetStreamList().EndUnboundLoad()
+            Me.GetStreamTree().EndUnboundLoad()
 
         Else
-            Me.GetStreamList().ClearNodes()
+            Me.GetStreamTree().ClearNodes()
             _streamView.Clear()
-            Me.GetStreamList().BeginUnboundLoad()
+            Me.GetStreamTree().BeginUnboundLoad()
             For i As Integer = 0 To AppConstants.DefaultState.list.Count - 1
 
-                If CType(AppConstants.DefaultState.list.Item(i), stream).language = Me.GetInfoComboBox().Text Then
-                    If Me.GetAutoScrollCheck().Checked Then
+                If CType(AppConstants.DefaultState.list.Item(i), stream).language = Me.GetLanguageFilter().Text Then
+                    If Me.GetFavoritesOnlyCheck().Checked Then
 
                         If CType(AppConstants.DefaultState.list.Item(i), stream).favorite Then
                             AddStreamNode(CType(AppConstants.DefaultState.list.Item(i), stream))
@@ -538,12 +538,12 @@ Partial Public Class main
 
                 End If
             Next i
-            Me.GetStreamList().EndUnboundLoad()
+            Me.GetStreamTree().EndUnboundLoad()
         End If
 
     End Sub
 
-    Private Sub OnFilterChanged(ByVal sender As Object, ByVal e As EventArgs) Handles InfoComboBox.SelectedIndexChanged
+    Private Sub OnFilterChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LanguageFilter.SelectedIndexChanged
         updateSelection()
     End Sub
 
@@ -585,21 +585,21 @@ Partial Public Class main
     End Sub
 
 
-    Private Sub OnAddMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles MenuButton.ItemClick, AddStreamButton.ItemClick
+    Private Sub OnAddMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles AddStreamToolbarButton.ItemClick, AddStreamButton.ItemClick
         AddStream()
     End Sub
 
     Private Sub DeleteSelectedStream()
         Try
-            If Not Me.GetStreamList().Selection(0) Is Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamList().Selection(0).Item(2)))
+            If Not Me.GetStreamTree().Selection(0) Is Nothing Then
+                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
                 If Not selecteStream Is Nothing Then
 
                     ' Removes the stream from the in-memory list and then its node; the XML file
                     ' keeps the channel until SaveStreamList runs. Only the first selected node is
                     ' removed.
                     AppConstants.DefaultState.list.Remove(selecteStream)
-                    Me.GetStreamList().Nodes.Remove(Me.GetStreamList().Selection(0))
+                    Me.GetStreamTree().Nodes.Remove(Me.GetStreamTree().Selection(0))
                 End If
             End If
         Catch ex As Exception
@@ -612,7 +612,7 @@ Partial Public Class main
         DeleteSelectedStream()
     End Sub
 
-    Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StreamList.KeyDown
+    Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles StreamTree.KeyDown
         Select Case e.KeyCode
             Case Keys.Delete
                 DeleteSelectedStream()
@@ -638,7 +638,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub OnFavoriteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutMenuItem.Click
+    Private Sub OnFavoriteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FavoriteMenuItem.Click
         SetFavorite(True)
     End Sub
 
@@ -646,22 +646,22 @@ Partial Public Class main
         Try
 
 
-            If Not Me.GetStreamList().Selection Is Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamList().Selection(0).Item(2)))
+            If Not Me.GetStreamTree().Selection Is Nothing Then
+                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
                 If Not selecteStream Is Nothing Then
 
                     selecteStream.favorite = fav
                     If fav Then
                         ' Image index 0 marks a favorite and 1 a normal stream.
-                        Me.GetStreamList().Selection(0).ImageIndex = 0
-                        Me.GetStreamList().Selection(0).SelectImageIndex = 0
+                        Me.GetStreamTree().Selection(0).ImageIndex = 0
+                        Me.GetStreamTree().Selection(0).SelectImageIndex = 0
                     Else
-                        Me.GetStreamList().Selection(0).ImageIndex = 1
-                        Me.GetStreamList().Selection(0).SelectImageIndex = 1
+                        Me.GetStreamTree().Selection(0).ImageIndex = 1
+                        Me.GetStreamTree().Selection(0).SelectImageIndex = 1
                         ' With the favorites-only view on, an unfavorited stream leaves the tree
                         ' at once rather than on the next refresh.
-                        If GetAutoScrollCheck().Checked Then
-                            Me.GetStreamList().Nodes.Remove(Me.GetStreamList().Selection(0))
+                        If GetFavoritesOnlyCheck().Checked Then
+                            Me.GetStreamTree().Nodes.Remove(Me.GetStreamTree().Selection(0))
                         End If
                     End If
                 End If
@@ -672,12 +672,12 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub OnUnfavoriteClick(ByVal sender As Object, ByVal e As EventArgs) Handles StopMenuItem.Click
+    Private Sub OnUnfavoriteClick(ByVal sender As Object, ByVal e As EventArgs) Handles UnfavoriteMenuItem.Click
         SetFavorite(False)
 
     End Sub
 
-    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As EventArgs) Handles AutoScrollCheck.CheckedChanged
+    Private Sub OnFavoritesOnlyChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FavoritesOnlyCheck.CheckedChanged
         updateSelection()
     End Sub
 
@@ -698,11 +698,11 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub ShowAbout(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles AboutButton.ItemClick, SourceButton.ItemClick
+    Private Sub ShowAbout(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles AboutButton.ItemClick, AboutToolbarButton.ItemClick
         My.Forms.About.ShowDialog()
     End Sub
 
-    Private Sub OnSecondaryDialogMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles DevOptionsButton.ItemClick
+    Private Sub OnSecondaryDialogMenuClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles CheckConnectionButton.ItemClick
         My.Forms.CheckConnection.ShowDialog()
     End Sub
 #End Region
@@ -716,7 +716,7 @@ Partial Public Class main
         tsEdit.Dispose()
     End Sub
 
-    Private Sub OnScheduleClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItem.Click, SettingsMenuItem.Click
+    Private Sub OnScheduleClick(ByVal sender As Object, ByVal e As EventArgs) Handles ScheduleMenuItem.Click, SettingsMenuItem.Click
         ShowRecordSchedule()
     End Sub
 #End Region
@@ -748,7 +748,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub OnUpdateXmlClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RefreshSourceButton.ItemClick, CloseFileButton.ItemClick
+    Private Sub OnUpdateXmlClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RefreshSourceButton.ItemClick, RefreshSourceStatusButton.ItemClick
         Dim dlg2 As New updateXML
         dlg2.ShowDialog(Me)
         ' The tree is rebuilt after the dialog closes, whatever it returned.
@@ -759,7 +759,7 @@ Partial Public Class main
         ShowRecordSchedule()
     End Sub
 
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayHideMenuItem.Click, ExitButton.ItemClick, CloseButton.ItemClick
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayExitMenuItem.Click, ExitButton.ItemClick, CloseButton.ItemClick
         CloseApplication()
         TrayIcon.Visible = False
         End
@@ -782,7 +782,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub OnIdle(ByVal sender As Object, ByVal e As EventArgs) Handles HideTimer.Tick
+    Private Sub OnPendingActionTick(ByVal sender As Object, ByVal e As EventArgs) Handles PendingActionTimer.Tick
         ' Only clears the flag; nothing else runs for a pending action here.
         If Not _hasPendingAction Then Exit Sub
         _hasPendingAction = False

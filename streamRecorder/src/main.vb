@@ -1,20 +1,20 @@
 Partial Class main
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Friend WithEvents SortColumn As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents LanguageColumn As DevExpress.XtraTreeList.Columns.TreeListColumn
     Friend WithEvents RecordProgressBar As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
     Friend WithEvents UploadProgressBar As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
     Friend WithEvents StatusProgressBar As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
     Friend WithEvents InfoTablePanel As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
-    Friend WithEvents NameColumn As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents UidColumn As DevExpress.XtraTreeList.Columns.TreeListColumn
     Friend WithEvents StatusPicture As System.Windows.Forms.PictureBox
     Friend WithEvents RecordPicture As System.Windows.Forms.PictureBox
-    Friend WithEvents StopPicture As System.Windows.Forms.PictureBox
-    Friend WithEvents StartMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StopMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CoverPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents PlayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnfavoriteMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ButtonsTablePanel As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents AutoScrollCheck As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents FavoritesOnlyCheck As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents FirstSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents IconImageList As System.Windows.Forms.ImageList
@@ -22,29 +22,29 @@ Partial Class main
     Friend WithEvents AddStreamButton As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents RemoveStreamButton As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
-    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScheduleMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TraySeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents TrayIcon As System.Windows.Forms.NotifyIcon
     Friend WithEvents TrayMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents TrayShowMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TrayMenuSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents TrayHideMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrayExitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StreamNavItem As DevExpress.XtraNavBar.NavBarItem
     Friend WithEvents RecordingNavItem As DevExpress.XtraNavBar.NavBarItem
-    Friend WithEvents HideTimer As System.Windows.Forms.Timer
+    Friend WithEvents PendingActionTimer As System.Windows.Forms.Timer
     Friend WithEvents HideFileProgressBar As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
     Friend WithEvents RecorderProgressBar As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
     Friend WithEvents PlaylistProgressBar As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
     Friend WithEvents MainRibbon As DevExpress.XtraBars.Ribbon.RibbonControl
-    Friend WithEvents MenuButton As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents StartButton As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents SourceButton As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents AddStreamToolbarButton As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents OptionsToolbarButton As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents AboutToolbarButton As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents RefreshSourceButton As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents CloseSourceButton As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents ImageProcList As DevExpress.XtraBars.BarListItem
-    Friend WithEvents DevOptionsButton As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents CheckConnectionButton As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
-    Friend WithEvents CloseFileButton As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RefreshSourceStatusButton As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents MessageItem As DevExpress.XtraBars.BarStaticItem
     Friend WithEvents TimerItem As DevExpress.XtraBars.BarStaticItem
     Friend WithEvents ExitButton As DevExpress.XtraBars.BarButtonItem
@@ -56,16 +56,16 @@ Partial Class main
     Friend WithEvents VideoGroup As DevExpress.XtraNavBar.NavBarGroup
     Friend WithEvents GroupContainer As DevExpress.XtraNavBar.NavBarGroupControlContainer
     Friend WithEvents MainLayout As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents StreamList As DevExpress.XtraTreeList.TreeList
+    Friend WithEvents StreamTree As DevExpress.XtraTreeList.TreeList
     Friend WithEvents TitleColumn As DevExpress.XtraTreeList.Columns.TreeListColumn
     Friend WithEvents ListMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents EditSourceMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RenameMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RemoveSourceMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EditSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents CutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FavoriteMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CutSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents InfoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents LanguageFilter As System.Windows.Forms.ComboBox
     Friend WithEvents HiddenNavItem As DevExpress.XtraNavBar.NavBarItem
     Friend WithEvents FileGroup As DevExpress.XtraNavBar.NavBarGroup
     Friend WithEvents FileNavItem As DevExpress.XtraNavBar.NavBarItem
@@ -77,8 +77,8 @@ Partial Class main
     Friend WithEvents PreviewLayout As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents ControlBarPanel As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents LoadingPanel As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents LoadingDetailLabel As System.Windows.Forms.Label
-    Friend WithEvents LoadingTitleLabel As System.Windows.Forms.Label
+    Friend WithEvents RemainingLabel As System.Windows.Forms.Label
+    Friend WithEvents ElapsedLabel As System.Windows.Forms.Label
     Friend WithEvents PreviewPanel As System.Windows.Forms.Panel
     Friend WithEvents PreviewPicture As System.Windows.Forms.PictureBox
 
@@ -96,12 +96,12 @@ Partial Class main
     End Sub
 
 #Region "accessors"
-    Friend Sub SetHideTimer(ByVal value As System.Windows.Forms.Timer)
-        HideTimer = value
+    Friend Sub SetPendingActionTimer(ByVal value As System.Windows.Forms.Timer)
+        PendingActionTimer = value
     End Sub
 
-    Friend Function GetHideTimer() As System.Windows.Forms.Timer
-        Return HideTimer
+    Friend Function GetPendingActionTimer() As System.Windows.Forms.Timer
+        Return PendingActionTimer
     End Function
 
     Friend Sub SetHideFileProgressBar(ByVal value As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar)
@@ -136,28 +136,28 @@ Partial Class main
         Return MainRibbon
     End Function
 
-    Friend Sub SetMenuButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
-        MenuButton = value
+    Friend Sub SetAddStreamToolbarButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
+        AddStreamToolbarButton = value
     End Sub
 
-    Friend Function GetMenuButton() As DevExpress.XtraBars.BarButtonItem
-        Return MenuButton
+    Friend Function GetAddStreamToolbarButton() As DevExpress.XtraBars.BarButtonItem
+        Return AddStreamToolbarButton
     End Function
 
-    Friend Sub SetStartButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
-        StartButton = value
+    Friend Sub SetOptionsToolbarButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
+        OptionsToolbarButton = value
     End Sub
 
-    Friend Function GetStartButton() As DevExpress.XtraBars.BarButtonItem
-        Return StartButton
+    Friend Function GetOptionsToolbarButton() As DevExpress.XtraBars.BarButtonItem
+        Return OptionsToolbarButton
     End Function
 
-    Friend Sub SetSourceButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
-        SourceButton = value
+    Friend Sub SetAboutToolbarButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
+        AboutToolbarButton = value
     End Sub
 
-    Friend Function GetSourceButton() As DevExpress.XtraBars.BarButtonItem
-        Return SourceButton
+    Friend Function GetAboutToolbarButton() As DevExpress.XtraBars.BarButtonItem
+        Return AboutToolbarButton
     End Function
 
     Friend Sub SetRefreshSourceButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
@@ -184,12 +184,12 @@ Partial Class main
         Return ImageProcList
     End Function
 
-    Friend Sub SetDevOptionsButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
-        DevOptionsButton = value
+    Friend Sub SetCheckConnectionButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
+        CheckConnectionButton = value
     End Sub
 
-    Friend Function GetDevOptionsButton() As DevExpress.XtraBars.BarButtonItem
-        Return DevOptionsButton
+    Friend Function GetCheckConnectionButton() As DevExpress.XtraBars.BarButtonItem
+        Return CheckConnectionButton
     End Function
 
     Friend Sub SetRemoveStreamButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
@@ -208,12 +208,12 @@ Partial Class main
         Return RibbonStatusBar
     End Function
 
-    Friend Sub SetCloseFileButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
-        CloseFileButton = value
+    Friend Sub SetRefreshSourceStatusButton(ByVal value As DevExpress.XtraBars.BarButtonItem)
+        RefreshSourceStatusButton = value
     End Sub
 
-    Friend Function GetCloseFileButton() As DevExpress.XtraBars.BarButtonItem
-        Return CloseFileButton
+    Friend Function GetRefreshSourceStatusButton() As DevExpress.XtraBars.BarButtonItem
+        Return RefreshSourceStatusButton
     End Function
 
     Friend Sub SetMessageItem(ByVal value As DevExpress.XtraBars.BarStaticItem)
@@ -304,12 +304,12 @@ Partial Class main
         Return MainLayout
     End Function
 
-    Friend Sub SetStreamList(ByVal value As DevExpress.XtraTreeList.TreeList)
-        StreamList = value
+    Friend Sub SetStreamTree(ByVal value As DevExpress.XtraTreeList.TreeList)
+        StreamTree = value
     End Sub
 
-    Friend Function GetStreamList() As DevExpress.XtraTreeList.TreeList
-        Return StreamList
+    Friend Function GetStreamTree() As DevExpress.XtraTreeList.TreeList
+        Return StreamTree
     End Function
 
     Friend Sub SetTitleColumn(ByVal value As DevExpress.XtraTreeList.Columns.TreeListColumn)
@@ -320,20 +320,20 @@ Partial Class main
         Return TitleColumn
     End Function
 
-    Friend Sub SetSortColumn(ByVal value As DevExpress.XtraTreeList.Columns.TreeListColumn)
-        SortColumn = value
+    Friend Sub SetLanguageColumn(ByVal value As DevExpress.XtraTreeList.Columns.TreeListColumn)
+        LanguageColumn = value
     End Sub
 
-    Friend Function GetSortColumn() As DevExpress.XtraTreeList.Columns.TreeListColumn
-        Return SortColumn
+    Friend Function GetLanguageColumn() As DevExpress.XtraTreeList.Columns.TreeListColumn
+        Return LanguageColumn
     End Function
 
-    Friend Sub SetNameColumn(ByVal value As DevExpress.XtraTreeList.Columns.TreeListColumn)
-        NameColumn = value
+    Friend Sub SetUidColumn(ByVal value As DevExpress.XtraTreeList.Columns.TreeListColumn)
+        UidColumn = value
     End Sub
 
-    Friend Function GetNameColumn() As DevExpress.XtraTreeList.Columns.TreeListColumn
-        Return NameColumn
+    Friend Function GetUidColumn() As DevExpress.XtraTreeList.Columns.TreeListColumn
+        Return UidColumn
     End Function
 
     Friend Sub SetListMenu(ByVal value As System.Windows.Forms.ContextMenuStrip)
@@ -352,12 +352,12 @@ Partial Class main
         Return EditSourceMenuItem
     End Function
 
-    Friend Sub SetExitMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
-        ExitMenuItem = value
+    Friend Sub SetScheduleMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
+        ScheduleMenuItem = value
     End Sub
 
-    Friend Function GetExitMenuItem() As System.Windows.Forms.ToolStripMenuItem
-        Return ExitMenuItem
+    Friend Function GetScheduleMenuItem() As System.Windows.Forms.ToolStripMenuItem
+        Return ScheduleMenuItem
     End Function
 
     Friend Sub SetTraySeparator(ByVal value As System.Windows.Forms.ToolStripSeparator)
@@ -392,12 +392,12 @@ Partial Class main
         Return EditSeparator
     End Function
 
-    Friend Sub SetCutMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
-        CutMenuItem = value
+    Friend Sub SetFavoriteMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
+        FavoriteMenuItem = value
     End Sub
 
-    Friend Function GetCutMenuItem() As System.Windows.Forms.ToolStripMenuItem
-        Return CutMenuItem
+    Friend Function GetFavoriteMenuItem() As System.Windows.Forms.ToolStripMenuItem
+        Return FavoriteMenuItem
     End Function
 
     Friend Sub SetCutSeparator(ByVal value As System.Windows.Forms.ToolStripSeparator)
@@ -408,20 +408,20 @@ Partial Class main
         Return CutSeparator
     End Function
 
-    Friend Sub SetStartMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
-        StartMenuItem = value
+    Friend Sub SetPlayMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
+        PlayMenuItem = value
     End Sub
 
-    Friend Function GetStartMenuItem() As System.Windows.Forms.ToolStripMenuItem
-        Return StartMenuItem
+    Friend Function GetPlayMenuItem() As System.Windows.Forms.ToolStripMenuItem
+        Return PlayMenuItem
     End Function
 
-    Friend Sub SetStopMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
-        StopMenuItem = value
+    Friend Sub SetUnfavoriteMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
+        UnfavoriteMenuItem = value
     End Sub
 
-    Friend Function GetStopMenuItem() As System.Windows.Forms.ToolStripMenuItem
-        Return StopMenuItem
+    Friend Function GetUnfavoriteMenuItem() As System.Windows.Forms.ToolStripMenuItem
+        Return UnfavoriteMenuItem
     End Function
 
     Friend Sub SetFirstSeparator(ByVal value As System.Windows.Forms.ToolStripSeparator)
@@ -480,12 +480,12 @@ Partial Class main
         Return InfoTablePanel
     End Function
 
-    Friend Sub SetInfoComboBox(ByVal value As System.Windows.Forms.ComboBox)
-        InfoComboBox = value
+    Friend Sub SetLanguageFilter(ByVal value As System.Windows.Forms.ComboBox)
+        LanguageFilter = value
     End Sub
 
-    Friend Function GetInfoComboBox() As System.Windows.Forms.ComboBox
-        Return InfoComboBox
+    Friend Function GetLanguageFilter() As System.Windows.Forms.ComboBox
+        Return LanguageFilter
     End Function
 
     Friend Sub SetStatusLabel(ByVal value As System.Windows.Forms.Label)
@@ -504,12 +504,12 @@ Partial Class main
         Return ButtonsTablePanel
     End Function
 
-    Friend Sub SetAutoScrollCheck(ByVal value As DevExpress.XtraEditors.CheckEdit)
-        AutoScrollCheck = value
+    Friend Sub SetFavoritesOnlyCheck(ByVal value As DevExpress.XtraEditors.CheckEdit)
+        FavoritesOnlyCheck = value
     End Sub
 
-    Friend Function GetAutoScrollCheck() As DevExpress.XtraEditors.CheckEdit
-        Return AutoScrollCheck
+    Friend Function GetFavoritesOnlyCheck() As DevExpress.XtraEditors.CheckEdit
+        Return FavoritesOnlyCheck
     End Function
 
     Friend Sub SetHiddenNavItem(ByVal value As DevExpress.XtraNavBar.NavBarItem)
@@ -600,12 +600,12 @@ Partial Class main
         Return ControlBarPanel
     End Function
 
-    Friend Sub SetStopPicture(ByVal value As System.Windows.Forms.PictureBox)
-        StopPicture = value
+    Friend Sub SetCoverPicture(ByVal value As System.Windows.Forms.PictureBox)
+        CoverPicture = value
     End Sub
 
-    Friend Function GetStopPicture() As System.Windows.Forms.PictureBox
-        Return StopPicture
+    Friend Function GetCoverPicture() As System.Windows.Forms.PictureBox
+        Return CoverPicture
     End Function
 
     Friend Sub SetStatusPicture(ByVal value As System.Windows.Forms.PictureBox)
@@ -632,20 +632,20 @@ Partial Class main
         Return LoadingPanel
     End Function
 
-    Friend Sub SetLoadingDetailLabel(ByVal value As System.Windows.Forms.Label)
-        LoadingDetailLabel = value
+    Friend Sub SetRemainingLabel(ByVal value As System.Windows.Forms.Label)
+        RemainingLabel = value
     End Sub
 
-    Friend Function GetLoadingDetailLabel() As System.Windows.Forms.Label
-        Return LoadingDetailLabel
+    Friend Function GetRemainingLabel() As System.Windows.Forms.Label
+        Return RemainingLabel
     End Function
 
-    Friend Sub SetLoadingTitleLabel(ByVal value As System.Windows.Forms.Label)
-        LoadingTitleLabel = value
+    Friend Sub SetElapsedLabel(ByVal value As System.Windows.Forms.Label)
+        ElapsedLabel = value
     End Sub
 
-    Friend Function GetLoadingTitleLabel() As System.Windows.Forms.Label
-        Return LoadingTitleLabel
+    Friend Function GetElapsedLabel() As System.Windows.Forms.Label
+        Return ElapsedLabel
     End Function
 
     Friend Sub SetPreviewPanel(ByVal value As System.Windows.Forms.Panel)
@@ -720,12 +720,12 @@ Partial Class main
         Return TrayMenuSeparator
     End Function
 
-    Friend Sub SetTrayHideMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
-        TrayHideMenuItem = value
+    Friend Sub SetTrayExitMenuItem(ByVal value As System.Windows.Forms.ToolStripMenuItem)
+        TrayExitMenuItem = value
     End Sub
 
-    Friend Function GetTrayHideMenuItem() As System.Windows.Forms.ToolStripMenuItem
-        Return TrayHideMenuItem
+    Friend Function GetTrayExitMenuItem() As System.Windows.Forms.ToolStripMenuItem
+        Return TrayExitMenuItem
     End Function
 
     Friend Sub SetRecordingNavItem(ByVal value As DevExpress.XtraNavBar.NavBarItem)
@@ -814,10 +814,10 @@ Partial Class main
         Dim countries As System.Collections.Specialized.StringCollection
         Dim cultures As System.Globalization.CultureInfo() = System.Globalization.CultureInfo.GetCultures(System.Globalization.CultureTypes.SpecificCultures)
         countries = New System.Collections.Specialized.StringCollection()
-        InfoComboBox.Items.Clear()
-        InfoComboBox.Items.Add(StringTable.GetString(1064332663))
-        InfoComboBox.Items.Add(StringTable.GetString(1064333779))
-        InfoComboBox.Items.Add(StringTable.GetString(1064333785))
+        LanguageFilter.Items.Clear()
+        LanguageFilter.Items.Add(StringTable.GetString(1064332663))
+        LanguageFilter.Items.Add(StringTable.GetString(1064333779))
+        LanguageFilter.Items.Add(StringTable.GetString(1064333785))
         Dim lastVersion As String
         Dim culture As System.Globalization.CultureInfo
         ' Several specific cultures share one region, such as en-US and es-US. The
@@ -826,11 +826,11 @@ Partial Class main
             countryName = New System.Globalization.RegionInfo(culture.Name).EnglishName
             If Not countries.Contains(countryName) Then
                 countries.Add(countryName)
-                InfoComboBox.Items.Add(countryName)
+                LanguageFilter.Items.Add(countryName)
             End If
         Next
-        InfoComboBox.Sorted = True
-        InfoComboBox.Text = StringTable.GetString(1064332663)
+        LanguageFilter.Sorted = True
+        LanguageFilter.Text = StringTable.GetString(1064332663)
         _pendingAction = Command()
         lastVersion = AppPaths.ReadSetting(StringTable.GetString(1064332667), StringTable.GetString(1064332616), String.Empty)
         ' The stored value is overwritten before the launch, so the file opens once per change of
@@ -888,8 +888,8 @@ Partial Class main
     End Sub
 
     Private Sub OnStreamItemClick() Handles StreamNavItem.LinkClicked
-        If StreamList.Selection.Count > 0 Then
-            selectedNode = StreamList.Selection(0)
+        If StreamTree.Selection.Count > 0 Then
+            selectedNode = StreamTree.Selection(0)
         End If
         If selectedNode Is Nothing Then Exit Sub
         modifyStatus(StringTable.GetString(1064332728))
@@ -901,12 +901,12 @@ Partial Class main
 
     Private Sub UpdateCounters(ByVal elapsed As Integer, ByVal remaining As Integer) Handles myPlayer.playing
         _playerActive = True
-        LoadingTitleLabel.Text = ApplicationHelpers.FormatDuration(elapsed)
+        ElapsedLabel.Text = ApplicationHelpers.FormatDuration(elapsed)
         ' A zero or negative remaining time shows fixed text instead of a countdown.
         If remaining > 0 Then
-            LoadingDetailLabel.Text = StringTable.GetString(1064329852) & ApplicationHelpers.FormatDuration(remaining)
+            RemainingLabel.Text = StringTable.GetString(1064329852) & ApplicationHelpers.FormatDuration(remaining)
         Else
-            LoadingDetailLabel.Text = StringTable.GetString(1064333057)
+            RemainingLabel.Text = StringTable.GetString(1064333057)
         End If
     End Sub
 
@@ -938,7 +938,7 @@ Partial Class main
         ' Both the data list and the tree are emptied first, so reloading does not duplicate
         ' items.
         AppConstants.DefaultState.list.Clear()
-        StreamList.ClearNodes()
+        StreamTree.ClearNodes()
         Try
             Dim count, index As Integer
             Dim doc As New System.Xml.XmlDocument()
@@ -949,7 +949,7 @@ Partial Class main
             ' wrong item or the access throws.
             count = doc.GetElementsByTagName(StringTable.GetString(1064332709)).Count
             index = 0
-            StreamList.BeginUnboundLoad()
+            StreamTree.BeginUnboundLoad()
             ' A missing or non-numeric version element aborts the whole load before any item is
             ' added.
             AppConstants.StreamListVersion = CInt(doc.DocumentElement.GetElementsByTagName(StringTable.GetString(1064332726))(0).InnerText)
@@ -992,7 +992,7 @@ Partial Class main
             MsgBox(ex.ToString(), MsgBoxStyle.OkOnly)
         End Try
         ' Outside the Try, so the tree leaves unbound-load mode even after a parse error.
-        StreamList.EndUnboundLoad()
+        StreamTree.EndUnboundLoad()
     End Sub
 
 #End Region

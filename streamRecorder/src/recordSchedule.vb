@@ -78,7 +78,7 @@ Public Class recordSchedule
 
         ' This needs at least one selected row in the main stream tree. Column 2 of that row is
         ' read as the stream UID.
-        channel = AppConstants.DefaultState.getStreamFromUID(CStr(My.Forms.main.GetStreamList().Selection(0)(2)))
+        channel = AppConstants.DefaultState.getStreamFromUID(CStr(My.Forms.main.GetStreamTree().Selection(0)(2)))
         ' comboChannel is a DropDownList, so setting Text selects the matching item. That raises
         ' SelectedIndexChanged, which fills txtTitle.
         comboChannel.Text = channel.title
