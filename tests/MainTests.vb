@@ -18,7 +18,7 @@ Public Module MainTests
             earlier.Close()
             Pump(200)
         End If
-        If AppConstants.configfile IsNot Nothing Then IO.File.Delete(AppConstants.configfile)
+        If AppConstants.StreamListFile IsNot Nothing Then IO.File.Delete(AppConstants.StreamListFile)
         Dialogs.Reset()
         Dim w As main = MainWindow()
         Check(w.Visible, "the window is shown")
@@ -80,7 +80,7 @@ Public Module MainTests
         w.Close()
         Pump(200)
         Dim doc As New Xml.XmlDocument()
-        doc.Load(AppConstants.configfile)
+        doc.Load(AppConstants.StreamListFile)
         Dim saved = doc.SelectNodes("/channels/channel/title").Cast(Of Xml.XmlNode)().Select(Function(n) n.InnerText).ToList()
         Check(saved.Count = before + 1 AndAlso saved.Contains("Alpha 2") AndAlso Not saved.Contains("Beta"), "saved on exit")
         Dialogs.Reset()
@@ -151,15 +151,15 @@ Public Module MainTests
         ' With no active player, selecting the stream plays it; while it plays, playing again
         ' asks first (answered No here).
         tree.FocusedNode = NodeOf(w, "Radio")
-        Check(Dialogs.Seen.Count = 0 AndAlso w.myPlayer IsNot Nothing AndAlso w.isPLaying, "plays in the embedded player")
+        Check(Dialogs.Seen.Count = 0 AndAlso w.myPlayer IsNot Nothing AndAlso w.isPlaying, "plays in the embedded player")
         Dim first As Object = w.myPlayer
         tree.PerformKeyDown(Keys.Enter)
-        Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is first AndAlso w.isPLaying, "asks while one plays")
+        Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is first AndAlso w.isPlaying, "asks while one plays")
         Check(WaitFor(Function() w.GetMessageItem().Caption = "plays", 2000), "status plays: " & w.GetMessageItem().Caption)
         Check(WaitFor(Function() w.GetElapsedLabel().Text = "00:01", 3000), "counter moves: " & w.GetElapsedLabel().Text)
         Check(w.GetRemainingLabel().Text = StringTable.GetString(1064333057), "live: no remaining time")
         ClickOn(w.GetStatusPicture())
-        Check(Not w.isPLaying AndAlso WaitFor(Function() w.GetMessageItem().Caption = "stopped", 2000), "play/stop stops")
+        Check(Not w.isPlaying AndAlso WaitFor(Function() w.GetMessageItem().Caption = "stopped", 2000), "play/stop stops")
 
         tree.FocusedNode = NodeOf(w, "Ext")
         Dim expected As String = ("noskin" & StreamOf("Ext").getExtPlayingString()).Replace(Chr(34), "").Trim()
@@ -170,7 +170,7 @@ Public Module MainTests
         tree.FocusedNode = NodeOf(w, "Short")
         Pump(1000)
         Check(IO.File.ReadAllLines(log).Length = 2, "a short link starts nothing")
-        Check(Not w.isPLaying AndAlso w.GetMessageItem().Caption = "stopped", "the short link plays nothing")
+        Check(Not w.isPlaying AndAlso w.GetMessageItem().Caption = "stopped", "the short link plays nothing")
     End Sub
 
     ' SaveStreamList (CloseApplication, when the close-to-tray box is answered No): version,
@@ -186,7 +186,7 @@ Public Module MainTests
         w.Close()
         Pump(200)
         Dim doc As New Xml.XmlDocument()
-        doc.Load(AppConstants.configfile)
+        doc.Load(AppConstants.StreamListFile)
         Dim root As Xml.XmlElement = doc.DocumentElement
         Check(root.Name = "channels" AndAlso root.ChildNodes(0).Name = "return" AndAlso root.ChildNodes(0).InnerText = "7" AndAlso root.ChildNodes(1).Name = "config", "header")
         Dim fields As String = String.Join(",", root.ChildNodes(2).ChildNodes.Cast(Of Xml.XmlNode)().Select(Function(n) n.Name & "=" & n.InnerText))
@@ -254,24 +254,24 @@ Public Module MainTests
         AddThroughDialog(w, "Rules", "mmsh://127.0.0.1/rules", "Peru", "")
         w.GetLanguageFilter().SelectedItem = "Peru"
         w.GetStreamTree().FocusedNode = NodeOf(w, "Rules")
-        Check(w.isPLaying, "plays")
+        Check(w.isPlaying, "plays")
         Dim state As MethodInfo = GetType(main).GetMethod("OnPlayerStateChanged", BindingFlags.NonPublic Or BindingFlags.Instance)
         state.Invoke(w, New Object() {3})
-        Check(w.isPLaying, "paused counts as playing")
+        Check(w.isPlaying, "paused counts as playing")
         ClickOn(w.GetStatusPicture())
-        Check(Not w.isPLaying AndAlso WaitFor(Function() w.GetMessageItem().Caption = "stopped", 2000), "play/stop closes a paused stream")
+        Check(Not w.isPlaying AndAlso WaitFor(Function() w.GetMessageItem().Caption = "stopped", 2000), "play/stop closes a paused stream")
         Dim closed As Object = w.myPlayer
         ClickOn(w.GetStatusPicture())
-        Check(w.myPlayer Is closed AndAlso Not w.isPLaying, "inactive: play/stop only closes")
+        Check(w.myPlayer Is closed AndAlso Not w.isPlaying, "inactive: play/stop only closes")
         state.Invoke(w, New Object() {2})
-        Check(Not w.isPLaying, "buffering is not playing")
+        Check(Not w.isPlaying, "buffering is not playing")
         ClickOn(w.GetStatusPicture())
-        Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is closed AndAlso Not w.isPLaying, "active, not playing: play/stop asks")
+        Check(Dialogs.Seen.Count = 1 AndAlso w.myPlayer Is closed AndAlso Not w.isPlaying, "active, not playing: play/stop asks")
         state.Invoke(w, New Object() {0})
         w.GetStreamTree().PerformKeyDown(Keys.Enter)
-        Check(w.myPlayer IsNot closed AndAlso w.isPLaying, "after a stop, play starts again")
+        Check(w.myPlayer IsNot closed AndAlso w.isPlaying, "after a stop, play starts again")
         ClickOn(w.GetStatusPicture())
-        Check(Not w.isPLaying, "stopped")
+        Check(Not w.isPlaying, "stopped")
     End Sub
 
     ' Adds a stream through the add button and editChannel, as a user does.

@@ -5,7 +5,7 @@
 Public Module AppConstants
     Public DefaultState As New streamList
     Public Recorders As New ArrayList
-    Public configfile As String
+    Public StreamListFile As String
     Public libraryFile As String
     Public cover_directory As String
     Public StreamListVersion As Integer

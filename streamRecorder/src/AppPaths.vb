@@ -11,7 +11,7 @@ Public Module AppPaths
         Dim sep As Char = IO.Path.DirectorySeparatorChar
         dataFolder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "streamRecorder") & sep
         settingsFile = dataFolder & "settings.ini"
-        AppConstants.configfile = dataFolder & "channels.xml"
+        AppConstants.StreamListFile = dataFolder & "channels.xml"
         AppConstants.libraryFile = dataFolder & "library.xml"
         AppConstants.cover_directory = dataFolder & "covers" & sep
         downloadFolder = dataFolder & "downloads" & sep

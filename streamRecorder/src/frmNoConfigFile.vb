@@ -1,5 +1,5 @@
 ''' <summary>
-''' Tells that the channel-list file (AppConstants.configfile) is missing or unreadable.
+''' Tells that the channel-list file (AppConstants.StreamListFile) is missing or unreadable.
 ''' </summary>
 Public Class frmNoConfigFile
 End Class

@@ -18,7 +18,7 @@ Partial Public Class main
     Private _sidePanel As DownloadListControl
     Private _skipFocusUpdate As Boolean
     Private _playerActive As Boolean
-    Public isPLaying As Boolean
+    Public isPlaying As Boolean
     Private _hasPendingAction As Boolean
     Private _pendingAction As String
     Private _isLoadingStream As Boolean
@@ -117,7 +117,7 @@ Partial Public Class main
             ' The root is attached and the file written only after every channel is built, so an
             ' exception part way through leaves the file on disk unchanged.
             doc.AppendChild(root)
-            doc.Save(AppConstants.configfile)
+            doc.Save(AppConstants.StreamListFile)
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try
@@ -139,60 +139,60 @@ Partial Public Class main
     End Sub
 
     ''' <summary>
-    ''' The cached uid.jpg holds the enlarged cover with its title block; s and Col add a second
-    ''' block on top for the player state, and that result is only shown, never saved.
+    ''' The cached uid.jpg holds the enlarged cover with its title block; stateText and stateColor
+    ''' add a second block on top for the player state, and that result is only shown, never saved.
     ''' </summary>
-    Private Sub ShowThumbnail(co As stream, s As String, ByVal Col As System.Drawing.Color)
-        Dim eCapImg As Bitmap
+    Private Sub ShowThumbnail(channel As stream, stateText As String, ByVal stateColor As System.Drawing.Color)
+        Dim cover As Bitmap
 
-        Dim ecP As New ImageEditor
-        If IO.File.Exists(AppConstants.cover_directory + co.uid + ".jpg") Then
-            eCapImg = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + co.uid + ".jpg")
-            eCapImg = ecP.addBlockToCover(eCapImg, s, Col)
-            Me.GetPreviewPicture().BackgroundImage = eCapImg
+        Dim editor As New ImageEditor
+        If IO.File.Exists(AppConstants.cover_directory + channel.uid + ".jpg") Then
+            cover = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + channel.uid + ".jpg")
+            cover = editor.addBlockToCover(cover, stateText, stateColor)
+            Me.GetPreviewPicture().BackgroundImage = cover
         Else
-            Dim tbBMP As New Bitmap(ImageResources.PaintBuffer)
+            Dim source As New Bitmap(ImageResources.PaintBuffer)
             Try
                 ' With no image URL, a placeholder cover is built from PaintBuffer each time and
                 ' nothing is cached.
-                If co.imgURL.Length = 0 Then
+                If channel.imgURL.Length = 0 Then
 
-                    eCapImg = ecP.resizeCover(tbBMP, 240, 172, 2)
+                    cover = editor.resizeCover(source, 240, 172, 2)
 
 
-                    eCapImg = ecP.enlargeCover(eCapImg, 3)
-                    eCapImg = ecP.addBlockToCover(eCapImg, co.title, String.Empty, String.Empty)
-                    eCapImg = ecP.addBlockToCover(eCapImg, s, Col)
-                    GetPreviewPicture().BackgroundImage = eCapImg
+                    cover = editor.enlargeCover(cover, 3)
+                    cover = editor.addBlockToCover(cover, channel.title, String.Empty, String.Empty)
+                    cover = editor.addBlockToCover(cover, stateText, stateColor)
+                    GetPreviewPicture().BackgroundImage = cover
 
 
                     Exit Sub
                 End If
                 Dim client As New WebClient()
-                Dim imgStream As New IO.MemoryStream(client.DownloadData(co.imgURL))
-                tbBMP = New Bitmap(imgStream)
-                eCapImg = ecP.resizeCover(tbBMP, 16, 16, 0)
+                Dim imgStream As New IO.MemoryStream(client.DownloadData(channel.imgURL))
+                source = New Bitmap(imgStream)
+                cover = editor.resizeCover(source, 16, 16, 0)
                 ' uid.jpg first receives the 16x16 version and is overwritten with the titled
                 ' cover further down. If a step in between throws, the small image stays on disk,
                 ' and later calls use it because they only test that uid.jpg exists.
-                eCapImg.Save(AppConstants.cover_directory + co.uid + ".jpg")
-                eCapImg = ecP.resizeCover(tbBMP, 240, 172, 2)
-                eCapImg.Save(AppConstants.cover_directory + co.uid + "large.jpg")
-                eCapImg = ecP.enlargeCover(eCapImg, 3)
-                eCapImg = ecP.addBlockToCover(eCapImg, co.title, String.Empty, String.Empty)
-                eCapImg.Save(AppConstants.cover_directory + co.uid + ".jpg")
-                eCapImg = ecP.addBlockToCover(eCapImg, s, Col)
-                GetPreviewPicture().BackgroundImage = eCapImg
+                cover.Save(AppConstants.cover_directory + channel.uid + ".jpg")
+                cover = editor.resizeCover(source, 240, 172, 2)
+                cover.Save(AppConstants.cover_directory + channel.uid + "large.jpg")
+                cover = editor.enlargeCover(cover, 3)
+                cover = editor.addBlockToCover(cover, channel.title, String.Empty, String.Empty)
+                cover.Save(AppConstants.cover_directory + channel.uid + ".jpg")
+                cover = editor.addBlockToCover(cover, stateText, stateColor)
+                GetPreviewPicture().BackgroundImage = cover
             Catch ex As Exception
-                ' tbBMP is still PaintBuffer if the download or decode failed, but it is the
+                ' source is still PaintBuffer if the download or decode failed, but it is the
                 ' downloaded picture if a later resize or save failed.
-                eCapImg = ecP.resizeCover(tbBMP, 240, 172, 2)
+                cover = editor.resizeCover(source, 240, 172, 2)
 
 
-                eCapImg = ecP.enlargeCover(eCapImg, 3)
-                eCapImg = ecP.addBlockToCover(eCapImg, co.title, String.Empty, String.Empty)
-                eCapImg = ecP.addBlockToCover(eCapImg, s, Col)
-                Me.GetPreviewPicture().BackgroundImage = eCapImg
+                cover = editor.enlargeCover(cover, 3)
+                cover = editor.addBlockToCover(cover, channel.title, String.Empty, String.Empty)
+                cover = editor.addBlockToCover(cover, stateText, stateColor)
+                Me.GetPreviewPicture().BackgroundImage = cover
 
             End Try
 
@@ -200,63 +200,63 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub ShowStreamImages(ByVal cov As stream)
+    Private Sub ShowStreamImages(ByVal channel As stream)
         Me.GetPreviewPicture().Visible = True
         Me._streamView.Visible = False
         ' This branch assumes uidlarge.jpg exists whenever uid.jpg does; it is outside the Try, so
         ' a missing file throws to the caller.
-        If IO.File.Exists(AppConstants.cover_directory + cov.uid + ".jpg") Then
-            Dim oldPreview As Image = Me.GetPreviewPicture().BackgroundImage, oldStop As Image = Me.GetCoverPicture().BackgroundImage
-            Me.GetPreviewPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + ".jpg")
-            Me.GetCoverPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + cov.uid + "large.jpg")
+        If IO.File.Exists(AppConstants.cover_directory + channel.uid + ".jpg") Then
+            Dim oldPreview As Image = Me.GetPreviewPicture().BackgroundImage, oldCover As Image = Me.GetCoverPicture().BackgroundImage
+            Me.GetPreviewPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + channel.uid + ".jpg")
+            Me.GetCoverPicture().BackgroundImage = ApplicationHelpers.LoadBitmap(AppConstants.cover_directory + channel.uid + "large.jpg")
             If oldPreview IsNot Nothing Then oldPreview.Dispose()
-            If oldStop IsNot Nothing Then oldStop.Dispose()
+            If oldCover IsNot Nothing Then oldCover.Dispose()
         Else
-            Dim tbBMP As New Bitmap(ImageResources.PaintBuffer2)
+            Dim source As New Bitmap(ImageResources.PaintBuffer2)
             Try
-                Dim lcP As ImageEditor
-                Dim eCapImg As Bitmap
+                Dim editor As ImageEditor
+                Dim cover As Bitmap
 
-                If cov.imgURL.Length = 0 Then
+                If channel.imgURL.Length = 0 Then
 
 
-                    tbBMP = ImageResources.PaintBuffer
-                    lcP = New ImageEditor
-                    eCapImg = lcP.resizeCover(tbBMP, 240, 172, 2)
+                    source = ImageResources.PaintBuffer
+                    editor = New ImageEditor
+                    cover = editor.resizeCover(source, 240, 172, 2)
 
                     ' The cover picture gets the plain 240x172 cover; the video panel gets the
                     ' enlarged one with the title block.
-                    Me.GetCoverPicture().BackgroundImage = eCapImg
-                    eCapImg = lcP.enlargeCover(eCapImg, 3)
-                    eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
-                    Me.GetPreviewPicture().BackgroundImage = eCapImg
+                    Me.GetCoverPicture().BackgroundImage = cover
+                    cover = editor.enlargeCover(cover, 3)
+                    cover = editor.addBlockToCover(cover, channel.title, String.Empty, String.Empty)
+                    Me.GetPreviewPicture().BackgroundImage = cover
 
                     Exit Sub
                 End If
                 Dim client As New WebClient()
-                Dim imgStream As New IO.MemoryStream(client.DownloadData(cov.imgURL))
-                tbBMP = New Bitmap(imgStream)
-                lcP = New ImageEditor
-                eCapImg = lcP.resizeCover(tbBMP, 16, 16, 0)
-                eCapImg.Save(AppConstants.cover_directory + cov.uid + ".jpg")
-                eCapImg = lcP.resizeCover(tbBMP, 240, 172, 2)
-                Me.GetCoverPicture().BackgroundImage = eCapImg
-                eCapImg.Save(AppConstants.cover_directory + cov.uid + "large.jpg")
-                eCapImg = lcP.enlargeCover(eCapImg, 3)
-                eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
-                Me.GetPreviewPicture().BackgroundImage = eCapImg
+                Dim imgStream As New IO.MemoryStream(client.DownloadData(channel.imgURL))
+                source = New Bitmap(imgStream)
+                editor = New ImageEditor
+                cover = editor.resizeCover(source, 16, 16, 0)
+                cover.Save(AppConstants.cover_directory + channel.uid + ".jpg")
+                cover = editor.resizeCover(source, 240, 172, 2)
+                Me.GetCoverPicture().BackgroundImage = cover
+                cover.Save(AppConstants.cover_directory + channel.uid + "large.jpg")
+                cover = editor.enlargeCover(cover, 3)
+                cover = editor.addBlockToCover(cover, channel.title, String.Empty, String.Empty)
+                Me.GetPreviewPicture().BackgroundImage = cover
                 ' uid.jpg is saved last, after uidlarge.jpg, so the existence check on uid.jpg
                 ' normally finds both files present.
-                eCapImg.Save(AppConstants.cover_directory + cov.uid + ".jpg")
+                cover.Save(AppConstants.cover_directory + channel.uid + ".jpg")
             Catch ex As Exception
-                tbBMP = ImageResources.PaintBuffer
-                Dim lcP As New ImageEditor
-                Dim eCapImg As Bitmap = lcP.resizeCover(tbBMP, 240, 172, 2)
+                source = ImageResources.PaintBuffer
+                Dim editor As New ImageEditor
+                Dim cover As Bitmap = editor.resizeCover(source, 240, 172, 2)
 
-                Me.GetCoverPicture().BackgroundImage = eCapImg
-                eCapImg = lcP.enlargeCover(eCapImg, 3)
-                eCapImg = lcP.addBlockToCover(eCapImg, cov.title, String.Empty, String.Empty)
-                Me.GetPreviewPicture().BackgroundImage = eCapImg
+                Me.GetCoverPicture().BackgroundImage = cover
+                cover = editor.enlargeCover(cover, 3)
+                cover = editor.addBlockToCover(cover, channel.title, String.Empty, String.Empty)
+                Me.GetPreviewPicture().BackgroundImage = cover
             End Try
 
         End If
@@ -274,12 +274,12 @@ Partial Public Class main
             ' Set before anything else so a buffering event (state 2) raised while the stream
             ' starts does not redraw the cover images; it is cleared again only when the player
             ' reports state 0 or the user stops the active player at the prompt.
-            Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
+            Dim selectedStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
             ' Every stream that is MMST or MMSH, or every stream when info_VLC_only is set, goes
             ' to the embedded player; all others go to an external process. A link shorter than
             ' four characters makes Substring throw, and the outer Catch then ends the call with
             ' nothing played.
-            If AppConstants.info_VLC_only Or selecteStream.link.Substring(0, 4).ToUpper = "MMST" Or selecteStream.link.Substring(0, 4).ToUpper = "MMSH" Then
+            If AppConstants.info_VLC_only Or selectedStream.link.Substring(0, 4).ToUpper = "MMST" Or selectedStream.link.Substring(0, 4).ToUpper = "MMSH" Then
                 If _playerActive Then
                     Dim pickMessage As Long
                     pickMessage = CInt(MsgBox("notsupported_ch_stop", MsgBoxStyle.YesNo))
@@ -290,7 +290,7 @@ Partial Public Class main
                     End If
                     Exit Sub
                 End If
-                If Not selecteStream Is Nothing Then
+                If Not selectedStream Is Nothing Then
 
                     ' The old player is closed and released before a new one is created, so only
                     ' one instance draws into the video panel.
@@ -298,30 +298,30 @@ Partial Public Class main
                         Me.myPlayer.closeMovie()
                         myPlayer = Nothing
                     End If
-                    Me.ShowStreamImages(selecteStream)
+                    Me.ShowStreamImages(selectedStream)
                     Me.myPlayer = New playerLib.controlClass()
                     ' The window handles must be given before playMovie, since the player draws
                     ' into the video panel.
                     Me.myPlayer.setHWND2(Me.GetPreviewPicture().Handle, Me.Handle)
-                    Me.myPlayer.playMovie(selecteStream.getPlayingString())
+                    Me.myPlayer.playMovie(selectedStream.getPlayingString())
                     Me.UpdateStatusImage(False)
                     ' Stops OnFocusedNodeChanged from replacing the cover while this stream
                     ' starts; buffering (state 2) turns it back off.
                     _skipFocusUpdate = True
                     Exit Sub
                 End If
-            ElseIf selectedNode IsNot Nothing AndAlso Not selecteStream Is Nothing Then
+            ElseIf selectedNode IsNot Nothing AndAlso Not selectedStream Is Nothing Then
                 Try
                     Dim proc As New System.Diagnostics.Process
-                    If selecteStream.link.Substring(0, 4).ToUpper = "MMST" Or selecteStream.link.Substring(0, 4).ToUpper = "MMSH" Then
+                    If selectedStream.link.Substring(0, 4).ToUpper = "MMST" Or selectedStream.link.Substring(0, 4).ToUpper = "MMSH" Then
                         proc.StartInfo.FileName = AppConstants.PlayerLocation
                         proc.StartInfo.UseShellExecute = True
-                        proc.StartInfo.Arguments = selecteStream.link
+                        proc.StartInfo.Arguments = selectedStream.link
                     Else
                         proc.StartInfo.FileName = "player"
                         proc.StartInfo.UseShellExecute = False
                         proc.StartInfo.CreateNoWindow = True
-                        proc.StartInfo.Arguments = "noskin" + selecteStream.getExtPlayingString()
+                        proc.StartInfo.Arguments = "noskin" + selectedStream.getExtPlayingString()
                     End If
                     proc.Start()
                 Catch ex As Exception
@@ -345,11 +345,11 @@ Partial Public Class main
         Try
 
             If Me.GetStreamTree().Selection IsNot Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
+                Dim selectedStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
 
-                If Not selecteStream Is Nothing Then
+                If Not selectedStream Is Nothing Then
                     Dim streamEdit As New editChannel
-                    streamEdit.editthisStream(selecteStream)
+                    streamEdit.editthisStream(selectedStream)
                     streamEdit.ShowDialog()
                     streamEdit.Dispose()
                 End If
@@ -384,24 +384,24 @@ Partial Public Class main
     ''' Codes are 0 stopped, 1 playing, 2 buffering, 3 paused. States 0 and 2 read column 2 of
     ''' selectedNode, so a node must be selected before the player reports them.
     ''' </summary>
-    Private Sub OnPlayerStateChanged(ByVal xtype As Integer) Handles myPlayer.updateStatus
+    Private Sub OnPlayerStateChanged(ByVal status As Integer) Handles myPlayer.updateStatus
 
 
-        Select Case xtype
+        Select Case status
             Case 0
                 modifyStatus("stopped")
-                isPLaying = False
+                isPlaying = False
                 ShowThumbnail(AppConstants.DefaultState.getStreamFromUID(CStr(selectedNode.Item(2))), "to_play", Color.Green)
                 _playerActive = False
                 _isLoadingStream = False
             Case 1
                 modifyStatus("plays")
-                isPLaying = True
+                isPlaying = True
                 _playerActive = True
 
             Case 2
                 modifyStatus("buffer")
-                isPLaying = False
+                isPlaying = False
                 If Not _isLoadingStream Then
                     ShowStreamImages(AppConstants.DefaultState.getStreamFromUID(CStr(selectedNode.Item(2))))
                 End If
@@ -413,7 +413,7 @@ Partial Public Class main
                 modifyStatus("paused")
                 ' Paused counts as playing here, so OnPlayStopClick closes a paused stream instead
                 ' of restarting it.
-                isPLaying = True
+                isPlaying = True
                 _skipFocusUpdate = True
                 _playerActive = True
                 UpdateStatusImage(False)
@@ -553,9 +553,9 @@ Partial Public Class main
     ''' </summary>
     Private Sub GenerateThumbnails()
         Dim p As Integer
-        Dim mBMP As Bitmap
-        Dim lcP As ImageEditor
-        Dim eCapar4 As Bitmap
+        Dim source As Bitmap
+        Dim editor As ImageEditor
+        Dim cover As Bitmap
         For p = 0 To AppConstants.DefaultState.list.Count - 1
             Try
 
@@ -565,19 +565,19 @@ Partial Public Class main
 
                 Dim client As New WebClient()
                 Dim imgStream As New IO.MemoryStream(client.DownloadData(CType(AppConstants.DefaultState.list.Item(p), stream).imgURL))
-                mBMP = New Bitmap(imgStream)
+                source = New Bitmap(imgStream)
 
-                lcP = New ImageEditor
+                editor = New ImageEditor
 
-                eCapar4 = lcP.resizeCover(mBMP, 240, 172, 2)
-                ' uidlarge.jpg is written before uid.jpg so that, once uid.jpg exists, the stop
+                cover = editor.resizeCover(source, 240, 172, 2)
+                ' uidlarge.jpg is written before uid.jpg so that, once uid.jpg exists, the cover
                 ' picture file is already there.
-                eCapar4.Save(AppConstants.cover_directory + CType(AppConstants.DefaultState.list.Item(p), stream).uid + "large.jpg")
+                cover.Save(AppConstants.cover_directory + CType(AppConstants.DefaultState.list.Item(p), stream).uid + "large.jpg")
 
-                eCapar4 = lcP.enlargeCover(eCapar4, 3)
-                eCapar4 = lcP.addBlockToCover(eCapar4, CType(AppConstants.DefaultState.list.Item(p), stream).title, String.Empty, String.Empty)
+                cover = editor.enlargeCover(cover, 3)
+                cover = editor.addBlockToCover(cover, CType(AppConstants.DefaultState.list.Item(p), stream).title, String.Empty, String.Empty)
 
-                eCapar4.Save(AppConstants.cover_directory + CType(AppConstants.DefaultState.list.Item(p), stream).uid + ".jpg")
+                cover.Save(AppConstants.cover_directory + CType(AppConstants.DefaultState.list.Item(p), stream).uid + ".jpg")
             Catch ex As Exception
             End Try
 
@@ -592,13 +592,13 @@ Partial Public Class main
     Private Sub DeleteSelectedStream()
         Try
             If Not Me.GetStreamTree().Selection(0) Is Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
-                If Not selecteStream Is Nothing Then
+                Dim selectedStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
+                If Not selectedStream Is Nothing Then
 
                     ' Removes the stream from the in-memory list and then its node; the XML file
                     ' keeps the channel until SaveStreamList runs. Only the first selected node is
                     ' removed.
-                    AppConstants.DefaultState.list.Remove(selecteStream)
+                    AppConstants.DefaultState.list.Remove(selectedStream)
                     Me.GetStreamTree().Nodes.Remove(Me.GetStreamTree().Selection(0))
                 End If
             End If
@@ -627,7 +627,7 @@ Partial Public Class main
         If Not _playerActive Then
             CloseMovie()
         Else
-            If Me.isPLaying Then
+            If Me.isPlaying Then
                 CloseMovie()
                 Exit Sub
             Else
@@ -647,10 +647,10 @@ Partial Public Class main
 
 
             If Not Me.GetStreamTree().Selection Is Nothing Then
-                Dim selecteStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
-                If Not selecteStream Is Nothing Then
+                Dim selectedStream As stream = AppConstants.DefaultState.getStreamFromUID(CStr(Me.GetStreamTree().Selection(0).Item(2)))
+                If Not selectedStream Is Nothing Then
 
-                    selecteStream.favorite = fav
+                    selectedStream.favorite = fav
                     If fav Then
                         ' Image index 0 marks a favorite and 1 a normal stream.
                         Me.GetStreamTree().Selection(0).ImageIndex = 0
@@ -685,7 +685,7 @@ Partial Public Class main
         Dim doc As New XmlDocument()
         Try
 
-            doc.Load(AppConstants.configfile)
+            doc.Load(AppConstants.StreamListFile)
             ' Any failure here, whether a missing or unreadable file, no "return" element or a
             ' non-integer version, ends in frmNoConfigFile.
             Dim version As Integer = CInt(doc.DocumentElement.GetElementsByTagName("return")(0).InnerText)

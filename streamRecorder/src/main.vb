@@ -943,7 +943,7 @@ Partial Class main
             Dim count, index As Integer
             Dim doc As New System.Xml.XmlDocument()
             doc.XmlResolver = Nothing
-            doc.Load(AppConstants.configfile)
+            doc.Load(AppConstants.StreamListFile)
             ' Each field is taken by the same index from a document-wide list of its tag. Every
             ' item must therefore carry every field, in the same order, or fields pair with the
             ' wrong item or the access throws.

@@ -6,7 +6,7 @@ Imports DevExpress.XtraEditors.Drawing
 
 Public Class mergechan
     ' Ends a page id inside the variables line, and starts the recorded title that is compared.
-    Private mPath As String = "&"
+    Private mMarker As String = "&"
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' recuperation du fichier a importer
@@ -57,7 +57,7 @@ Public Class mergechan
                         x.title = t_titre
                         x.link = ShellHelper.ExtractBetween(t_page, "streamURL=", "&", 1, False)
                         x.swfURL = ShellHelper.ExtractBetween(t_page.ToString, "SWF_URL_START", "&", 1, False)
-                        x.pageURL = ShellHelper.ExtractBetween(t_page.ToString, "streamPage?i=", mPath, 1, False)
+                        x.pageURL = ShellHelper.ExtractBetween(t_page.ToString, "streamPage?i=", mMarker, 1, False)
                         x.playPath = String.Empty
                         x.swfVfy = String.Empty
                         ' "embed" marks entries from the text file, while the XML import puts the
@@ -133,10 +133,10 @@ Public Class mergechan
                         test_titre = True
                         Exit For
                     Else
-                        ' Prepending mPath gives ExtractBetween a start marker at position 0, so a
+                        ' Prepending mMarker gives ExtractBetween a start marker at position 0, so a
                         ' recorded title such as "news.flv" reduces to "news" and still matches an
                         ' incoming "NEWS".
-                        If ShellHelper.ExtractBetween(mPath & DirectCast(AppConstants.DefaultState.list(it), stream).title, mPath, ".flv", 1, False).ToUpper = t_titre.ToUpper Then
+                        If ShellHelper.ExtractBetween(mMarker & DirectCast(AppConstants.DefaultState.list(it), stream).title, mMarker, ".flv", 1, False).ToUpper = t_titre.ToUpper Then
                             test_titre = True
                             Exit For
                         End If

@@ -23,14 +23,14 @@ Public Class streamList
     End Sub
 
     Public Function getStreamFromUID(ByVal inUID As String) As stream
-        Dim mystrem As stream = Nothing
+        Dim found As stream = Nothing
         For i As Integer = 0 To list.Count - 1
             If CType(list(i), stream).uid = inUID Then
-                mystrem = CType(list(i), stream)
+                found = CType(list(i), stream)
                 Exit For
             End If
         Next
-        Return mystrem
+        Return found
     End Function
 
 End Class
