@@ -51,16 +51,17 @@ Module ConversionPresets
 
     Public IsConfigured As Boolean = False
 
-    Public Sub ApplyPreset(ByVal e As String)
+    Public Sub ApplyPreset(ByVal presetName As String)
         ' This one input is replaced by the name that selects ApplyLowPreset. The replaced name is
         ' what is stored in SelectedPreset, used for the override lookups and passed to
         ' AppPaths.WriteSetting. LoadSettingsFor does not apply this replacement.
-        If e = ResourceStrings.ne(1064336879) Then
-            e = ResourceStrings.ne(1064327231)
+        If presetName = ResourceStrings.ne(1064336879) Then
+            presetName = ResourceStrings.ne(1064327231)
         End If
-        SelectedPreset = e
-        ' Matching uses the upper-cased name, but SelectedPreset keeps e exactly as passed, and
-        ' GetOutputExtension and BuildCommandLine compare SelectedPreset without upper-casing it.
+        SelectedPreset = presetName
+        ' Matching uses the upper-cased name, but SelectedPreset keeps presetName exactly as
+        ' passed, and GetOutputExtension and BuildCommandLine compare SelectedPreset without
+        ' upper-casing it.
         ' A name that matches no case runs no preset method, so every field keeps what the
         ' previous preset, override or default left. ToUpper follows the current culture.
         Select Case SelectedPreset.ToUpper()
@@ -100,18 +101,18 @@ Module ConversionPresets
                 ApplyIconPreset()
         End Select
         ' Overrides are read only after the preset method above has set its defaults. Reversing
-        ' the order would let the preset overwrite every stored value. Each lookup is keyed by e
-        ' plus a fixed suffix, so the overrides read are those of the replaced name from the top
-        ' of this method.
-        Dim videoFormatValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326929), String.Empty)
-        Dim videoFilterValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327150), String.Empty)
-        Dim audioChannelsValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327166), String.Empty)
-        Dim frameRateValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327116), String.Empty)
-        Dim videoBitrateValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327135), String.Empty)
-        Dim frameSizeValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327082), String.Empty)
-        Dim muxerValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327099), String.Empty)
-        Dim qualityValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327060), String.Empty)
-        Dim audioBitrateValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326243), String.Empty)
+        ' the order would let the preset overwrite every stored value. Each lookup is keyed by
+        ' presetName plus a fixed suffix, so the overrides read are those of the replaced name from
+        ' the top of this method.
+        Dim videoFormatValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326929), String.Empty)
+        Dim videoFilterValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327150), String.Empty)
+        Dim audioChannelsValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327166), String.Empty)
+        Dim frameRateValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327116), String.Empty)
+        Dim videoBitrateValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327135), String.Empty)
+        Dim frameSizeValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327082), String.Empty)
+        Dim muxerValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327099), String.Empty)
+        Dim qualityValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327060), String.Empty)
+        Dim audioBitrateValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326243), String.Empty)
         ' A field is replaced only when its lookup returns a non-empty string. Keys with nothing
         ' stored leave the preset value in place, and a stored empty string can never clear a
         ' field.
@@ -145,8 +146,9 @@ Module ConversionPresets
         If audioBitrateValue <> String.Empty Then
             AudioBitrate = CLng(Val(audioBitrateValue))
         End If
-        ' Receives e after the replacement above, once the preset and its overrides are in place.
-        AppPaths.WriteSetting(ResourceStrings.ne(1064328799), ResourceStrings.ne(1064328750), e)
+        ' Receives presetName after the replacement above, once the preset and its overrides are
+        ' in place.
+        AppPaths.WriteSetting(ResourceStrings.ne(1064328799), ResourceStrings.ne(1064328750), presetName)
     End Sub
 
     ''' <summary>
@@ -545,9 +547,9 @@ Module ConversionPresets
     ''' upper-cased input, so a case constant containing lower-case letters can never match. Several
     ''' inputs share one result. A Nothing argument throws NullReferenceException from ToUpper.
     ''' </summary>
-    Public Function GetDisplayLabel(ByVal e As String) As String
+    Public Function GetDisplayLabel(ByVal value As String) As String
         Dim label As String
-        Select Case e.ToUpper()
+        Select Case value.ToUpper()
             Case ResourceStrings.ne(1064323319)
                 Return ResourceStrings.ne(1064323322)
             Case ResourceStrings.ne(1064323285)
@@ -595,14 +597,14 @@ Module ConversionPresets
     End Function
 
     ''' <summary>
-    ''' Returns the filter option built from VideoFilter, or an empty string when e equals the fixed
-    ''' value tested below.
+    ''' Returns the filter option built from VideoFilter, or an empty string when filter equals the
+    ''' fixed value tested below.
     ''' </summary>
-    Public Function BuildFilterArgument(ByVal e As String) As String
-        ' Parsed as (e = value) = False, which is true when e differs from the value. The test
-        ' uses the argument, but the result is built from the VideoFilter field. Every call in
-        ' this module passes VideoFilter, so the two agree.
-        If e = ResourceStrings.ne(1064323826) = False Then
+    Public Function BuildFilterArgument(ByVal filter As String) As String
+        ' Parsed as (filter = value) = False, which is true when filter differs from the value.
+        ' The test uses the argument, but the result is built from the VideoFilter field. Every call
+        ' in this module passes VideoFilter, so the two agree.
+        If filter = ResourceStrings.ne(1064323826) = False Then
             ' Replace removes every occurrence of the given string from the filter value, not only
             ' the first one.
             Return ResourceStrings.ne(1064323484) + VideoFilter.Replace(ResourceStrings.ne(1064336927), String.Empty)
@@ -681,28 +683,28 @@ Module ConversionPresets
     End Function
 
     ''' <summary>
-    ''' Applies the stored overrides for e onto the current fields without running a preset method,
-    ''' changing SelectedPreset or calling AppPaths.WriteSetting. Fields with nothing stored keep their
+    ''' Applies the stored overrides for presetName onto the current fields without running a preset
+    ''' method, changing SelectedPreset or calling AppPaths.WriteSetting. Fields with nothing stored keep their
     ''' current values. The keys, the empty-string test and the Val/CLng parsing mirror ApplyPreset,
     ''' so a change to one must be made in both.
     ''' </summary>
-    Public Sub LoadSettingsFor(ByVal e As String)
+    Public Sub LoadSettingsFor(ByVal presetName As String)
         Dim audioBitrateValue As String
         Dim qualityValue As String
         Dim frameSizeValue As String
         Dim muxerValue As String
         Dim audioChannelsValue As String
         Dim videoBitrateValue As String
-        Dim videoFormatValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326929), String.Empty)
+        Dim videoFormatValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326929), String.Empty)
         Dim frameRateValue As String
-        Dim videoFilterValue As String = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327150), String.Empty)
-        audioChannelsValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327166), String.Empty)
-        frameRateValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327116), String.Empty)
-        videoBitrateValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327135), String.Empty)
-        frameSizeValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327082), String.Empty)
-        muxerValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327099), String.Empty)
-        qualityValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327060), String.Empty)
-        audioBitrateValue = AppPaths.ReadSetting(e + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326243), String.Empty)
+        Dim videoFilterValue As String = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327150), String.Empty)
+        audioChannelsValue = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327166), String.Empty)
+        frameRateValue = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327116), String.Empty)
+        videoBitrateValue = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327135), String.Empty)
+        frameSizeValue = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327082), String.Empty)
+        muxerValue = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327099), String.Empty)
+        qualityValue = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064327060), String.Empty)
+        audioBitrateValue = AppPaths.ReadSetting(presetName + ResourceStrings.ne(1064326920), ResourceStrings.ne(1064326243), String.Empty)
         If videoFormatValue <> String.Empty Then
             VideoFormat = videoFormatValue
         End If

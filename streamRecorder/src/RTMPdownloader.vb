@@ -32,9 +32,9 @@ Public Class RTMPdownloader
     Private Declare Auto Function GetLongPathName Lib "kernel32.dll" (ByVal lpszShortPath As String, _
             ByVal lpszLongPath As System.Text.StringBuilder, ByVal lngBuffer As Integer) As Integer
 
-    Private Function GetShortPath(ByVal e As String, ByVal bufferSize As Long) As String
+    Private Function GetShortPath(ByVal path As String, ByVal bufferSize As Long) As String
         Dim sb As New System.Text.StringBuilder(CInt(bufferSize))
-        GetShortPathName(e, sb, bufferSize)
+        GetShortPathName(path, sb, bufferSize)
         Return sb.ToString
     End Function
 
@@ -53,11 +53,11 @@ Public Class RTMPdownloader
         End Try
     End Sub
 
-    Private Function CalculerSSDepuisSSMMHH(ByVal e As String) As Integer
-        Dim l1 As String() = e.Split(New Char() {CChar(":")})
-        Dim hours As String = l1(0)
-        Dim minutes As String = l1(1)
-        Dim secs As String = l1(2)
+    Private Function CalculerSSDepuisSSMMHH(ByVal hms As String) As Integer
+        Dim parts As String() = hms.Split(New Char() {CChar(":")})
+        Dim hours As String = parts(0)
+        Dim minutes As String = parts(1)
+        Dim secs As String = parts(2)
         Dim total As Integer
         total = (hours * 60 * 60)
         total += minutes * 60
