@@ -1,5 +1,5 @@
 ''' <summary>
-''' J2, J7-J10 through the program's dialogs (editChannel, the options dialog's export and
+''' The program's dialogs (editChannel, the options dialog's export and
 ''' thumbnails, the library update, both merges, the new-version download), with files served on
 ''' 127.0.0.1; then mergechan's duplicate-title rule and Downloader's error event.
 ''' </summary>

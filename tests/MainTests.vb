@@ -2,14 +2,14 @@ Imports System.Reflection
 Imports DevExpress.XtraTreeList.Nodes
 
 ''' <summary>
-''' J1-J4 (and J11 through J4) through the main window as the program joins it, then the rules
-''' they rest on. Streams are added through editChannel as a user does; covers come from an
+''' Start, the channel list, covers and playing (with playerLib) through the main window as the
+''' program joins it, then the rules they rest on. Streams are added through editChannel as a user does; covers come from an
 ''' HttpListener on 127.0.0.1; playing uses the player stand-ins (stubs/player, stubs/programs).
 ''' </summary>
 Public Module MainTests
     Private coverHits As Integer
 
-    ' J1: the window opens on a fresh settings folder; the channel file is missing, so
+    ' The window opens on a fresh settings folder; the channel file is missing, so
     ' frmNoConfigFile shows, then LoadStreamList's error box (its tags are hidden strings).
     Public Sub TestStartOpensWindowWithoutChannelFile()
         Dim earlier As main = Global.streamRecorder.My.MyProject.Forms.main
@@ -33,7 +33,7 @@ Public Module MainTests
         Check(AppPaths.ReadSetting(StringTable.GetString(1064332667), StringTable.GetString(1064332616), "") = StringTable.GetString(1064332636), "first-run setting stored")
     End Sub
 
-    ' J2: add, edit, favourite, favourites-only, language filter, delete (Del key and menu), save on
+    ' Add, edit, favourite, favourites-only, language filter, delete (Del key and menu), save on
     ' exit, validated at the next start.
     Public Sub TestChannelListEditFilterDeleteSaveAndRestart()
         Dim w As main = MainWindow()
@@ -89,7 +89,7 @@ Public Module MainTests
         Check(Not Dialogs.Seen.Any(Function(s) s.StartsWith("frmNoConfigFile")) AndAlso Dialogs.Seen.Count = 1, "file validates, only the load error box: " & String.Join("|", Dialogs.Seen))
     End Sub
 
-    ' J3: a stream whose cover is served on 127.0.0.1 shows it and caches it; one without shows
+    ' A stream whose cover is served on 127.0.0.1 shows it and caches it; one without shows
     ' the placeholder and caches nothing.
     Public Sub TestCoverDownloadedAndCachedOrPlaceholder()
         Dim png As Byte() = RedPng(100, 50)
@@ -133,7 +133,7 @@ Public Module MainTests
         End Try
     End Sub
 
-    ' J4 (and J11): an mmsh:// link in the embedded player stand-in, rtmp:// links in the
+    ' An mmsh:// link in the embedded player stand-in, rtmp:// links in the
     ' external player stand-in, a link shorter than four characters plays nothing.
     Public Sub TestPlayEmbeddedExternalAndShortLink()
         Dim log As String = TempFolder() & "player.log"

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J5 and J6: a recording through the schedule dialog and recordUnit, from a local RTMP server
+''' A recording and its encoder settings through the schedule dialog and recordUnit, from a local RTMP server
 ''' (nginx's rtmp module fed a test picture by ffmpeg), and the rules they rely on.
 ''' </summary>
 Public Module RecordTests

@@ -1,7 +1,5 @@
 Public Class About
 
-    Dim MailMsg As String = String.Empty
-
     Public Sub New()
 
         ' Cet appel est requis par le concepteur.

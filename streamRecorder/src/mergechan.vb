@@ -51,8 +51,6 @@ Public Class mergechan
                     t_page = ShellHelper.ExtractBetween(readFile(i + 1).ToString, ".addVariable", ".addVariable", 1, False)
                     If (t_page.Length > 0) Then
                         'ajout
-                        Dim id_t_c As System.Guid = System.Guid.NewGuid()
-                        Dim s_id_t_c As String = id_t_c.ToString
                         Dim x As New stream
                         x.title = t_titre
                         x.link = ShellHelper.ExtractBetween(t_page, "streamURL=", "&", 1, False)
@@ -68,7 +66,7 @@ Public Class mergechan
                         x.imgURL = String.Empty
                         ' The same uid goes to the browser list and the recorded list, so both
                         ' refer to one entry.
-                        x.uid = s_id_t_c
+                        x.uid = System.Guid.NewGuid().ToString
 
                         'ajout dans la table du browser
                         My.Forms.main.addItemProc(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)
@@ -117,10 +115,6 @@ Public Class mergechan
                 t_cn = xmlDoc.DocumentElement.GetElementsByTagName("cn").Item(t_r).InnerText
 
 
-                ' variables
-                Dim id_t_c As System.Guid = System.Guid.NewGuid()
-                Dim s_id_t_c As String = id_t_c.ToString
-
                 Dim test_titre As Boolean = False
                 'on verifie si le titre n y est pas deja
 
@@ -156,7 +150,7 @@ Public Class mergechan
                     x.description = String.Empty
                     x.language = t_lg
                     x.imgURL = String.Empty
-                    x.uid = s_id_t_c
+                    x.uid = System.Guid.NewGuid().ToString
 
                     'ajout dans la table du browser
                     My.Forms.main.addItemProc(x.title, x.swfURL, x.link, x.pageURL, x.playPath, x.language, x.xtra, x.swfVfy, x.description, x.imgURL, x.uid, False)

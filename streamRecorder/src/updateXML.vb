@@ -15,11 +15,10 @@ Public Class updateXML
                            ByVal myXtra As String, ByVal SwfVfy As String, ByVal description As String, ByVal imgURL As String, ByVal uid As String, ByVal inFav As Boolean)
 
         'add the item to the list
-        Dim myNodeHolder As TreeListNode = Nothing
         Dim NewNode As TreeListNode
         ' A Nothing parent appends the node at root level. The value order must match the column
         ' order: Channel, Language, uid.
-        NewNode = ChannelTreeList.AppendNode(New Object() {mytitle, myLang, uid}, myNodeHolder)
+        NewNode = ChannelTreeList.AppendNode(New Object() {mytitle, myLang, uid}, Nothing)
         ' Image indices point into SmallGlyphList: 0 marks favorites, 1 marks all other channels.
         If inFav = True Then
             NewNode.ImageIndex = 0
