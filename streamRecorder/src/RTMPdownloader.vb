@@ -149,10 +149,10 @@ Public Class RTMPdownloader
                             Dim mPercentDone As Integer = 100
                             If mDuration > 0 Then mPercentDone = (intTIME / mDuration) * 100
 
-                            Dim b As Double
+                            Dim speed As Double
 
-                            If elapsedSeconds > 0 Then b = seconds / elapsedSeconds
-                            RaiseEvent rtmpRunning(mDuration, seconds, mPercentDone, b, intTIME, CInt(mRemainingSeconds))
+                            If elapsedSeconds > 0 Then speed = seconds / elapsedSeconds
+                            RaiseEvent rtmpRunning(mDuration, seconds, mPercentDone, speed, intTIME, CInt(mRemainingSeconds))
                         End If
                     End If
                     mStatusDownloader = ts

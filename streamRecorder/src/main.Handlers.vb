@@ -36,10 +36,10 @@ Partial Public Class main
 
             ' ValidateStreamFile reads this element back with CInt, so its text must parse as an
             ' integer or the file is reported as unusable.
-            Dim js As XmlElement = doc.CreateElement("return")
-            js.InnerText = AppConstants.StreamListVersion
+            Dim versionElem As XmlElement = doc.CreateElement("return")
+            versionElem.InnerText = AppConstants.StreamListVersion
 
-            root.AppendChild(js)
+            root.AppendChild(versionElem)
 
             Dim ConfElem As XmlElement = doc.CreateElement("config")
             ConfElem.InnerText = String.Empty
@@ -81,19 +81,19 @@ Partial Public Class main
                 channelNode.AppendChild(playpath)
 
                 ' language
-                Dim descriptionElem As XmlElement = doc.CreateElement("language")
-                descriptionElem.InnerText = CType(AppConstants.DefaultState.list.Item(i), stream).language
-                channelNode.AppendChild(descriptionElem)
+                Dim languageElem As XmlElement = doc.CreateElement("language")
+                languageElem.InnerText = CType(AppConstants.DefaultState.list.Item(i), stream).language
+                channelNode.AppendChild(languageElem)
 
                 ' xtra
-                Dim formatElem As XmlElement = doc.CreateElement("xtra")
-                formatElem.InnerText = CType(AppConstants.DefaultState.list.Item(i), stream).xtra
-                channelNode.AppendChild(formatElem)
+                Dim xtraElem As XmlElement = doc.CreateElement("xtra")
+                xtraElem.InnerText = CType(AppConstants.DefaultState.list.Item(i), stream).xtra
+                channelNode.AppendChild(xtraElem)
 
                 ' description
-                Dim pathElem As XmlElement = doc.CreateElement("description")
-                pathElem.InnerText = CType(AppConstants.DefaultState.list.Item(i), stream).description
-                channelNode.AppendChild(pathElem)
+                Dim descriptionElem As XmlElement = doc.CreateElement("description")
+                descriptionElem.InnerText = CType(AppConstants.DefaultState.list.Item(i), stream).description
+                channelNode.AppendChild(descriptionElem)
 
                 ' imgURL
                 Dim imgURLElem As XmlElement = doc.CreateElement("imgURL")

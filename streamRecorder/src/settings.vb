@@ -108,15 +108,15 @@ Public Class settings
             Dim xRoot As XmlElement = doc.CreateElement("channels")
 
 
-            Dim xchannel As XmlElement = doc.CreateElement("version")
+            Dim xHeader As XmlElement = doc.CreateElement("version")
 
-            xchannel.InnerText = AppConstants.StreamListVersion
-            xRoot.AppendChild(xchannel)
+            xHeader.InnerText = AppConstants.StreamListVersion
+            xRoot.AppendChild(xHeader)
 
-            xchannel = doc.CreateElement("copy")
+            xHeader = doc.CreateElement("copy")
 
-            xchannel.InnerText = ""
-            xRoot.AppendChild(xchannel)
+            xHeader.InnerText = ""
+            xRoot.AppendChild(xHeader)
             ' An empty list still produces a file with only version and copy.
             For i2 As Integer = 0 To AppConstants.DefaultState.list.Count - 1
                 Dim xEntry As XmlElement = doc.CreateElement("channel")
@@ -125,21 +125,21 @@ Public Class settings
                 xName.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).title
                 xEntry.AppendChild(xName)
 
-                Dim xLink As XmlElement = doc.CreateElement("swfVfy")
-                xLink.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).swfVfy
+                Dim xSwfVfy As XmlElement = doc.CreateElement("swfVfy")
+                xSwfVfy.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).swfVfy
+                xEntry.AppendChild(xSwfVfy)
+
+                Dim xSwfUrl As XmlElement = doc.CreateElement("swfUrl")
+                xSwfUrl.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).swfURL
+                xEntry.AppendChild(xSwfUrl)
+
+                Dim xLink As XmlElement = doc.CreateElement("link")
+                xLink.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).link
                 xEntry.AppendChild(xLink)
 
-                Dim xmedia As XmlElement = doc.CreateElement("swfUrl")
-                xmedia.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).swfURL
-                xEntry.AppendChild(xmedia)
-
-                Dim xurl As XmlElement = doc.CreateElement("link")
-                xurl.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).link
-                xEntry.AppendChild(xurl)
-
-                Dim xextention As XmlElement = doc.CreateElement("pageURL")
-                xextention.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).pageURL
-                xEntry.AppendChild(xextention)
+                Dim xPageUrl As XmlElement = doc.CreateElement("pageURL")
+                xPageUrl.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).pageURL
+                xEntry.AppendChild(xPageUrl)
 
                 Dim xplayp As XmlElement = doc.CreateElement("playpath")
                 xplayp.InnerText = DirectCast(AppConstants.DefaultState.list.Item(i2), stream).playPath
